@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tBar_0 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_1 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_2 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_3 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_4 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_5 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_6 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_7 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_23 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_22 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_21 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_20 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_19 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_18 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_17 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_16 As System.Windows.Forms.TrackBar
+    Friend WithEvents mnuMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents Windows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Settings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Help As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents _txtLevel_1000 As System.Windows.Forms.TextBox
+    Public WithEvents _txtChanLabel_1000 As System.Windows.Forms.TextBox
+    Public WithEvents _cmdBump_1000 As System.Windows.Forms.Button
+    Friend WithEvents tBar_8 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_9 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_10 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_11 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_12 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_13 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_14 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_15 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_24 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_25 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_30 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_26 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_27 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_28 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_29 As System.Windows.Forms.TrackBar
+    Friend WithEvents tBar_31 As System.Windows.Forms.TrackBar
+    Friend WithEvents mnuCueList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOutput As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDMXLevels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ofd1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents sfd1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents mnuLoadFaderInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveFaderInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeviceConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRunConsole As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pbBankA As System.Windows.Forms.PictureBox
+End Class

@@ -1,0 +1,96 @@
+Option Strict Off
+Option Explicit On
+<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Friend Class frmMain
+	Inherits System.Windows.Forms.Form
+    ''' <summary>
+    ''' Short limits these to -32768 through 32767. Values beyond that range raise an
+    ''' OverflowException under the default checked arithmetic.
+    ''' </summary>
+    Dim i, indx As Short
+    Dim afader, bfader As Short
+    Dim DMXlevel As Short
+    Dim mix As Single
+	''' <summary>
+	''' Declared without a size, this stays Nothing until it is assigned or ReDim'd, so indexing it
+	''' earlier throws a NullReferenceException.
+	''' </summary>
+	Dim mSliders() As TrackBar
+    ''' <summary>
+    ''' Upper bound 16 gives 17 slots, indexes 0 through 16. It is Public, so other forms can read
+    ''' and change it.
+    ''' </summary>
+    Public sHistory(16) As String
+#Region "Windows Form Designer generated code "
+	''' <summary>
+	''' Every control field below is Nothing until InitializeComponent returns. Any setup that
+	''' touches controls must come after that call.
+	''' </summary>
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		' Components are released only on an explicit Dispose, not when called from the finalizer,
+		' where managed objects may already be gone.
+		If Disposing Then
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		' Runs whether or not components exist, so the base form always frees its own handle.
+		MyBase.Dispose(Disposing)
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+	''' <summary>
+	''' WithEvents lets Handles clauses hook the ActiveX control's events. Replacing the reference
+	''' moves those handlers to the new instance.
+	''' </summary>
+	Public WithEvents MSComm1 As AxMSCommLib.AxMSComm
+    Public WithEvents _txtLevel_0 As System.Windows.Forms.TextBox
+    Public WithEvents _txtChanLabel_0 As System.Windows.Forms.TextBox
+    Public WithEvents _cmdBump_0 As System.Windows.Forms.Button
+	''' <summary>
+	''' These VB6 compatibility arrays group controls by index, so one handler can serve every
+	''' button or text box in the group.
+	''' </summary>
+	Public WithEvents cmdBump As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+    Public WithEvents txtChanLabel As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+	Public WithEvents txtLevel As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+    Friend WithEvents pbBankB As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lblBankEnd As System.Windows.Forms.Label
+    Friend WithEvents lblBankBeg As System.Windows.Forms.Label
+    Friend WithEvents mnuRegistration As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ts As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsCueUp As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsCueNo As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsCueDwn As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsCueLbl As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents pbBubbleDn As System.Windows.Forms.PictureBox
+    Friend WithEvents lblBank As System.Windows.Forms.Label
+    Friend WithEvents tsBankLbl As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsBankL As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsBankR As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsBank As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents tbBank As System.Windows.Forms.TrackBar
+    Friend WithEvents chkBsync As System.Windows.Forms.CheckBox
+    Friend WithEvents tsCueDesc As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents tsddBtn As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents tsPercent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsFade As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsCut As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsFadelen As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents tsFadeLbl As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsCountdown As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents pbBubbleUp As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+#End Region
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmRun
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tc As System.Windows.Forms.TabControl
+    Friend WithEvents tabChase As System.Windows.Forms.TabPage
+    Public WithEvents fChase As System.Windows.Forms.GroupBox
+    Public WithEvents gbCue As System.Windows.Forms.GroupBox
+    Public WithEvents txtCue1 As System.Windows.Forms.TextBox
+    Public WithEvents txtCue3 As System.Windows.Forms.TextBox
+    Public WithEvents txtCue2 As System.Windows.Forms.TextBox
+    Public WithEvents txtCue4 As System.Windows.Forms.TextBox
+    Public WithEvents lblCue As System.Windows.Forms.Label
+    Public WithEvents lblSync As System.Windows.Forms.Label
+    Public WithEvents OptChaseWatch As System.Windows.Forms.RadioButton
+    Public WithEvents OptChaseCue As System.Windows.Forms.RadioButton
+    Friend WithEvents tabShow As System.Windows.Forms.TabPage
+    Public WithEvents fShow As System.Windows.Forms.GroupBox
+    Public WithEvents fCycle As System.Windows.Forms.GroupBox
+    Public WithEvents txtEndCue As System.Windows.Forms.TextBox
+    Public WithEvents txtStartCue As System.Windows.Forms.TextBox
+    Public WithEvents cmdAuto As System.Windows.Forms.Button
+    Public WithEvents lblEndCue As System.Windows.Forms.Label
+    Public WithEvents lblStartCue As System.Windows.Forms.Label
+    Public WithEvents cmdGo As System.Windows.Forms.Button
+    Public WithEvents cmdCut As System.Windows.Forms.Button
+    Friend WithEvents tabPatch As System.Windows.Forms.TabPage
+    Friend WithEvents fbd1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents TimerMusic As System.Windows.Forms.Timer
+    Friend WithEvents GMfader As System.Windows.Forms.TrackBar
+    Friend WithEvents ofd_SMh As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents sfd_SMh As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents gbCrossFade As System.Windows.Forms.GroupBox
+    Friend WithEvents sliderXfader As System.Windows.Forms.TrackBar
+    Friend WithEvents panelPatch As System.Windows.Forms.Panel
+    Friend WithEvents chkHold As System.Windows.Forms.CheckBox
+    Public WithEvents lblTimeHold As System.Windows.Forms.Label
+    Friend WithEvents NumUpDownHold As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumUpDownFade As System.Windows.Forms.NumericUpDown
+    Public WithEvents lblTime As System.Windows.Forms.Label
+    Friend WithEvents TabSubMaster As System.Windows.Forms.TabPage
+    Friend WithEvents panelSubMstr As System.Windows.Forms.Panel
+    Friend WithEvents tbSubM1 As System.Windows.Forms.TrackBar
+    Friend WithEvents tbSubM2 As System.Windows.Forms.TrackBar
+    Friend WithEvents tbSubM7 As System.Windows.Forms.TrackBar
+    Friend WithEvents tbSubM6 As System.Windows.Forms.TrackBar
+    Friend WithEvents tbSubM3 As System.Windows.Forms.TrackBar
+    Friend WithEvents tbSubM4 As System.Windows.Forms.TrackBar
+    Friend WithEvents tbSubM5 As System.Windows.Forms.TrackBar
+    Friend WithEvents tbSubM8 As System.Windows.Forms.TrackBar
+    Friend WithEvents txtSM2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSM3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSM4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtSM5 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,40 @@
+#Region " Option Statements "
+
+Option Explicit On
+Option Strict On
+
+#End Region
+
+#Region " Imports Statements "
+
+Imports System.Threading
+Imports System.Math
+Imports AxWMPLib
+Imports System.DirectoryServices
+Imports System.Data.SqlClient
+Imports AxAudioSoundRecorder
+Imports MSCommLib
+Imports System.XML.Serialization
+Imports System.Xml.XPath
+
+#End Region
+
+Partial Friend Class frmRun
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Declared WithEvents so any part of this partial class can attach handlers with a Handles
+    ''' clause. Assigning another control to one of these fields moves those handlers to the new
+    ''' instance and detaches them from the old one. Public members of a Friend class are still
+    ''' reachable only inside this assembly.
+    ''' </summary>
+    Public WithEvents cmdSceneB As System.Windows.Forms.Button
+    Public WithEvents cmdSaveA As System.Windows.Forms.Button
+    Public WithEvents cmdSceneA As System.Windows.Forms.Button
+    Public WithEvents OptChasePreset As System.Windows.Forms.RadioButton
+    Public WithEvents btnIC1 As System.Windows.Forms.Button
+    Public WithEvents btnIC4 As System.Windows.Forms.Button
+    Public WithEvents btnIC3 As System.Windows.Forms.Button
+    Public WithEvents btnIC2 As System.Windows.Forms.Button
+    Public WithEvents btnIC5 As System.Windows.Forms.Button
+End Class
