@@ -354,6 +354,31 @@ Partial Friend Class frmMain
         End If
     End Sub
 
+    'Put fader levels into dmxdata and send them
+
+    Public Sub setDMXlevels(Optional ByVal bAll As Boolean = True, Optional ByVal indx As Short = 512S, Optional ByVal newDMX As Short = 512S)
+
+        Dim ch As Short
+        Dim x As Single
+
+        If frmRun.GMfader.Value > 0 Then gMaster = frmRun.GMfader.Value / 255
+
+        If bAll Then
+            ' A cue fade moves the crossfader from 255 down to 0: at 255 the current scene (A) goes
+            ' out and at 0 the next one (B), which bubbleUp then copies into A without a jump.
+            x = frmRun.sliderXfader.Value / 255
+            For ch = 0 To mainFaders - 1S
+                mix = x * tbar(ch + iOffset) + (1 - x) * tbarB(ch)
+                dmxdata(ch + iOffset) = CByte(Int(gMaster * mix + 0.5))
+            Next
+        ElseIf indx < mainFaders Then
+            ' A single fader of the current bank; patched channels are already in dmxdata.
+            dmxdata(indx + iOffset) = CByte(Int(gMaster * newDMX + 0.5))
+        End If
+
+        Call USBDMXPro.sendDMXpro()
+    End Sub
+
     Private Sub cmdBump_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles cmdBump.MouseDown
         Dim Index As Short = cmdBump.GetIndex(eventSender)
         ' MouseButtons.Left is &H100000 and Right is &H200000, so integer division gives 1 for a
@@ -465,7 +490,7 @@ Partial Friend Class frmMain
         ofd1.FileName = "FaderHeads_default"
         ofd1.Filter = "FaderHeads|faderH*.xml|All Files|*.xml"
 
-        If ofd1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return
+        If ofd1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return
         ' An empty file name stops the load here, so loadFaderInfo is not called without a file.
         If ofd1.FileName = Nothing Then Return
 
@@ -511,7 +536,7 @@ Partial Friend Class frmMain
         sfd1.FileName = "FaderHeads_default"
         sfd1.Filter = "FaderHeads|faderH*.xml|All Files|*.xml"
 
-        If sfd1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Return
+        If sfd1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Return
         If sfd1.FileName = Nothing Then Return
 
 

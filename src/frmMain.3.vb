@@ -41,14 +41,14 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub mnuRegistration_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuRegistration_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRegistration.Click
         frmRegistration.Show()
     End Sub
 
     ''' <summary>
     ''' Loads the typed cue into scene B. An unknown cue shows "-" and a fade of 0.
     ''' </summary>
-    Private Sub tsCueNo_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsCueNo_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCueNo.DoubleClick
 
         Dim iRow As Short
 
@@ -64,7 +64,7 @@ Partial Friend Class frmMain
         End If
     End Sub
 
-    Private Sub pbBubbleUp_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pbBubbleUp_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbBubbleUp.MouseClick
 
         getFaders()
 
@@ -203,7 +203,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub tsCueUp_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsCueUp_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsCueUp.MouseDown
         'NOTE: dgvCueList .selectrow = -1
         'NOTE: cue tables rowindex starts at 0, while datagridview start at 0 for column 0 only and all row indexes reflect the row nummber ie:begin with 1
         Dim iCueRow As Short
@@ -279,7 +279,7 @@ lblErrL:
         Resume Next
     End Sub
 
-    Private Sub tsBankL_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsBankL_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsBankL.MouseDown
         Select Case e.Button
             Case MouseButtons.Right
                 ' Banks run from 1 to 32. Clicks at either end do not change the bank.
@@ -302,7 +302,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsBankR_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsBankR_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsBankR.MouseDown
         If tbBank.Value < 32 Then tbBank.Value = tbBank.Value + 1
         lblBank.Text = tbBank.Value
 
@@ -311,7 +311,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsBank_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsBank_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBank.DoubleClick
 
         Dim iBankNumber As Short
         Dim fLeft As Single
@@ -344,7 +344,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsBankL_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsBankL_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsBankL.MouseUp
         Dim fLeft As Single
 
         'set label to trackbar value which was updated by a mousedown event
@@ -370,7 +370,7 @@ lblErrL:
         If chkBsync.Checked Then setFaders(, mainFaders)
     End Sub
 
-    Private Sub tbBank_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tbBank_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tbBank.MouseWheel
         Dim fLeft As Single
 
         Select Case True
@@ -406,7 +406,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tbBank_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbBank_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbBank.Scroll
         Dim fLeft As Single
 
         'update position
@@ -433,7 +433,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsBankR_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsBankR_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsBankR.MouseUp
         Dim fLeft As Single
 
         fLeft = CSng(tbBank.Width * 0.9 * tbBank.Value / 32 + 14)
@@ -457,7 +457,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsCueDwn_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsCueDwn_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsCueDwn.MouseDown
 
         'NOTE: dgvCueList .selectrow = -1
         'NOTE: cue tables rowindex starts at 0, while datagridview start at 0 for column 0 only and all row indexes reflect the row nummber ie:begin with 1
@@ -516,7 +516,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub chkBsync_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub chkBsync_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkBsync.CheckedChanged
 
         If chkBsync.Checked = True Then
             pbBankB.BorderStyle = BorderStyle.None
@@ -589,7 +589,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub pbBankB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pbBankB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbBankB.MouseClick
         Dim iCueRow As Short
 
         'pre-cache a blank cue-desc
@@ -639,14 +639,14 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsCueDesc_DoubleClick1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsCueDesc_DoubleClick1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCueDesc.DoubleClick
 
         ' Writes to the grid's current row. It throws if no row is current.
         frmCueList.dgvCues.Item("ShowName", frmCueList.dgvCues.CurrentRow.Index).Value = tsCueDesc.Text
 
     End Sub
 
-    Private Sub tsPercent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsPercent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsPercent.Click
         ' The Tag chooses the unit upDateBank shows: "255" gives raw values and "%" gives percent.
         If tsPercent.Checked Then
             tsPercent.Tag = "%"

@@ -9,7 +9,7 @@ Partial Friend Class frmMain
     ''' Starts a timed fade: the left button uses the channel range, the right button the current
     ''' bank. Any other button leaves both ends at 0.
     ''' </summary>
-    Private Sub tsFade_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsFade_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsFade.MouseDown
         Dim channelBeg As Short
         Dim channelEnd As Short
 
@@ -49,7 +49,7 @@ Partial Friend Class frmMain
 
     End Sub
 
-    Private Sub tsCut_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsCut_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsCut.MouseDown
         Dim startChan As Short
         Dim endChan As Short
 
@@ -85,7 +85,7 @@ Partial Friend Class frmMain
     ''' Left adds one second, right subtracts one but never goes below 0, and any other button
     ''' resets to 0.
     ''' </summary>
-    Private Sub tsFadelen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tsFadelen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsFadelen.MouseDown
         Dim ndx As Single = CSng(tsFadelen.Text)
 
         Select Case e.Button
@@ -104,7 +104,7 @@ Partial Friend Class frmMain
 
 #Region "Text Change Events for Bank and Fade Time"
 
-    Private Sub tsFadelen_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsFadelen_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsFadelen.TextChanged
         ' Empty and non-numeric text are replaced before CSng runs, so the later conversions
         ' cannot throw.
         If tsFadelen.Text.Length = 0 Then tsFadelen.Text = "0"
@@ -115,7 +115,7 @@ Partial Friend Class frmMain
         fadeLen = CInt((CSng(tsFadelen.Text) * 1000))
     End Sub
 
-    Private Sub tsBank_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tsBank_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsBank.TextChanged
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         ' CByte throws for values outside 0..255, before the range check runs.
@@ -134,7 +134,7 @@ Partial Friend Class frmMain
     ''' <summary>
     ''' Stores the current levels in tbarB, which later cuts scale by gMaster.
     ''' </summary>
-    Private Sub pbBubbleDn_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub pbBubbleDn_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbBubbleDn.MouseClick
         Dim startChan As Short
         Dim endChan As Short
         Dim chan As Short

@@ -93,4 +93,38 @@ Partial Friend Class frmMain
     Friend WithEvents pbBubbleUp As System.Windows.Forms.PictureBox
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
 #End Region
+
+    Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Dim n As Short
+
+        sHistory(0) = "--- frmMain->Load " & Now
+        ' 16 faders a bank: tBar_0..15 are bank A, tBar_16..31 bank B.
+        mainFaders = 16
+        cueFaders = 16
+        tsPercent.Tag = "255"
+        ' The data files ship in the data folder beside the program.
+        sysDrive = Application.StartupPath
+        sysDir = IO.Path.DirectorySeparatorChar & "data" & IO.Path.DirectorySeparatorChar
+        drawMainForm()
+        sHistory(1) = "--- frmMain->drawMainForm complete, " & Now
+        ' Showing the console runs its Load: options, fader patch, submasters and dgv3Cues rows.
+        frmRun.Show()
+        sHistory(2) = "--- frmMain->Command Console loaded, " & Now
+        frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
+        sHistory(3) = "--- frmMain->Cue_Default loaded, " & Now
+        ' The licence check runs after the options are read, so that what it decides stands.
+        isValidReg("belvelio_Lighting")
+        sHistory(4) = "--- frmMain->isValidReg complete, " & Now
+        startDMX()
+        sHistory(5) = "--- frmMain->startDMX complete, " & Now
+        For n = 0 To 14
+            If sHistory(n) <> "" Then frmRun.lbHistory.Items.Add(sHistory(n))
+        Next
+    End Sub
+
+    Private Sub frmMain_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DoubleClick
+        ' back to solid state from transparent state
+        Me.Opacity = 1
+        Me.TransparencyKey = Color.Empty
+    End Sub
 End Class

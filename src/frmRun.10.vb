@@ -272,7 +272,7 @@ Partial Friend Class frmRun
     End Sub
 
     ' use to toggle between 16 and 512 DMX for Generic Channel fader assignments in tab1
-    Private Sub gbTest_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub gbTest_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles gbTest.MouseClick
         Dim bVrfy As Boolean = True
         ' Each test reads as (Text = literal) = True. The texts must match exactly, including
         ' their leading and trailing spaces. The cycle runs 512 -> 512+ -> 16 -> 16+ -> 512, and
@@ -502,6 +502,7 @@ Partial Friend Class frmRun
             NuBtn.Visible = True
             ' smBtns is indexed 1 to 8, matching the captions, so slot 0 is never filled here.
             smBtns(iSub) = NuBtn
+            AddHandler NuBtn.Click, AddressOf smBtnsBump
         Next
     End Sub
 

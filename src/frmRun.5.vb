@@ -17,9 +17,6 @@ Imports System.Drawing.Imaging
 Partial Class frmRun
 	Inherits System.Windows.Forms.Form
 	Public WithEvents NuBtn As System.Windows.Forms.Button
-	
-	Private m_nCurrInputDevice, _
-			m_nCurrInputChannel As Short
 
     Private Sub cmdAuto_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAuto.Click
         ' Reset an out-of-range last row to the first cue before any cue is read.

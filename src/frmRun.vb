@@ -9,7 +9,7 @@ Partial Friend Class frmRun
     ''' is edited there, so hand changes to them can be overwritten.
     ''' </summary>
     Public ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents gbBELVELIO As System.Windows.Forms.GroupBox
+    Friend WithEvents gbBELVELIO As New System.Windows.Forms.GroupBox
     Friend WithEvents gbPresets As System.Windows.Forms.GroupBox
     Friend WithEvents rb4 As System.Windows.Forms.RadioButton
     Friend WithEvents rb3 As System.Windows.Forms.RadioButton
