@@ -115,6 +115,8 @@ Partial Friend Class frmMain
         ' The licence check runs after the options are read, so that what it decides stands.
         isValidReg("belvelio_Lighting")
         sHistory(4) = "--- frmMain->isValidReg complete, " & Now
+        ' Level changes update the Output Monitor's bars, so it is loaded before any output.
+        OutputMonitor.Show()
         startDMX()
         sHistory(5) = "--- frmMain->startDMX complete, " & Now
         For n = 0 To 14
