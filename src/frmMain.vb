@@ -103,7 +103,7 @@ Partial Friend Class frmMain
         cueFaders = 16
         tsPercent.Tag = "255"
         ' The data files ship in the data folder beside the program.
-        sysDrive = Application.StartupPath
+        sysDrive = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
         sysDir = IO.Path.DirectorySeparatorChar & "data" & IO.Path.DirectorySeparatorChar
         drawMainForm()
         sHistory(1) = "--- frmMain->drawMainForm complete, " & Now

@@ -1040,7 +1040,7 @@ Partial Class frmRun
         Me.cue.DefaultCellStyle = DataGridViewCellStyle5
         Me.cue.HeaderText = "Cue"
         Me.cue.MaxInputLength = 6
-        Me.cue.Name = "cue"
+        Me.cue.Name = "Cue"
         Me.cue.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.cue.Width = 35
         '

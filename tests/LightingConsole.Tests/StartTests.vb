@@ -25,4 +25,40 @@ Public Class StartTests
               End Sub)
         Assert.Contains(p.Shown(), Function(m) m.StartsWith("Verdict - Opening registry"))
     End Sub
+
+    <Fact>
+    Public Sub BankAFaderPutsItsLevelScaledByTheMasterIntoDmxdataAndTheMonitor()
+        p.Run(Sub()
+                  Dim master As Single = Forms.frmRun.GMfader.Value / 255
+                  Forms.frmMain.tBar_3.Value = 200
+                  ProgramFixture.Fire(Forms.frmMain.tBar_3, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(200, CInt(tbar(3 + iOffset)))
+                  Assert.Equal("200", Forms.frmMain.txtLevel(3).Text)
+                  Assert.Equal(CInt(Int(200 * master + 0.5)), CInt(dmxdata(3 + iOffset)))
+                  Assert.Equal(CInt(CShort(200 * master / 2.55)), Forms.OutputMonitor.ProgBar_03.Value)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TimedFadeRunsFromTheCurrentSceneAndEndsOnTheNext()
+        Dim master As Single
+        p.Run(Sub()
+                  master = Forms.frmRun.GMfader.Value / 255
+                  Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 0)
+                  Forms.frmCueList.dgvCues("Fade", 0).Value = 1
+                  loadSceneA(0)
+                  ProgramFixture.Fire(Forms.frmRun.cmdGo, "OnClick", EventArgs.Empty)
+              End Sub)
+        ' Cue 1 has channel 1 at 255, cue 2 at 128: half way the level lies between them.
+        p.WaitFor(Function() Forms.frmRun.sliderXfader.Value < 190)
+        p.Run(Sub() Assert.InRange(CInt(dmxdata(0)), CInt(128 * master) + 1, CInt(255 * master) - 1))
+        p.WaitFor(Function() Not Forms.frmRun.TimerCues.Enabled)
+        p.Run(Sub()
+                  Assert.Equal("2", CStr(Forms.frmRun.dgv3Cues("Cue", 1).Value))
+                  For ch As Integer = 0 To 15
+                      Assert.Equal(128, CInt(tbar(ch)))
+                      Assert.Equal(CInt(Int(128 * master + 0.5)), CInt(dmxdata(ch)))
+                  Next
+              End Sub)
+    End Sub
 End Class
