@@ -165,8 +165,8 @@ Partial Friend Class frmMain
             tbarB(BarNumber + iOffset - mainFaders) = CByte(BarValue)
         End If
 
+        Call setFaders(False, BarNumber, BarValue)
         If BarNumber < mainFaders Then
-            Call setFaders(False, BarNumber, BarValue)
             Call setDMXlevels(False, BarNumber, BarValue)
             OutputMonitor.updateOM(False, BarNumber, BarValue)
         End If
@@ -238,14 +238,14 @@ Partial Friend Class frmMain
 
     'Set faders with current level
 
-    Public Sub setFaders(Optional ByVal bAll As Boolean = True, Optional ByVal indx As Short = 512S, Optional ByVal newDMX As Short = 512S)
+    Public Sub setFaders(Optional ByVal bAll As Boolean = True, Optional ByVal indx As Short = 0S, Optional ByVal newDMX As Short = 512S)
 
         Dim d As Short
 
         If bAll Then
 
-            ' This only picks the bank. A call with no arguments has indx 512, so it refreshes
-            ' bank B only.
+            ' This only picks the bank. A call with no arguments has indx 0, so it refreshes
+            ' bank A.
             If indx < mainFaders Then
                 tBar_0.Value = tbar(0S + iOffset)
                 tBar_1.Value = tbar(1S + iOffset)

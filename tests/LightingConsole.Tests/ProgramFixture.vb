@@ -15,6 +15,8 @@ Public Class ProgramFixture
     Public ReadOnly InputAnswers As New Queue(Of String)
     ''' <summary>Answers for the next message boxes; OK when empty.</summary>
     Public ReadOnly MessageAnswers As New Queue(Of DialogResult)
+    ''' <summary>Paths for the next file dialogs.</summary>
+    Public ReadOnly FileAnswers As New Queue(Of String)
     Private main As Form
 
     Public Sub New()
@@ -39,12 +41,21 @@ Public Class ProgramFixture
     End Sub
 
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 SyncLock dialogTexts
                     dialogTexts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                     f.DialogResult = If(MessageAnswers.Count > 0, MessageAnswers.Dequeue(), DialogResult.OK)
                 End SyncLock
+            ElseIf f.Visible AndAlso FileAnswers.Count > 0 AndAlso f.Controls.Cast(Of Control)().Any(Function(c) c.GetType().Name = "MWFFileView") Then
+                ' A file dialog: type the next answer and press its Open or Save button.
+                f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileAnswers.Dequeue()
+                ' Pressed after this tick returns, so that a prompt it raises is answered too.
+                Dim press As Button = f.Controls.OfType(Of Button)().First(Function(b) b.Text.Contains("Open") OrElse b.Text.Contains("Save"))
+                f.BeginInvoke(New Action(AddressOf press.PerformClick))
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                Dim ok As Button = f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK")
+                f.BeginInvoke(New Action(AddressOf ok.PerformClick))
             ElseIf f.GetType() Is GetType(Form) AndAlso f.Visible AndAlso f.Controls.OfType(Of TextBox)().Any() Then
                 SyncLock dialogTexts
                     Dim answer As String = If(InputAnswers.Count > 0, InputAnswers.Dequeue(), Nothing)
