@@ -210,6 +210,8 @@ Partial Friend Class frmCueList
                 dsCueXML.Tables("CueList").Columns(dgvCol).ColumnName = Mid$(colName, 2)
             End If
         Next dgvCol
+        ' Bound again, so that the grid's columns take the new names.
+        rebindCues()
 
         For dgvCol = 4 To dgvCues.ColumnCount - 1
             For Fdr = 0 To orgFadersOrder.Length - 1
@@ -273,6 +275,7 @@ errLoadCueList:
                 If allNull Then
                     ' Removing the column from the bound table also removes the grid column.
                     dsCueXML.Tables("CueList").Columns.Remove(dgvCues.Columns(col).Name)
+                    rebindCues()
                     cueFaders = dgvCues.ColumnCount
                 End If
             Next col
@@ -403,6 +406,7 @@ errLoadCueList:
 
         ' Removes whichever column holds the current cell, from the table and so from the grid.
         dsCueXML.Tables("CueList").Columns.Remove(dgvCues.Columns(dgvCues.CurrentCell.ColumnIndex).Name)
+        rebindCues()
 
     End Sub
     Private Sub dgvCues_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCues.CellEndEdit
@@ -692,6 +696,7 @@ errLoadCueList:
         ' f names both the table column and its bound grid column, so the grid column must already
         ' exist. DefaultValue only affects rows added later.
         dsCueXML.Tables("CueList").Columns.Item(f).DefaultValue = 0
+        rebindCues()
         dgvCues.Columns(f).Width = 24
         Dim JR As New DataGridViewCellStyle
         Dim pad As Padding
@@ -699,6 +704,12 @@ errLoadCueList:
         pad.Right = 1
         JR.Padding = pad
         dgvCues.Columns(f).DefaultCellStyle = JR
+    End Sub
+
+    ''' <summary>Binds the grid again, so that its columns follow the table's.</summary>
+    Private Sub rebindCues()
+        dgvCues.DataSource = Nothing
+        dgvCues.DataSource = dsCueXML.Tables("CueList")
     End Sub
 
     Private Sub dgvCues_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCues.CellContentClick

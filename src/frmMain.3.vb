@@ -546,7 +546,7 @@ lblErrL:
                 ' A new cue is numbered 0.1 above the cue in the last grid row, e.g. 12 becomes
                 ' 12.1.
                 Dim sCueNo As Single = CSng(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.RowCount - 1).Value) + 0.1
-                Dim sCueDesc As String = frmCueList.AddNewCueRow("Blank", sCueNo, "New")
+                Dim sCueDesc As String = frmCueList.AddNewCueRow("UserCue", sCueNo, "New")
                 ' The string returned by AddNewCueRow is looked up like a cue number to find the
                 ' new row.
                 iCueRow = frmRun.findCueRow(sCueDesc)
@@ -601,7 +601,7 @@ lblErrL:
                 iCueRow = frmRun.findCueRow(tsCueNo.Text)
             Case MouseButtons.Right 'add a new cue with current tbar info
                 Dim sCueNo As Single = CSng(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.RowCount - 1).Value) + 0.1
-                Dim sCueDesc As String = frmCueList.AddNewCueRow("Blank", sCueNo, "New")
+                Dim sCueDesc As String = frmCueList.AddNewCueRow("UserCue", sCueNo, "New")
                 iCueRow = frmRun.findCueRow(sCueDesc)
         End Select
 
