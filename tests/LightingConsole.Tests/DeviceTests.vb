@@ -1,0 +1,81 @@
+Imports AxMSCommLib
+
+<Collection("Program")>
+Public Class DeviceTests
+    Private ReadOnly p As ProgramFixture
+
+    ''' <summary>Each test opens Window > DMX Configuration.</summary>
+    Public Sub New(ByVal fixture As ProgramFixture)
+        p = fixture
+        p.Run(Sub() ProgramFixture.Fire(Forms.frmMain.mnuDeviceConfig, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left)))
+    End Sub
+
+    Private Shared Function Listed() As String()
+        Return Forms.frmDevice.devList.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SearchListsThePortWithTheDeviceAndItsSerialNumber()
+        p.Run(Sub()
+                  Forms.frmDevice.btnSearch.PerformClick()
+                  Assert.Equal({"Com: " & ProgramFixture.DevicePort & " found"}, Listed())
+                  Assert.Equal("serial number:  00054321", Forms.frmDevice.lblResult.Text)
+              End Sub)
+        Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_DMX_PORT", Nothing)
+        Try
+            p.Run(Sub()
+                      Forms.frmDevice.btnSearch.PerformClick()
+                      Assert.Equal({"Failed to find a valid port..."}, Listed())
+                  End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_DMX_PORT", CStr(ProgramFixture.DevicePort))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TestRefusesBadPortNumbersAndPortsWithNoDevice()
+        p.Run(Sub()
+                  For Each bad As String In {"0", "", "x"}
+                      Forms.frmDevice.txtCommPort.Text = bad
+                      Forms.frmDevice.cmdTest.PerformClick()
+                      Assert.Equal({"Invalid. Port Number must be between 1 and 16"}, Listed())
+                  Next
+                  Forms.frmDevice.txtCommPort.Text = "5"
+                  Forms.frmDevice.cmdTest.PerformClick()
+                  Assert.Equal("Failed to open port:  5", Listed()(0))
+                  Forms.frmDevice.txtCommPort.Text = "0"
+                  PortNumber = 0
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OkWithNoRegistrationRunsInDemoModeAndSendsNoFrame()
+        p.Run(Sub()
+                  Dim frames As Integer = StandInDevice.FramesOut
+                  Forms.frmDevice.cmdOK.PerformClick()
+                  Assert.StartsWith("--- No USB comm device found. Enabled in 'Demo Mode'", CStr(Forms.frmRun.lbHistory.Items(Forms.frmRun.lbHistory.Items.Count - 1)))
+                  Assert.Equal("Output Monitor - Failed to open DMX device", Forms.OutputMonitor.Text)
+                  ProgramFixture.Fire(Forms.frmMain.tBar_1, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(frames, StandInDevice.FramesOut)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceivedPacketsAreCutToOnePacketAndReadByLabel()
+        Dim som As String = Chr(&H7E), eom As String = Chr(&HE7)
+        p.Run(Sub()
+                  Dim buf As String = "xx" & som & Chr(3) & Chr(5) & Chr(0) & Chr(44) & Chr(1) & Chr(9) & Chr(1) & Chr(40) & eom & "yy"
+                  Assert.Equal(0, USBDMXPro.Recieve_Packet(buf))
+                  Assert.Equal(10, buf.Length)
+                  Assert.Equal("Firmware: 1.44", Forms.frmDevice.lblResult.Text)
+                  buf = som & Chr(10) & Chr(4) & Chr(0) & Chr(&H21) & Chr(&H43) & Chr(5) & Chr(0) & eom
+                  USBDMXPro.Recieve_Packet(buf)
+                  Assert.Equal("serial number:  00054321", Forms.frmDevice.lblResult.Text)
+                  buf = som & Chr(9) & Chr(0) & Chr(0) & eom
+                  USBDMXPro.Recieve_Packet(buf)
+                  Assert.Contains("Can't confirm DMX widget", Forms.frmDevice.lblResult.Text)
+                  Assert.Equal(-1, USBDMXPro.Recieve_Packet(som & Chr(3) & eom))
+                  Assert.Equal(-3, USBDMXPro.Recieve_Packet(som & Chr(6) & New String("a"c, 600) & eom))
+              End Sub)
+    End Sub
+End Class
