@@ -559,10 +559,13 @@ errLoadCueList:
         dsCueXML.Tables.Add("CueList")
         dsCueXML.Tables("CueList").Columns.Add("Cue")
         dsCueXML.Tables("CueList").Columns.Item(0).DataType = GetType(System.Decimal)
+        dsCueXML.Tables("CueList").Columns.Item(0).DefaultValue = 0
         dsCueXML.Tables("CueList").Columns.Add("Fade")
         dsCueXML.Tables("CueList").Columns.Item(1).DataType = GetType(System.Decimal)
+        dsCueXML.Tables("CueList").Columns.Item(1).DefaultValue = 0
         dsCueXML.Tables("CueList").Columns.Add("Hold")
         dsCueXML.Tables("CueList").Columns.Item(2).DataType = GetType(System.Decimal)
+        dsCueXML.Tables("CueList").Columns.Item(2).DefaultValue = 0
         dsCueXML.Tables("CueList").Columns.Add("ShowName")
         dsCueXML.Tables("CueList").Columns.Item(3).DataType = GetType(System.String)
         dsCueXML.Tables("CueList").Columns.Item(3).DefaultValue = ""

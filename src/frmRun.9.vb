@@ -36,7 +36,7 @@ Partial Friend Class frmRun
         End If
     End Sub
     ''' <summary>
-    ''' The return value is never set to True, so callers always get False.
+    ''' Returns True once the cue's channels are copied into idleCueValues.
     ''' </summary>
     Public Function loadIdleCue(sCueRow As String, iBeg As Short, iEnd As Short) As Boolean ' load new CUE to 512 list
         ' A column name that is not a number makes CInt fail, and the failure is logged to
@@ -64,11 +64,12 @@ Partial Friend Class frmRun
                     idleCueValues(i) = frmCueList.dgvCues.Item(x, iColIdx).Value
                     iCount += 1
                     ' Once every channel column has matched, there is nothing left to scan.
-                    If iCount >= j Then GoTo LX
+                    If iCount >= j Then loadIdleCue = True : GoTo LX
                     Exit For
                 End If
             Next
         Next
+        loadIdleCue = True
 LX:
         Exit Function
 L0:

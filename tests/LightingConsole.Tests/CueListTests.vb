@@ -2,22 +2,14 @@ Imports System.IO
 
 <Collection("Program")>
 Public Class CueListTests
-    Implements IDisposable
-
     Private ReadOnly p As ProgramFixture
 
+    ''' <summary>Each test starts on the shipped cue list and bank 1.</summary>
     Public Sub New(ByVal fixture As ProgramFixture)
         p = fixture
+        p.ResetCueList()
     End Sub
 
-    ''' <summary>Each test starts and ends on the shipped cue list, bank 1, scene B prefetch on.</summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        p.Run(Sub()
-                  Forms.frmCueList.mnuDeleteNullCols.Checked = False
-                  Forms.frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
-                  Forms.frmMain.chkBsync.Checked = True
-              End Sub)
-    End Sub
 
     Private Shared ReadOnly Property Cues As DataGridView
         Get

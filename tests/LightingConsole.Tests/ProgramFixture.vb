@@ -91,6 +91,16 @@ Public Class ProgramFixture
         Loop
     End Sub
 
+    ''' <summary>Puts the shipped cue list back and the faders on bank 1.</summary>
+    Public Sub ResetCueList()
+        Run(Sub()
+                Forms.frmCueList.mnuDeleteNullCols.Checked = False
+                Forms.frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
+                Forms.frmMain.chkBsync.Checked = True
+                Forms.frmMain.upDateBank(1)
+            End Sub)
+    End Sub
+
     ''' <summary>Raises a control's event the way Windows Forms does, through its On... method.</summary>
     Public Shared Sub Fire(ByVal target As Object, ByVal onMethod As String, ByVal args As EventArgs)
         target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})

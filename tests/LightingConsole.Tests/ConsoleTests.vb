@@ -1,0 +1,301 @@
+Imports System.IO
+
+<Collection("Program")>
+Public Class ConsoleTests
+    Private ReadOnly p As ProgramFixture
+
+    ''' <summary>Each test starts on the shipped cue list and bank 1.</summary>
+    Public Sub New(ByVal fixture As ProgramFixture)
+        p = fixture
+        p.ResetCueList()
+    End Sub
+
+
+    Private Shared Sub Click(ByVal c As Control)
+        ProgramFixture.Fire(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Function Master() As Single
+        Return Forms.frmRun.GMfader.Value / 255
+    End Function
+
+    <Fact>
+    Public Sub CrossfaderMixesScenesAAndB()
+        p.Run(Sub()
+                  ' With no registration the grand master stays off.
+                  Assert.False(Forms.frmRun.GMfader.Enabled)
+                  loadSceneA(2)
+                  loadSceneB(3)
+                  Forms.frmRun.sliderXfader.Value = 64
+                  ProgramFixture.Fire(Forms.frmRun.sliderXfader, "OnScroll", EventArgs.Empty)
+                  Dim x As Single = 64 / 255
+                  Assert.Equal(CInt(Int(Master() * (1 - x) * 255 + 0.5)), CInt(dmxdata(0)))
+                  Assert.Equal(CInt(Int(Master() * x * 255 + 0.5)), CInt(dmxdata(1)))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BlackoutFullOnAndFlash()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  loadSceneA(0)
+                  Click(run.cmdBlackout)
+                  Assert.True(dmxdata.Take(512).All(Function(b) b = 0))
+                  Click(run.cmdFullOn)
+                  Assert.False(bBlackOut)
+                  Assert.True(dmxdata.Take(512).All(Function(b) b = run.GMfader.Value))
+                  Click(run.cmdFullOn)
+                  Assert.Equal(CInt(Int(200 * (run.GMfader.Value + 0.001) / 255)), CInt(dmxdata(1)))
+                  ProgramFixture.Fire(run.cmdFlash, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.True(dmxdata.Take(512).All(Function(b) b = 255))
+                  ProgramFixture.Fire(run.cmdFlash, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.Equal(CInt(CByte(200 * gMaster)), CInt(dmxdata(1)))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CutShowControlAndFadeBoxes()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  run.tc.SelectedTab = run.tabShow
+                  run.rbSC1.Checked = True
+                  Assert.True(run.cmdGo.Visible And run.cmdCut.Visible)
+                  run.rbSC2.Checked = True
+                  Assert.True(run.cmdAuto.Visible And Not run.cmdGo.Visible)
+                  run.rbSCstop.Checked = True
+                  Assert.False(run.cmdAuto.Visible Or run.cmdCut.Visible)
+                  ' Cut: scene B (cue 2) becomes A at once and the next cue comes up in B.
+                  Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 0)
+                  loadSceneA(0)
+                  loadSceneB(1)
+                  Click(run.cmdCut)
+                  Assert.Equal(128, CInt(tbar(0)))
+                  Assert.Equal(CInt(Int(128 * Master() + 0.5)), CInt(dmxdata(0)))
+                  Assert.Equal("2", CStr(run.dgv3Cues("Cue", 1).Value))
+                  Assert.Equal("3", CStr(run.dgv3Cues("Cue", 2).Value))
+                  ' The fade and hold boxes write back to their cues.
+                  run.NumUpDownFade.Value = 7
+                  run.NumUpDownHoldB.Value = 4
+                  Assert.Equal(7D, CDec(Forms.frmCueList.dgvCues("Fade", 1).Value))
+                  Assert.Equal(4D, CDec(Forms.frmCueList.dgvCues("Hold", 2).Value))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoHoldsForTheHoldTimeWhenHoldIsTicked()
+        Dim nextCue As String = ""
+        p.Run(Sub()
+                  Dim cues As DataGridView = Forms.frmCueList.dgvCues
+                  For r As Integer = 0 To 3
+                      cues("Fade", r).Value = 0.3
+                      cues("Hold", r).Value = 1
+                  Next
+                  cues.CurrentCell = cues(0, 0)
+                  loadSceneA(0)
+                  Forms.frmRun.chkHold.Checked = True
+                  Click(Forms.frmRun.cmdGo)
+                  nextCue = CStr(Forms.frmRun.dgv3Cues("Cue", 2).Value)
+              End Sub)
+        p.WaitFor(Function() bHolding)
+        p.Run(Sub() Assert.True(CSng(Forms.frmRun.lblTimeHold.Text) > 0))
+        p.WaitFor(Function() Not Forms.frmRun.TimerCues.Enabled)
+        p.Run(Sub()
+                  Forms.frmRun.chkHold.Checked = False
+                  Assert.False(bHolding)
+                  ' The next cue has bubbled up into scene A.
+                  Assert.Equal(nextCue, CStr(Forms.frmRun.dgv3Cues("Cue", 1).Value))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScenesLoadAndSaveIntoCues()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  Dim cues As DataGridView = Forms.frmCueList.dgvCues
+                  run.dgv3Cues("Cue", 1).Value = "3"
+                  Click(run.cmdSceneA)
+                  Assert.Equal(255, CInt(tbar(2)))
+                  tbar(2) = 17
+                  Click(run.cmdSaveA)
+                  Assert.Equal(17, CInt(cues(6, 2).Value))
+                  loadSceneB(3)
+                  tbarB(1) = 33
+                  cues.CurrentCell = cues(0, 0)
+              End Sub)
+        ' Scene B shows cue 4 while the list is on cue 1: a number is asked; an empty answer saves nothing.
+        p.InputAnswers.Enqueue("")
+        p.Run(Sub() Click(Forms.frmRun.cmdSaveB))
+        p.Run(Sub() Assert.Equal(4, Forms.frmCueList.dgvCues.RowCount))
+        p.InputAnswers.Enqueue("7")
+        p.Run(Sub()
+                  Click(Forms.frmRun.cmdSaveB)
+                  Dim cues As DataGridView = Forms.frmCueList.dgvCues
+                  Assert.Equal(5, cues.RowCount)
+                  Assert.Equal(7D, CDec(cues(0, 4).Value))
+                  Assert.Equal(33, CInt(cues(5, 4).Value))
+              End Sub)
+        Assert.Contains("Save as Cue Number: ", p.Shown())
+    End Sub
+
+    <Fact>
+    Public Sub SubmastersTakeCuesMixByModeBumpAndSaveTheirHeadings()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "subMHeads_test.xml")
+        IO.File.Delete(file)
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 2)
+                  ProgramFixture.Fire(run.txtSM1, "OnMouseDoubleClick", ProgramFixture.Mouse(MouseButtons.Left, 2))
+                  Assert.Equal("3-Odds", run.txtSM1.Text)
+                  run.clrDlg.Color = Color.Navy
+                  ProgramFixture.Fire(run.txtSM1, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Right))
+                  Assert.Equal(Color.Navy.ToArgb(), run.txtSM1.BackColor.ToArgb())
+                  Assert.Equal(Color.White, run.txtSM1.ForeColor)
+                  tbar(0) = 200
+                  ' Independent: half of the cue's 255; highest: the fader's 200; lowest: half again.
+                  ProgramFixture.Fire(run.tbSubM1, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  run.tbSubM1.Value = 128
+                  For Each mode As Integer() In {New Integer() {1, 1, 128}, New Integer() {0, 1, 200}, New Integer() {0, 0, 128}}
+                      run.chkSM1.Checked = mode(0) = 1
+                      run.chkTP1.Checked = mode(1) = 1
+                      ProgramFixture.Fire(run.tbSubM1, "OnScroll", EventArgs.Empty)
+                      Assert.Equal(mode(2), CInt(dmxdata(0)))
+                  Next
+                  smValues(2) = 0
+                  run.smBtns(2).PerformClick()
+                  Assert.Equal(255, run.tbSubM2.Value)
+                  run.smBtns(2).PerformClick()
+                  Assert.Equal(0, run.tbSubM2.Value)
+              End Sub)
+        p.FileAnswers.Enqueue(file)
+        p.Run(Sub()
+                  Forms.frmRun.tbSubM1.Value = 128
+                  Click(Forms.frmRun.btnSaveSMh)
+                  Forms.frmRun.txtSM1.Text = "x"
+                  Forms.frmRun.tbSubM1.Value = 0
+              End Sub)
+        p.FileAnswers.Enqueue(file)
+        p.Run(Sub()
+                  Click(Forms.frmRun.btnLoadSMh)
+                  Assert.Equal("3-Odds", Forms.frmRun.txtSM1.Text)
+                  Assert.Equal("3", CStr(Forms.frmRun.txtSM1.Tag))
+                  Assert.Equal(128, Forms.frmRun.tbSubM1.Value)
+                  Assert.Equal(Color.Navy.ToArgb(), Forms.frmRun.txtSM1.BackColor.ToArgb())
+                  Forms.frmRun.loadSMheads(sysDrive & sysDir & "faderAssigns_default.xml")
+                  Forms.frmRun.loadSMheads()
+              End Sub)
+        Assert.Contains("Selected XML file is not valid for SubMaster Headings", p.Shown())
+    End Sub
+
+    <Fact>
+    Public Sub InstantAndIdleCuesPutTheirLevelsOutOverTheirRanges()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  run.numUDMbeg.Value = 1
+                  run.numUDMend.Value = 512
+                  Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 3)
+                  ProgramFixture.Fire(run.txtIC2, "OnMouseDoubleClick", ProgramFixture.Mouse(MouseButtons.Left, 2))
+                  Assert.Equal("4", CStr(run.txtIC2.Tag))
+                  Click(run.btnIC2)
+                  Assert.Equal(255, CInt(tbar(1)))
+                  Assert.Equal(CInt(CByte(255 * gMaster)), CInt(dmxdata(1)))
+                  Assert.Equal(0, CInt(dmxdata(0)))
+                  run.txtIdleCue.Text = "3"
+                  Click(run.btnMIdleCue)
+                  Assert.Equal(CInt(CByte(255 * gMaster)), CInt(dmxdata(0)))
+                  Assert.Equal(0, CInt(dmxdata(1)))
+                  ' The chase idle cue acts on the chase range only.
+                  run.numUDBeg.Value = 1
+                  run.numUDend.Value = 2
+                  run.txtIdleCcue.Text = "2"
+                  Click(run.btnCIdleCue)
+                  Assert.Equal(CInt(CByte(128 * gMaster)), CInt(dmxdata(1)))
+                  Assert.Equal(0, CInt(dmxdata(3)))
+                  run.numUDend.Value = 16
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TestLevelsCycleModesAndSetAll()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  run.gbTest.Text = " 512 DMX "
+                  run.numUDsetAll.Value = 40
+                  Dim seen As New List(Of String)
+                  For n As Integer = 1 To 4
+                      ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
+                      seen.Add(CStr(run.gbTest.Tag))
+                  Next
+                  Assert.Equal({"512+", "16", "16+", "512"}, seen.ToArray())
+                  Click(run.btnSetAll)
+                  Assert.True(dmxdata.Take(512).All(Function(b) b = 40))
+                  ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
+                  ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
+                  ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
+                  tbar(20) = 1
+                  run.numUDsetAll.Value = 90
+                  Click(run.btnSetAll)
+                  Assert.Equal(90, CInt(tbar(15)))
+                  Assert.Equal(1, CInt(tbar(20)))
+                  Assert.Equal(40, CInt(dmxdata(20)))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FaderPatchLoadsSavesChecksAndHoldsDisabledChannels()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "faderAssigns_test.xml")
+        IO.File.Delete(file)
+        p.Run(Sub()
+                  Dim patch As DataGridView = Forms.frmRun.dgvFaderPatch
+                  patch("Chan", 1).Value = 600
+                  ProgramFixture.Fire(patch, "OnCellLeave", New DataGridViewCellEventArgs(1, 1))
+                  Assert.Equal(0, CInt(patch("Chan", 1).Value))
+                  ' Channel 5 patched and flagged: a cue leaves it at its level.
+                  patch("Chan", 1).Value = 6
+                  patch("Fader", 1).Value = 6
+                  patch("Disable", 1).Value = True
+                  ProgramFixture.Fire(patch, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                  tbar(5) = 99
+                  Forms.frmRun.numUDMbeg.Value = 1
+                  Forms.frmRun.numUDMend.Value = 16
+                  Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 1)
+                  Forms.frmRun.txtIC3.Tag = "2"
+                  Click(Forms.frmRun.btnIC3)
+                  Assert.Equal(99, CInt(tbar(5)))
+                  Assert.Equal(99, CInt(dmxdata(5)))
+                  Assert.Equal(128, CInt(tbar(4)))
+              End Sub)
+        p.FileAnswers.Enqueue(file)
+        p.Run(Sub() Click(Forms.frmRun.btnSaveF))
+        p.Run(Sub() Forms.frmRun.loadFAssigns())
+        p.FileAnswers.Enqueue(file)
+        p.Run(Sub()
+                  Click(Forms.frmRun.btnLoadF)
+                  Assert.Equal(True, CBool(Forms.frmRun.dgvFaderPatch("Disable", 1).Value))
+                  Forms.frmRun.loadFAssigns()
+                  Array.Clear(tPatch, 0, tPatch.Length)
+                  Forms.frmRun.numUDMend.Value = 512
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsAreSavedAndReadBack()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  run.numUDCeiling.Value = 200
+                  run.txtCue2.Text = "3"
+                  run.txtIC4.Text = "IC four"
+                  run.txtIdleCue.Text = "4"
+                  Click(run.btnSaveKeys)
+                  run.numUDCeiling.Value = 250
+                  run.txtCue2.Text = "2"
+                  run.txtIC4.Text = "IC4"
+                  run.txtIdleCue.Text = "1"
+                  run.getOptions()
+                  Assert.Equal(200D, run.numUDCeiling.Value)
+                  Assert.Equal("3", run.txtCue2.Text)
+                  Assert.Equal("IC four", run.txtIC4.Text)
+                  Assert.Equal("4", run.txtIdleCue.Text)
+              End Sub)
+        Assert.Contains("Option settings saved", p.Shown())
+    End Sub
+End Class
