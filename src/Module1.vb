@@ -7,7 +7,10 @@ Imports System.Drawing.Drawing2D
 
 Module Module1
 
-    Public Declare Function GetTickCount Lib "KERNEL32" () As Integer
+    ' Milliseconds since the system started, as KERNEL32's GetTickCount gives them.
+    Public Function GetTickCount() As Integer
+        Return Environment.TickCount
+    End Function
 
     Public bLoaded As Boolean = False, bWatch As Boolean = True, bWatchChanged As Boolean = False, bPreset As Boolean = True
     Public iCodeDays As Short, iDemoDays As Short

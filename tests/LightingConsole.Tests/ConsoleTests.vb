@@ -295,6 +295,12 @@ Public Class ConsoleTests
                   Assert.Equal("3", run.txtCue2.Text)
                   Assert.Equal("IC four", run.txtIC4.Text)
                   Assert.Equal("4", run.txtIdleCue.Text)
+                  ' The shipped options go back for the next run.
+                  run.numUDCeiling.Value = 250
+                  run.txtCue2.Text = "2"
+                  run.txtIC4.Text = "IC4"
+                  run.txtIdleCue.Text = "1"
+                  run.saveOptions()
               End Sub)
         Assert.Contains("Option settings saved", p.Shown())
     End Sub

@@ -1,0 +1,104 @@
+<Collection("Program")>
+Public Class ChaseTests
+    Private ReadOnly p As ProgramFixture
+
+    Public Sub New(ByVal fixture As ProgramFixture)
+        p = fixture
+        p.ResetCueList()
+        p.Run(Sub()
+                  Forms.frmRun.numUDBeg.Value = 1
+                  Forms.frmRun.numUDend.Value = 4
+                  Forms.frmRun.numUDCeiling.Value = 200
+                  Forms.frmRun.chkChaseHot.Checked = True
+              End Sub)
+    End Sub
+
+    Private Shared Function Out(ByVal n As Integer) As Integer()
+        Return dmxdata.Take(n).Select(Function(b) CInt(b)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub CueChaseStepsTheFourChosenCues()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  run.OptChaseCue.Checked = True
+                  Assert.False(run.timerChase.Enabled)
+                  run.OptChaseOff.Checked = True
+              End Sub)
+        Assert.Contains("This chase requires 4 or more rows in your Cuelist", p.Shown())
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  Dim cues As DataGridView = Forms.frmCueList.dgvCues
+                  cues.CurrentCell = cues(0, 3)
+                  Forms.frmCueList.AI_puCGInsert.PerformClick()
+                  For Each pick As Integer() In {New Integer() {1, 2}, New Integer() {2, 3}, New Integer() {3, 0}, New Integer() {4, 1}}
+                      cues.CurrentCell = cues(0, pick(1))
+                      ProgramFixture.Fire(run.Controls.Find("txtCue" & pick(0), True)(0), "OnClick", EventArgs.Empty)
+                  Next
+                  Assert.Equal("3", run.txtCue1.Text)
+                  run.OptChaseCue.Checked = True
+                  Assert.True(run.timerChase.Enabled)
+              End Sub)
+        ' The second step puts cue 4 out (channel 2 full), the third cue 1.
+        p.WaitFor(Function() Forms.frmRun.txtCue2.BackColor = Color.NavajoWhite)
+        p.Run(Sub() Assert.Equal(CInt(Int(255 * Forms.frmRun.GMfader.Value / 255)), CInt(dmxdata(1))))
+        p.WaitFor(Function() Forms.frmRun.txtCue3.BackColor = Color.NavajoWhite)
+        p.Run(Sub()
+                  Assert.Equal(CInt(Int(200 * Forms.frmRun.GMfader.Value / 255)), CInt(dmxdata(1)))
+                  Forms.frmRun.OptChaseOff.Checked = True
+                  Assert.False(Forms.frmRun.timerChase.Enabled)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PresetChaseWalksOnesAndZerosAndTempoSetsTheTimer()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  run.rb2.Checked = True
+                  run.rb_tFull.Checked = True
+                  run.OptChasePreset.Checked = True
+                  Assert.True(run.TimerWatch.Enabled)
+                  run.rb_tH.Checked = True
+                  Assert.Equal(CInt(chaseTime * 2), run.TimerWatch.Interval)
+                  run.rb_t2X.Checked = True
+                  Assert.Equal(CInt(chaseTime / 2), run.TimerWatch.Interval)
+              End Sub)
+        ' Walk 1-0's: neighbours alternate between the ceiling and the floor.
+        p.WaitFor(Function() Out(4).SequenceEqual({200, 0, 200, 0}) OrElse Out(4).SequenceEqual({0, 200, 0, 200}))
+        p.Run(Sub()
+                  Forms.frmRun.OptChaseOff.Checked = True
+                  Assert.False(Forms.frmRun.TimerWatch.Enabled)
+                  Forms.frmRun.rb_tFull.Checked = True
+                  Forms.frmRun.rb1.Checked = True
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TapSetsTheChaseTimeAndShowsItsBpm()
+        p.Run(Sub() Click(Forms.frmRun.btnTap))
+        Threading.Thread.Sleep(600)
+        p.Run(Sub()
+                  Click(Forms.frmRun.btnTap)
+                  Assert.InRange(chaseTime, 550.0F, 1500.0F)
+                  Assert.Equal("Tap " & Str(Int(60000 / chaseTime + 0.5)) & " bpm", Forms.frmRun.lblSync.Text)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IdleChasePutsTheIdleCueOut()
+        p.Run(Sub()
+                  Dim run As frmRun = Forms.frmRun
+                  run.txtIdleCcue.Text = "3"
+                  Click(run.btnCIdleCue)
+                  Array.Clear(dmxdata, 0, 4)
+                  run.OptChaseIdle.Checked = True
+                  Dim full As Integer = CInt(Int(255 * run.GMfader.Value / 255))
+                  Assert.Equal({full, 0, full, 0}, Out(4))
+                  run.OptChaseOff.Checked = True
+              End Sub)
+    End Sub
+
+    Private Shared Sub Click(ByVal c As Control)
+        ProgramFixture.Fire(c, "OnClick", EventArgs.Empty)
+    End Sub
+End Class
