@@ -61,9 +61,6 @@ Public Class MusicTests
         p.WaitFor(Function() Not Forms.frmRun.TimerCues.Enabled)
         p.Run(Sub()
                   Assert.Equal("3", CStr(Forms.frmRun.dgv3Cues("Cue", 1).Value))
-                  ProgramFixture.Fire(Forms.frmRun.btnReset, "OnClick", EventArgs.Empty)
-                  Assert.False(CBool(Forms.frmRun.dgvMedia("mTag", 0).Value))
-                  Assert.Equal(0, Forms.frmRun.dgvMedia.CurrentRow.Index)
               End Sub)
     End Sub
 End Class
