@@ -36,6 +36,12 @@ Public Class MicTests
                   run.OptChaseMic.Checked = True
                   Assert.True(run.timerMicIn.Enabled)
                   Assert.Equal(run.tbMicSntvty.Maximum - run.tbMicSntvty.Value, run.timerMicIn.Interval)
+                  ' The gain readout shows while the gain slider is held.
+                  run.tc.SelectedTab = run.tabChase
+                  ProgramFixture.Fire(run.tbVolIn, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.True(run.lblMicSensitive.Visible)
+                  ProgramFixture.Fire(run.tbVolIn, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.False(run.lblMicSensitive.Visible)
               End Sub)
         ' 60 Hz lies in the fifth band the chase reads (channel 5), far from the first (channel 1).
         p.WaitFor(Function() tbar(4) > 100)
