@@ -161,9 +161,9 @@ Public Class ConsoleTests
                       Assert.Equal(mode(2), CInt(dmxdata(0)))
                   Next
                   smValues(2) = 0
-                  run.smBtns(2).PerformClick()
+                  Click(run.smBtns(2))
                   Assert.Equal(255, run.tbSubM2.Value)
-                  run.smBtns(2).PerformClick()
+                  Click(run.smBtns(2))
                   Assert.Equal(0, run.tbSubM2.Value)
               End Sub)
         p.FileAnswers.Enqueue(file)
