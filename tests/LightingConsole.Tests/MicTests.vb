@@ -49,9 +49,14 @@ Public Class MicTests
                   Assert.True(tbar(4) > tbar(0) + 50)
                   Assert.True(tbar(4) <= Forms.frmRun.numUDCeiling.Value)
                   Assert.Equal(tbar(4), dmxdata(20))
+                  Assert.Equal(CInt(Math.Round(dmxdata(4) / 2.55, 0)), CInt(Forms.OutputMonitor.lblLevel(4).Text))
+                  Forms.frmRun.tbMicSntvty.Value = 900
+                  ProgramFixture.Fire(Forms.frmRun.tbMicSntvty, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(100, Forms.frmRun.timerMicIn.Interval)
                   Forms.frmRun.OptChaseOff.Checked = True
                   Assert.False(Forms.frmRun.timerMicIn.Enabled)
                   Forms.frmRun.numUDend.Value = 16
+                  Forms.frmRun.tbMicSntvty.Value = 970
               End Sub)
         Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_MIC_WAV", Nothing)
     End Sub
