@@ -89,6 +89,20 @@ Public Class MainWindowTests
                   ProgramFixture.Fire(main.tsBankL, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Middle))
                   Assert.Equal(0, CInt(iOffset))
                   Assert.Equal(Color.IndianRed, header.BackColor)
+                  ' The right arrow and the bank slider, then the left arrow back down.
+                  ProgramFixture.Fire(main.tsBankR, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  ProgramFixture.Fire(main.tsBankR, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.Equal(16, CInt(iOffset))
+                  main.tbBank.Value = 5
+                  ProgramFixture.Fire(main.tbBank, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(64, CInt(iOffset))
+                  Assert.Equal("B5", main.lblBank.Text)
+                  ProgramFixture.Fire(main.tsBankL, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  ProgramFixture.Fire(main.tsBankL, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.Equal(48, CInt(iOffset))
+                  ProgramFixture.Fire(main.tsBankL, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Middle))
+                  ProgramFixture.Fire(main.tsBankL, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Middle))
+                  Assert.Equal("1", main.lblBankBeg.Text)
                   ' A bank out of 1..32 falls back to 1.
                   main.tsBank.Text = "40"
                   Assert.Equal("1", main.tsBank.Text)
