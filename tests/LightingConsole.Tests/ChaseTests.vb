@@ -75,10 +75,10 @@ Public Class ChaseTests
 
     <Fact>
     Public Sub TapSetsTheChaseTimeAndShowsItsBpm()
-        p.Run(Sub() Click(Forms.frmRun.btnTap))
+        p.Run(Sub() ProgramFixture.Click(Forms.frmRun.btnTap))
         Threading.Thread.Sleep(600)
         p.Run(Sub()
-                  Click(Forms.frmRun.btnTap)
+                  ProgramFixture.Click(Forms.frmRun.btnTap)
                   Assert.InRange(chaseTime, 550.0F, 1500.0F)
                   Assert.Equal("Tap " & Str(Int(60000 / chaseTime + 0.5)) & " bpm", Forms.frmRun.lblSync.Text)
               End Sub)
@@ -89,7 +89,7 @@ Public Class ChaseTests
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
                   run.txtIdleCcue.Text = "3"
-                  Click(run.btnCIdleCue)
+                  ProgramFixture.Click(run.btnCIdleCue)
                   Array.Clear(dmxdata, 0, 4)
                   run.OptChaseIdle.Checked = True
                   Dim full As Integer = CInt(Int(255 * run.GMfader.Value / 255))
@@ -98,7 +98,4 @@ Public Class ChaseTests
               End Sub)
     End Sub
 
-    Private Shared Sub Click(ByVal c As Control)
-        ProgramFixture.Fire(c, "OnClick", EventArgs.Empty)
-    End Sub
 End Class

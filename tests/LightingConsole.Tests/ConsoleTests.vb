@@ -11,9 +11,6 @@ Public Class ConsoleTests
     End Sub
 
 
-    Private Shared Sub Click(ByVal c As Control)
-        ProgramFixture.Fire(c, "OnClick", EventArgs.Empty)
-    End Sub
 
     Private Shared Function Master() As Single
         Return Forms.frmRun.GMfader.Value / 255
@@ -39,12 +36,12 @@ Public Class ConsoleTests
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
                   loadSceneA(0)
-                  Click(run.cmdBlackout)
+                  ProgramFixture.Click(run.cmdBlackout)
                   Assert.True(dmxdata.Take(512).All(Function(b) b = 0))
-                  Click(run.cmdFullOn)
+                  ProgramFixture.Click(run.cmdFullOn)
                   Assert.False(bBlackOut)
                   Assert.True(dmxdata.Take(512).All(Function(b) b = run.GMfader.Value))
-                  Click(run.cmdFullOn)
+                  ProgramFixture.Click(run.cmdFullOn)
                   Assert.Equal(CInt(Int(200 * (run.GMfader.Value + 0.001) / 255)), CInt(dmxdata(1)))
                   ProgramFixture.Fire(run.cmdFlash, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
                   Assert.True(dmxdata.Take(512).All(Function(b) b = 255))
@@ -68,7 +65,7 @@ Public Class ConsoleTests
                   Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 0)
                   loadSceneA(0)
                   loadSceneB(1)
-                  Click(run.cmdCut)
+                  ProgramFixture.Click(run.cmdCut)
                   Assert.Equal(128, CInt(tbar(0)))
                   Assert.Equal(CInt(Int(128 * Master() + 0.5)), CInt(dmxdata(0)))
                   Assert.Equal("2", CStr(run.dgv3Cues("Cue", 1).Value))
@@ -93,7 +90,7 @@ Public Class ConsoleTests
                   cues.CurrentCell = cues(0, 0)
                   loadSceneA(0)
                   Forms.frmRun.chkHold.Checked = True
-                  Click(Forms.frmRun.cmdGo)
+                  ProgramFixture.Click(Forms.frmRun.cmdGo)
                   nextCue = CStr(Forms.frmRun.dgv3Cues("Cue", 2).Value)
               End Sub)
         p.WaitFor(Function() bHolding)
@@ -113,10 +110,10 @@ Public Class ConsoleTests
                   Dim run As frmRun = Forms.frmRun
                   Dim cues As DataGridView = Forms.frmCueList.dgvCues
                   run.dgv3Cues("Cue", 1).Value = "3"
-                  Click(run.cmdSceneA)
+                  ProgramFixture.Click(run.cmdSceneA)
                   Assert.Equal(255, CInt(tbar(2)))
                   tbar(2) = 17
-                  Click(run.cmdSaveA)
+                  ProgramFixture.Click(run.cmdSaveA)
                   Assert.Equal(17, CInt(cues(6, 2).Value))
                   loadSceneB(3)
                   tbarB(1) = 33
@@ -124,11 +121,11 @@ Public Class ConsoleTests
               End Sub)
         ' Scene B shows cue 4 while the list is on cue 1: a number is asked; an empty answer saves nothing.
         p.InputAnswers.Enqueue("")
-        p.Run(Sub() Click(Forms.frmRun.cmdSaveB))
+        p.Run(Sub() ProgramFixture.Click(Forms.frmRun.cmdSaveB))
         p.Run(Sub() Assert.Equal(4, Forms.frmCueList.dgvCues.RowCount))
         p.InputAnswers.Enqueue("7")
         p.Run(Sub()
-                  Click(Forms.frmRun.cmdSaveB)
+                  ProgramFixture.Click(Forms.frmRun.cmdSaveB)
                   Dim cues As DataGridView = Forms.frmCueList.dgvCues
                   Assert.Equal(5, cues.RowCount)
                   Assert.Equal(7D, CDec(cues(0, 4).Value))
@@ -161,21 +158,21 @@ Public Class ConsoleTests
                       Assert.Equal(mode(2), CInt(dmxdata(0)))
                   Next
                   smValues(2) = 0
-                  Click(run.smBtns(2))
+                  ProgramFixture.Click(run.smBtns(2))
                   Assert.Equal(255, run.tbSubM2.Value)
-                  Click(run.smBtns(2))
+                  ProgramFixture.Click(run.smBtns(2))
                   Assert.Equal(0, run.tbSubM2.Value)
               End Sub)
         p.FileAnswers.Enqueue(file)
         p.Run(Sub()
                   Forms.frmRun.tbSubM1.Value = 128
-                  Click(Forms.frmRun.btnSaveSMh)
+                  ProgramFixture.Click(Forms.frmRun.btnSaveSMh)
                   Forms.frmRun.txtSM1.Text = "x"
                   Forms.frmRun.tbSubM1.Value = 0
               End Sub)
         p.FileAnswers.Enqueue(file)
         p.Run(Sub()
-                  Click(Forms.frmRun.btnLoadSMh)
+                  ProgramFixture.Click(Forms.frmRun.btnLoadSMh)
                   Assert.Equal("3-Odds", Forms.frmRun.txtSM1.Text)
                   Assert.Equal("3", CStr(Forms.frmRun.txtSM1.Tag))
                   Assert.Equal(128, Forms.frmRun.tbSubM1.Value)
@@ -195,19 +192,19 @@ Public Class ConsoleTests
                   Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 3)
                   ProgramFixture.Fire(run.txtIC2, "OnMouseDoubleClick", ProgramFixture.Mouse(MouseButtons.Left, 2))
                   Assert.Equal("4", CStr(run.txtIC2.Tag))
-                  Click(run.btnIC2)
+                  ProgramFixture.Click(run.btnIC2)
                   Assert.Equal(255, CInt(tbar(1)))
                   Assert.Equal(CInt(CByte(255 * gMaster)), CInt(dmxdata(1)))
                   Assert.Equal(0, CInt(dmxdata(0)))
                   run.txtIdleCue.Text = "3"
-                  Click(run.btnMIdleCue)
+                  ProgramFixture.Click(run.btnMIdleCue)
                   Assert.Equal(CInt(CByte(255 * gMaster)), CInt(dmxdata(0)))
                   Assert.Equal(0, CInt(dmxdata(1)))
                   ' The chase idle cue acts on the chase range only.
                   run.numUDBeg.Value = 1
                   run.numUDend.Value = 2
                   run.txtIdleCcue.Text = "2"
-                  Click(run.btnCIdleCue)
+                  ProgramFixture.Click(run.btnCIdleCue)
                   Assert.Equal(CInt(CByte(128 * gMaster)), CInt(dmxdata(1)))
                   Assert.Equal(0, CInt(dmxdata(3)))
                   run.numUDend.Value = 16
@@ -226,14 +223,14 @@ Public Class ConsoleTests
                       seen.Add(CStr(run.gbTest.Tag))
                   Next
                   Assert.Equal({"512+", "16", "16+", "512"}, seen.ToArray())
-                  Click(run.btnSetAll)
+                  ProgramFixture.Click(run.btnSetAll)
                   Assert.True(dmxdata.Take(512).All(Function(b) b = 40))
                   ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
                   ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
                   ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
                   tbar(20) = 1
                   run.numUDsetAll.Value = 90
-                  Click(run.btnSetAll)
+                  ProgramFixture.Click(run.btnSetAll)
                   Assert.Equal(90, CInt(tbar(15)))
                   Assert.Equal(1, CInt(tbar(20)))
                   Assert.Equal(40, CInt(dmxdata(20)))
@@ -259,17 +256,17 @@ Public Class ConsoleTests
                   Forms.frmRun.numUDMend.Value = 16
                   Forms.frmCueList.dgvCues.CurrentCell = Forms.frmCueList.dgvCues(0, 1)
                   Forms.frmRun.txtIC3.Tag = "2"
-                  Click(Forms.frmRun.btnIC3)
+                  ProgramFixture.Click(Forms.frmRun.btnIC3)
                   Assert.Equal(99, CInt(tbar(5)))
                   Assert.Equal(99, CInt(dmxdata(5)))
                   Assert.Equal(128, CInt(tbar(4)))
               End Sub)
         p.FileAnswers.Enqueue(file)
-        p.Run(Sub() Click(Forms.frmRun.btnSaveF))
+        p.Run(Sub() ProgramFixture.Click(Forms.frmRun.btnSaveF))
         p.Run(Sub() Forms.frmRun.loadFAssigns())
         p.FileAnswers.Enqueue(file)
         p.Run(Sub()
-                  Click(Forms.frmRun.btnLoadF)
+                  ProgramFixture.Click(Forms.frmRun.btnLoadF)
                   Assert.Equal(True, CBool(Forms.frmRun.dgvFaderPatch("Disable", 1).Value))
                   Forms.frmRun.loadFAssigns()
                   Array.Clear(tPatch, 0, tPatch.Length)
@@ -285,7 +282,7 @@ Public Class ConsoleTests
                   run.txtCue2.Text = "3"
                   run.txtIC4.Text = "IC four"
                   run.txtIdleCue.Text = "4"
-                  Click(run.btnSaveKeys)
+                  ProgramFixture.Click(run.btnSaveKeys)
                   run.numUDCeiling.Value = 250
                   run.txtCue2.Text = "2"
                   run.txtIC4.Text = "IC4"

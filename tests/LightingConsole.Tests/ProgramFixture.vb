@@ -106,6 +106,11 @@ Public Class ProgramFixture
         target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, New Type() {args.GetType()}, Nothing).Invoke(target, New Object() {args})
     End Sub
 
+    ''' <summary>Clicks a control through its own OnClick, visible or not.</summary>
+    Public Shared Sub Click(ByVal c As Control)
+        Fire(c, "OnClick", EventArgs.Empty)
+    End Sub
+
     Public Shared Function Mouse(ByVal button As MouseButtons, Optional ByVal clicks As Integer = 1) As MouseEventArgs
         Return New MouseEventArgs(button, clicks, 1, 1, 0)
     End Function
