@@ -406,8 +406,9 @@ L0:
         TimerMusic.Stop()
 
         Dim ir As Short
-        ' Clearing every mTag lets each trigger fire again on the next run.
-        For ir = 0 To dgvMedia.RowCount - 1                         'reset all watch flags
+        ' Clearing every mTag lets each trigger fire again on the next run. The grid's new row,
+        ' last, has none.
+        For ir = 0 To dgvMedia.RowCount - 2                         'reset all watch flags
             dgvMedia("mTag", ir).Value = False
         Next
         dgvMedia.Sort(dgvMedia.Columns(0), ListSortDirection.Ascending)                       'start with first URL always; redundant, but needed
@@ -613,7 +614,7 @@ L0:
         ElseIf ss = "mic" Then
             dgvMedia("mMod", i).Value = "Mic Sensitive=4"                     'default?
             dgvMedia("FadeIn", dgvMedia.CurrentRow.Index).Value = 0           'there is no crowd noise, maximize EFX
-            dgvMedia("CueNo", dgvMedia.CurrentRow.Index).Value = 0            'remove cruft
+            dgvMedia("Cue", dgvMedia.CurrentRow.Index).Value = 0            'remove cruft
             dgvMedia("Cue", i).Value = 0
 
         ElseIf ss = "cut mp" Then
@@ -625,13 +626,13 @@ L0:
             ss = dgvMedia("mMod", i).Value           'via notepad
             If ss.Length = 0 Then ss = "Pick time to start MediaPlayer "
             dgvMedia("FadeIn", dgvMedia.CurrentRow.Index).Value = 0           'there is no crowd noise, maximize EFX
-            dgvMedia("CueNo", dgvMedia.CurrentRow.Index).Value = 0            'remove cruft
+            dgvMedia("Cue", dgvMedia.CurrentRow.Index).Value = 0            'remove cruft
 
         ElseIf ss = "stop mp" Then
             ss = dgvMedia("mMod", i).Value           'via notepad
             If ss.Length = 0 Then ss = "Pick time to stop MediaPlayer "
             dgvMedia("FadeIn", dgvMedia.CurrentRow.Index).Value = 0           'there is no crowd noise, maximize EFX
-            dgvMedia("CueNo", dgvMedia.CurrentRow.Index).Value = 0            'remove cruft
+            dgvMedia("Cue", dgvMedia.CurrentRow.Index).Value = 0            'remove cruft
 
         Else
         End If

@@ -324,12 +324,13 @@ tErr:
 
 
         Dim iRow As Int16
-        ' Starts at 0 and keeps that value when the scan finds no unmarked row.
-        Dim iNxtRow As Int16
+        ' Starts past the last row and keeps that value when the scan finds no unmarked row, which
+        ' finishes the run.
+        Dim iNxtRow As Int16 = dgvMedia.RowCount
         ' Scans only rows after the current one and moves CurrentCell as it goes, so the grid
         ' selection ends on the first row whose mTag is still False, or on the last row if none is
-        ' found.
-        For iRow = iCurrRow To dgvMedia.RowCount - 2
+        ' found. The grid's new row, last, is never entered.
+        For iRow = iCurrRow To dgvMedia.RowCount - 3
             dgvMedia.CurrentCell = dgvMedia.Item("Num", iRow + 1)
             If dgvMedia.Item("mTag", iRow + 1).Value = False Then
                 iNxtRow = dgvMedia.CurrentRow.Index

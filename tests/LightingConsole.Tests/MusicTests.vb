@@ -63,4 +63,86 @@ Public Class MusicTests
                   Assert.Equal("3", CStr(Forms.frmRun.dgv3Cues("Cue", 1).Value))
               End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TriggerAndEffectListsSetTheRowAndItsDefaults()
+        Drop(song)
+        p.Run(Sub()
+                  Dim g As DataGridView = Forms.frmRun.dgvMedia
+                  g.CurrentCell = g(0, 1)
+                  g("BegTime", 1).Value = 90
+                  Forms.frmRun.cboTrigger.SelectedItem = "WallTime"
+                  Assert.Equal("WallTime", CStr(g("Trigger", 1).Value))
+                  Assert.Equal(0.0F, CSng(g("EndTime", 1).Value))
+                  Assert.InRange(CDate(g("mMod", 1).Value), Now.AddSeconds(87), Now.AddSeconds(93))
+                  Forms.frmRun.DateTimePicker1.Value = New Date(2026, 12, 24, 20, 0, 0)
+                  Assert.Equal(New Date(2026, 12, 24, 20, 1, 30), CDate(g("mMod", 1).Value))
+                  Forms.frmRun.cboEFX.SelectedItem = "Flash"
+                  Assert.Equal("Level=150 , Repeat=05, Interval=50", CStr(g("mMod", 1).Value))
+                  Assert.Equal(0.0F, CSng(g("FadeIn", 1).Value))
+                  Forms.frmRun.cboEFX.SelectedItem = "Mic"
+                  Assert.Equal("Mic Sensitive=4", CStr(g("mMod", 1).Value))
+                  Assert.Equal(0.0F, CSng(g("Cue", 1).Value))
+                  ' Double-clicking the Cue cell loads that cue; Beg takes the player's position.
+                  g("Cue", 1).Value = 3
+                  ProgramFixture.Fire(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(8, 1))
+                  Assert.Equal(CByte(255), dmxdata(0))
+                  Assert.Equal(CByte(0), dmxdata(1))
+                  Forms.frmRun.wmp1.Ctlcontrols.play()
+                  Forms.frmRun.wmp1.Ctlcontrols.currentPosition = 12.34
+                  ProgramFixture.Fire(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(4, 1))
+                  Assert.Equal(12.3F, CSng(g("BegTime", 1).Value))
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RunTakesWallAndMusicTimeAndEachEffect()
+        Dim show As String = Path.Combine(Path.GetTempPath(), "lcshow.mp3")
+        Dim row As Func(Of Integer, String, String, Single, Single, String, String) =
+            Function(n, efx, trigger, beg, en, mmod) "<Cue><Num>" & n & "</Num><Description>r</Description><EFX>" & efx &
+                "</EFX><BegTime>" & beg & "</BegTime><EndTime>" & en & "</EndTime><Trigger>" & trigger &
+                "</Trigger><FadeIn>0</FadeIn><Cue>0</Cue><mMod>" & mmod & "</mMod></Cue>"
+        IO.File.WriteAllText(Path.ChangeExtension(show, "xml"), "<NewDataSet>" &
+            row(1, "pause", "musictime", 0.5, 3, "-") &
+            row(2, "start mp", "walltime", 0, 5, CStr(Now.AddSeconds(3))) &
+            row(3, "flash", "musictime", 1, 4, "Level=200 , Repeat=02, Interval=300") &
+            row(4, "mic", "musictime", 2, 2.5, "Mic Sensitive=4") &
+            row(5, "cut mp", "musictime", 3, 9, "-") & "</NewDataSet>")
+        Drop(show)
+        p.Run(Sub()
+                  Forms.frmRun.dgvMedia.CurrentCell = Forms.frmRun.dgvMedia(0, 0)
+                  ProgramFixture.Click(Forms.frmRun.btnEnableMT)
+                  ' Pause holds the run and the player; pressed again, both go on.
+                  ProgramFixture.Click(Forms.frmRun.btnTrigPause)
+                  Assert.False(Forms.frmRun.TimerMusic.Enabled)
+                  Assert.Equal(WMPLib.WMPPlayState.wmppsPaused, Forms.frmRun.wmp1.playState)
+                  ProgramFixture.Click(Forms.frmRun.btnTrigPause)
+                  Assert.True(Forms.frmRun.TimerMusic.Enabled)
+              End Sub)
+        ' Each effect leaves its mark while it runs: the player paused, the bank flashed, the mic chase on.
+        Dim seen As New HashSet(Of String)
+        p.WaitFor(Function()
+                      If Forms.frmRun.wmp1.playState = WMPLib.WMPPlayState.wmppsPaused Then seen.Add("pause")
+                      If seen.Contains("pause") AndAlso Forms.frmRun.wmp1.playState = WMPLib.WMPPlayState.wmppsPlaying Then seen.Add("start mp")
+                      If dmxdata(0) = 200 AndAlso dmxdata(15) = 200 AndAlso dmxdata(16) = 0 Then seen.Add("flash")
+                      If Forms.frmRun.OptChaseMic.Checked Then seen.Add("mic")
+                      Return Not Forms.frmRun.TimerMusic.Enabled AndAlso Forms.frmRun.lblTriggerStatus.Text.StartsWith("Finished")
+                  End Function)
+        Assert.Equal({"flash", "mic", "pause", "start mp"}, seen.OrderBy(Function(x) x))
+        p.Run(Sub()
+                  Assert.Equal(3, Forms.frmRun.wmp1.settings.volume)
+                  Assert.Equal("Finished, processing complete. At your service.", Forms.frmRun.lblTriggerStatus.Text)
+                  For i As Integer = 0 To 4
+                      Assert.True(CBool(Forms.frmRun.dgvMedia("mTag", i).Value))
+                  Next
+                  ProgramFixture.Click(Forms.frmRun.btnReset)
+                  Assert.False(CBool(Forms.frmRun.dgvMedia("mTag", 4).Value))
+                  Assert.Equal(0, Forms.frmRun.dgvMedia.CurrentRow.Index)
+                  ' Stop ends a run at once.
+                  ProgramFixture.Click(Forms.frmRun.btnEnableMT)
+                  ProgramFixture.Click(Forms.frmRun.btnEnableMT)
+                  Assert.False(Forms.frmRun.TimerMusic.Enabled)
+                  Assert.Equal(WMPLib.WMPPlayState.wmppsStopped, Forms.frmRun.wmp1.playState)
+              End Sub)
+    End Sub
 End Class
