@@ -29,11 +29,11 @@ Public Class MusicTests
                   Assert.Equal("cue 3", CStr(Forms.frmRun.dgvMedia("Description", 1).Value))
                   IO.File.Delete(Path.ChangeExtension(song, "xml"))
                   Forms.frmRun.dgvMedia("Description", 1).Value = "changed"
-                  Forms.frmRun.btnXML_SavM.PerformClick()
-                  ProgramFixture.Fire(Forms.frmRun.btnXML_SavM, "OnClick", EventArgs.Empty)
+                  ProgramFixture.Click(Forms.frmRun.btnXML_SavM)
               End Sub)
         Assert.True(IO.File.Exists(Path.Combine(Path.GetTempPath(), "lcsong_schema.xml")))
-        Assert.Contains("changed", IO.File.ReadAllText(Path.ChangeExtension(song, "xml")))
+        Drop(song)
+        p.Run(Sub() Assert.Equal("changed", CStr(Forms.frmRun.dgvMedia("Description", 1).Value)))
         ' A song with no trigger file of its own takes the default one; a file with no rows is refused.
         Dim other As String = Path.Combine(Path.GetTempPath(), "lcother.mp3")
         Drop(other)
@@ -41,6 +41,12 @@ Public Class MusicTests
         IO.File.WriteAllText(Path.ChangeExtension(other, "xml"), "<NewDataSet></NewDataSet>")
         Drop(other)
         Assert.Contains(p.Shown(), Function(m) m.StartsWith("Error loading cue data."))
+        ' With no song there is nothing to save to.
+        p.Run(Sub()
+                  Forms.frmRun.wmp1.URL = ""
+                  ProgramFixture.Click(Forms.frmRun.btnXML_SavM)
+              End Sub)
+        Assert.Contains("Please add music before building music cues!", p.Shown())
         IO.File.Delete(Path.ChangeExtension(other, "xml"))
     End Sub
 
