@@ -12,7 +12,7 @@ Module Module1
         Return Environment.TickCount
     End Function
 
-    Public bLoaded As Boolean = False, bWatch As Boolean = True, bWatchChanged As Boolean = False, bPreset As Boolean = True
+    Public bLoaded As Boolean = False, bWatch As Boolean = True, bWatchChanged As Boolean = False, bPreset As Boolean = False
     Public iCodeDays As Short, iDemoDays As Short
 
     'hack to force window/pick monitor 2
@@ -329,6 +329,7 @@ Err_newLastState:
         f.NotifyFilter = f.NotifyFilter Or NotifyFilters.Attributes
         AddHandler f.Changed, AddressOf logChange
         f.EnableRaisingEvents = True
+        watchfolder = f
 
         frmRun.lblWatchFolder.Text = f.Path
         frmRun.lblComputer.Text = f.Path
@@ -364,12 +365,12 @@ Err_startWatching:
         frmRun.lblTempo.Text = "0"
         frmRun.lblSync.Text = "-"
 
-        If Not File.Exists("//" & frmRun.cboComputers.Text & "/belvelio/laststate.xml") Then
+        If Not File.Exists("//" & frmRun.cboComputers.Text & "/belvelio/LastState.XML") Then
             frmRun.lbHistory.Items.Add("Failed to locate Watch on " & frmRun.cboComputers.Text)
             frmRun.lblWatchFolder.Text = "Watch n.a."
         Else
             frmRun.lblWatchFolder.Text = frmRun.cboComputers.Text & " /belvelio"
-            dsWatch.ReadXml("//" & frmRun.cboComputers.Text & "/belvelio/laststate.xml") ' load into memory
+            dsWatch.ReadXml("//" & frmRun.cboComputers.Text & "/belvelio/LastState.XML") ' load into memory
             dWatch = dsWatch.Tables("LastState").Rows(0)
 
             frmRun.lblStatus.Text = dWatch("Running")

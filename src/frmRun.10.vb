@@ -616,6 +616,10 @@ Partial Friend Class frmRun
         iCeiling = numUDCeiling.Value
     End Sub
 
+    Private Sub numUDfloor_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numUDfloor.ValueChanged
+        iFloor = numUDfloor.Value
+    End Sub
+
     '********* Idle chase - Master ***************
     ' - assumes Idle preset is loaded
     Sub chaseIdle() 'calls sendDMXpro()

@@ -55,6 +55,7 @@ Public Class ChaseTests
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
                   run.rb2.Checked = True
+                  run.numUDfloor.Value = 20
                   run.rb_tFull.Checked = True
                   run.OptChasePreset.Checked = True
                   Assert.True(run.TimerWatch.Enabled)
@@ -64,8 +65,9 @@ Public Class ChaseTests
                   Assert.Equal(CInt(chaseTime / 2), run.TimerWatch.Interval)
               End Sub)
         ' Walk 1-0's: neighbours alternate between the ceiling and the floor.
-        p.WaitFor(Function() Out(4).SequenceEqual({200, 0, 200, 0}) OrElse Out(4).SequenceEqual({0, 200, 0, 200}))
+        p.WaitFor(Function() Out(4).SequenceEqual({200, 20, 200, 20}) OrElse Out(4).SequenceEqual({20, 200, 20, 200}))
         p.Run(Sub()
+                  Forms.frmRun.numUDfloor.Value = 0
                   Forms.frmRun.OptChaseOff.Checked = True
                   Assert.False(Forms.frmRun.TimerWatch.Enabled)
                   Forms.frmRun.rb_tFull.Checked = True
@@ -96,6 +98,59 @@ Public Class ChaseTests
                   Assert.Equal({full, 0, full, 0}, Out(4))
                   run.OptChaseOff.Checked = True
               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WatchedFolderChasesByTheGenreAndTempoItReads()
+        ' The share of computer "tmp/lcwatch" is //tmp/lcwatch/belvelio, a local folder here.
+        Dim share As String = "/tmp/lcwatch/belvelio"
+        Dim file As String = share & "/LastState.XML"
+        If IO.Directory.Exists("/tmp/lcwatch") Then IO.Directory.Delete("/tmp/lcwatch", True)
+        Dim watch As Action = Sub() p.Run(Sub()
+                                              Forms.frmRun.OptChaseOff.Checked = True
+                                              Forms.frmRun.OptChaseWatch.Checked = True
+                                          End Sub)
+        p.Run(Sub()
+                  ProgramFixture.Click(Forms.frmRun.btnDomain)
+                  ProgramFixture.Click(Forms.frmRun.btnComputer)
+                  Forms.frmRun.cboComputers.Text = "tmp/lcwatch"
+              End Sub)
+        watch()
+        Assert.Contains("Unable to find public 'belvelio' directory on  selected computer, see 'Log'.", p.Shown())
+        ' The console creates the missing state file, stopped, and replaces a stale one.
+        IO.Directory.CreateDirectory(share)
+        watch()
+        Assert.Contains("<Running>Stopped</Running>", IO.File.ReadAllText(file))
+        IO.File.SetLastWriteTime(file, Now.AddHours(-2))
+        watch()
+        p.Run(Sub()
+                  Assert.False(Forms.frmRun.TimerWatch.Enabled)
+                  Assert.Contains(Forms.frmRun.lbHistory.Items.Cast(Of String), Function(h) h.StartsWith("Expired Watchfile updated (120 minutes)"))
+              End Sub)
+        Dim state As Action(Of String, Integer) =
+            Sub(genre, tempo)
+                IO.File.WriteAllText(file, "<?xml version='1.0' standalone='yes' ?><LastState><Running>Playing</Running><Genre>" & genre &
+                    "</Genre><MID>0</MID><Tempo>" & tempo & "</Tempo><PlayOrder>0</PlayOrder></LastState>")
+                ' The watcher listens for attribute changes: the writer stamps the file.
+                IO.File.SetLastWriteTime(file, Now)
+            End Sub
+        ' Tango at 120 bpm: every chase channel takes one level and steps down together.
+        state("Tango", 120)
+        watch()
+        p.Run(Sub()
+                  Assert.Equal("Tango", Forms.frmRun.lblGenre.Text)
+                  Assert.Equal(500, Forms.frmRun.TimerWatch.Interval)
+              End Sub)
+        Dim level As Byte
+        p.WaitFor(Function()
+                      level = dmxdata(0)
+                      Return Out(4).Distinct().Count() = 1 AndAlso level > 0
+                  End Function)
+        p.WaitFor(Function() Out(4).Distinct().Count() = 1 AndAlso dmxdata(0) < level)
+        ' A new state in the file changes the chase and its speed.
+        state("Foxtrot", 60)
+        p.WaitFor(Function() Forms.frmRun.lblGenre.Text = "Foxtrot" AndAlso Forms.frmRun.TimerWatch.Interval = 1000)
+        p.Run(Sub() Forms.frmRun.OptChaseOff.Checked = True)
     End Sub
 
 End Class
