@@ -76,6 +76,43 @@ Public Class ChaseTests
     End Sub
 
     <Fact>
+    Public Sub EachPresetChaseFollowsItsRuleBetweenFloorAndCeiling()
+        Dim pick As Action(Of RadioButton) = Sub(rb) p.Run(Sub() rb.Checked = True)
+        p.Run(Sub()
+                  Forms.frmRun.numUDfloor.Value = 10
+                  Forms.frmRun.rb_tFull.Checked = True
+                  chaseTime = 100
+                  Forms.frmRun.OptChasePreset.Checked = True
+              End Sub)
+        ' Random: every level falls between the floor and the ceiling, and they differ.
+        pick(Forms.frmRun.rb1)
+        p.WaitFor(Function() tbar.Take(4).Distinct().Count() > 1 AndAlso tbar.Take(4).All(Function(v) v >= 10 AndAlso v <= 200))
+        For i As Integer = 1 To 5
+            Threading.Thread.Sleep(150)
+            p.Run(Sub() Assert.All(tbar.Take(4), Sub(v) Assert.InRange(v, 10, 200)))
+        Next
+        ' Stagger: a wave a third of the range apart on each channel, wrapping to 0 at the ceiling.
+        pick(Forms.frmRun.rb3)
+        p.WaitFor(Function() tbar.Take(4).SequenceEqual(New Byte() {0, 63, 126, 189}))
+        ' Sawtooth: all channels step together by the increment.
+        pick(Forms.frmRun.rb5)
+        Dim level As Integer
+        p.WaitFor(Function()
+                      level = tbar(0)
+                      Return tbar.Take(4).Distinct().Count() = 1
+                  End Function)
+        p.WaitFor(Function() tbar.Take(4).Distinct().Count() = 1 AndAlso Math.Abs(CInt(tbar(0)) - level) = 4)
+        ' Smooth: neighbours move in opposite directions about the middle of the range (105).
+        pick(Forms.frmRun.rb7)
+        p.WaitFor(Function() tbar(0) <> tbar(1) AndAlso CInt(tbar(0)) + tbar(1) = 210 AndAlso tbar(2) = tbar(0) AndAlso tbar(3) = tbar(1))
+        p.Run(Sub()
+                  Forms.frmRun.OptChaseOff.Checked = True
+                  Forms.frmRun.numUDfloor.Value = 0
+                  Forms.frmRun.rb1.Checked = True
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TapSetsTheChaseTimeAndShowsItsBpm()
         p.Run(Sub() ProgramFixture.Click(Forms.frmRun.btnTap))
         Threading.Thread.Sleep(600)
