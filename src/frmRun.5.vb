@@ -45,7 +45,7 @@ Partial Class frmRun
             ' to the row that was current.
             If Len(dgv3Cues("Cue", 2).Value) = 0 Then
                 iCueRow = frmCueList.dgvCues.CurrentCell.RowIndex
-                fetchBankB(iNextCueRow)
+                fetchBankB(iCueRow)
                 frmCueList.dgvCues.CurrentCell = frmCueList.dgvCues(0, iCueRow)
             End If
             bAutoRun = True

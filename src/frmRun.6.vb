@@ -130,9 +130,10 @@ Partial Friend Class frmRun
             ' Stopped before bubbleUp and CueGo run, so no further tick of this fade follows the
             ' cut.
             TimerCues.Stop() 'end the timer
-            If bCut = False Then Exit Sub
 
             Call bubbleUp()
+            ' fetchBankB clears bCut when Auto reaches its end cue without Loop.
+            If bCut = False Then Exit Sub
             If bAutoRun = True Then CueGo()
 
         End If

@@ -105,6 +105,45 @@ Public Class ConsoleTests
     End Sub
 
     <Fact>
+    Public Sub AutoRunsFromTheStartCueToTheEndCueAndWrapsWithLoop()
+        Dim auto As Action(Of Boolean) = Sub(wrap) p.Run(Sub()
+                                                             Dim cues As DataGridView = Forms.frmCueList.dgvCues
+                                                             For r As Integer = 0 To 3
+                                                                 cues("Fade", r).Value = 0.2
+                                                                 cues("Hold", r).Value = 0
+                                                             Next
+                                                             Forms.frmRun.txtStartCue.Text = "2"
+                                                             Forms.frmRun.txtEndCue.Text = "3"
+                                                             Forms.frmRun.chkLoop.Checked = wrap
+                                                             cues.CurrentCell = cues(0, 1)
+                                                             loadSceneA(1)
+                                                             Forms.frmRun.dgv3Cues("Cue", 2).Value = ""
+                                                             ProgramFixture.Click(Forms.frmRun.cmdAuto)
+                                                         End Sub)
+        Dim sceneA As Func(Of String) = Function() CStr(Forms.frmRun.dgv3Cues("Cue", 1).Value)
+        ' Scene B empty: Auto fetches the cue after cue 2. Without Loop, cue 3 is the last one.
+        auto(False)
+        p.WaitFor(Function() Not Forms.frmRun.TimerCues.Enabled)
+        Threading.Thread.Sleep(500)
+        p.Run(Sub()
+                  Assert.False(Forms.frmRun.TimerCues.Enabled)
+                  Assert.Equal("3", sceneA())
+                  Assert.Equal(CByte(255 * Forms.frmRun.GMfader.Value / 255), dmxdata(0))
+                  ProgramFixture.Click(Forms.frmRun.cmdAuto)
+              End Sub)
+        ' With Loop: after cue 3 the run wraps to the start cue.
+        auto(True)
+        p.WaitFor(Function() sceneA() = "3")
+        p.WaitFor(Function() sceneA() = "2")
+        p.Run(Sub()
+                  ProgramFixture.Click(Forms.frmRun.cmdAuto)
+                  Assert.Equal("Auto", Forms.frmRun.cmdAuto.Text)
+                  Assert.False(Forms.frmRun.TimerCues.Enabled)
+                  Forms.frmRun.chkLoop.Checked = False
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ScenesLoadAndSaveIntoCues()
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
