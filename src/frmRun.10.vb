@@ -443,9 +443,9 @@ Partial Friend Class frmRun
         Dim columnIDX As Short
         Dim iFader As Short
 
-        ' A cue list with fewer than 5 rows counts as not loaded, and the function returns False
+        ' A cue list with fewer than 4 rows counts as not loaded, and the function returns False
         ' without touching the chase arrays.
-        If frmCueList.dgvCues.RowCount < 5 Then Return success 'no data loaded
+        If frmCueList.dgvCues.RowCount < 4 Then Return success 'no data loaded
 
         iCol1 = findCueRow(txtCue1.Text)
         iCol2 = findCueRow(txtCue2.Text)

@@ -530,8 +530,8 @@ tErr:
 
         OptChaseCue.ForeColor = Color.White
         If OptChaseCue.Checked Then
-            ' Proceeds only when dgvCues has 5 or more rows.
-            If frmCueList.dgvCues.RowCount < 5 Then
+            ' Proceeds only when dgvCues has 4 or more rows.
+            If frmCueList.dgvCues.RowCount < 4 Then
 
                 MsgBox("This chase requires 4 or more rows in your Cuelist")
                 lbHistory.Items.Add("Request to start Cue Chase failed, too few cue rows. " & Now())

@@ -19,18 +19,19 @@ Public Class ChaseTests
 
     <Fact>
     Public Sub CueChaseStepsTheFourChosenCues()
+        p.InputAnswers.Enqueue("1") : p.InputAnswers.Enqueue("16") : p.InputAnswers.Enqueue("3")
         p.Run(Sub()
+                  Forms.frmCueList.mnuNewCueList.PerformClick()
                   Dim run As frmRun = Forms.frmRun
                   run.OptChaseCue.Checked = True
                   Assert.False(run.timerChase.Enabled)
                   run.OptChaseOff.Checked = True
               End Sub)
         Assert.Contains("This chase requires 4 or more rows in your Cuelist", p.Shown())
+        p.ResetCueList()
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
                   Dim cues As DataGridView = Forms.frmCueList.dgvCues
-                  cues.CurrentCell = cues(0, 3)
-                  Forms.frmCueList.AI_puCGInsert.PerformClick()
                   For Each pick As Integer() In {New Integer() {1, 2}, New Integer() {2, 3}, New Integer() {3, 0}, New Integer() {4, 1}}
                       cues.CurrentCell = cues(0, pick(1))
                       ProgramFixture.Fire(run.Controls.Find("txtCue" & pick(0), True)(0), "OnClick", EventArgs.Empty)
