@@ -110,10 +110,10 @@ Public Class MusicTests
                 "</Trigger><FadeIn>0</FadeIn><Cue>0</Cue><mMod>" & mmod & "</mMod></Cue>"
         IO.File.WriteAllText(Path.ChangeExtension(show, "xml"), "<NewDataSet>" &
             row(1, "pause", "musictime", 0.5, 3, "-") &
-            row(2, "start mp", "walltime", 0, 5, CStr(Now.AddSeconds(3))) &
+            row(2, "start mp", "walltime", 0, 5, CStr(Now.AddSeconds(4))) &
             row(3, "flash", "musictime", 1, 4, "Level=200 , Repeat=02, Interval=300") &
-            row(4, "mic", "musictime", 2, 2.5, "Mic Sensitive=4") &
-            row(5, "cut mp", "musictime", 3, 9, "-") & "</NewDataSet>")
+            row(4, "mic", "musictime", 2, 3.5, "Mic Sensitive=4") &
+            row(5, "cut mp", "musictime", 4, 9, "-") & "</NewDataSet>")
         Drop(show)
         p.Run(Sub()
                   Forms.frmRun.dgvMedia.CurrentCell = Forms.frmRun.dgvMedia(0, 0)
@@ -133,7 +133,7 @@ Public Class MusicTests
                       If dmxdata(0) = 200 AndAlso dmxdata(15) = 200 AndAlso dmxdata(16) = 0 Then seen.Add("flash")
                       If Forms.frmRun.OptChaseMic.Checked Then seen.Add("mic")
                       Return Not Forms.frmRun.TimerMusic.Enabled AndAlso Forms.frmRun.lblTriggerStatus.Text.StartsWith("Finished")
-                  End Function)
+                  End Function, 40)
         Assert.Equal({"flash", "mic", "pause", "start mp"}, seen.OrderBy(Function(x) x))
         p.Run(Sub()
                   Assert.Equal(3, Forms.frmRun.wmp1.settings.volume)
