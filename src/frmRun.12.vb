@@ -331,7 +331,7 @@ L0:
         If s.Length < 3 Then
             Dim rc As Short = MsgBox("Please add music before building music cues!")
             While dgvMedia.RowCount > 1             'May ctrl-Delete rows to trash those cues, ...always leave ONE
-                dgvMedia.Rows.RemoveAt(0)
+                dsMusicXML.Tables("Cue").DefaultView.Delete(0)  'the grid's row 0; Mono's grid does not remove bound rows
             End While
             Exit Sub
         End If

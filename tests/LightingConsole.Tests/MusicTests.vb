@@ -34,6 +34,13 @@ Public Class MusicTests
         Assert.True(IO.File.Exists(Path.Combine(Path.GetTempPath(), "lcsong_schema.xml")))
         Drop(song)
         p.Run(Sub() Assert.Equal("changed", CStr(Forms.frmRun.dgvMedia("Description", 1).Value)))
+        ' With no song there is nothing to save to, and the trigger rows are cleared.
+        p.Run(Sub()
+                  Forms.frmRun.wmp1.URL = ""
+                  ProgramFixture.Click(Forms.frmRun.btnXML_SavM)
+                  Assert.Equal(1, Forms.frmRun.dgvMedia.RowCount)
+              End Sub)
+        Assert.Contains("Please add music before building music cues!", p.Shown())
         ' A song with no trigger file of its own takes the default one; a file with no rows is refused.
         Dim other As String = Path.Combine(Path.GetTempPath(), "lcother.mp3")
         Drop(other)
@@ -41,12 +48,6 @@ Public Class MusicTests
         IO.File.WriteAllText(Path.ChangeExtension(other, "xml"), "<NewDataSet></NewDataSet>")
         Drop(other)
         Assert.Contains(p.Shown(), Function(m) m.StartsWith("Error loading cue data."))
-        ' With no song there is nothing to save to.
-        p.Run(Sub()
-                  Forms.frmRun.wmp1.URL = ""
-                  ProgramFixture.Click(Forms.frmRun.btnXML_SavM)
-              End Sub)
-        Assert.Contains("Please add music before building music cues!", p.Shown())
         IO.File.Delete(Path.ChangeExtension(other, "xml"))
     End Sub
 
