@@ -52,11 +52,9 @@ Public Class MainWindowTests
                   Assert.Equal(100, CInt(tbar(4)))
                   Assert.Equal(CInt(Int(100 * master + 0.5)), CInt(dmxdata(4)))
                   ' A right press latches: 100 goes to full, then full goes to 0.
-                  ProgramFixture.Fire(main.cmdBump(4), "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Right))
-                  ProgramFixture.Fire(main.cmdBump(4), "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Right))
+                  ProgramFixture.Press(main.cmdBump(4), MouseButtons.Right)
                   Assert.Equal(255, CInt(tbar(4)))
-                  ProgramFixture.Fire(main.cmdBump(4), "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Right))
-                  ProgramFixture.Fire(main.cmdBump(4), "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Right))
+                  ProgramFixture.Press(main.cmdBump(4), MouseButtons.Right)
                   Assert.Equal(0, CInt(tbar(4)))
                   Assert.Equal(0, CInt(dmxdata(4)))
                   Assert.Equal("0", main.txtLevel(4).Text)
@@ -70,8 +68,7 @@ Public Class MainWindowTests
                   Dim header As DataGridViewCellStyle = Forms.frmCueList.dgvCues.Columns("1").HeaderCell.Style
                   tbar(16) = 42
                   ' Right mouse on the left arrow goes up a bank.
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Right))
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Right))
+                  ProgramFixture.Press(main.tsBankL, MouseButtons.Right)
                   Assert.Equal(16, CInt(iOffset))
                   Assert.Equal("17", main.lblBankBeg.Text)
                   Assert.Equal("32", main.lblBankEnd.Text)
@@ -85,23 +82,19 @@ Public Class MainWindowTests
                   ProgramFixture.Fire(main.tsBank, "OnDoubleClick", EventArgs.Empty)
                   Assert.Equal(32, CInt(iOffset))
                   Assert.Equal("33", main.lblBankBeg.Text)
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Middle))
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Middle))
+                  ProgramFixture.Press(main.tsBankL, MouseButtons.Middle)
                   Assert.Equal(0, CInt(iOffset))
                   Assert.Equal(Color.IndianRed, header.BackColor)
                   ' The right arrow and the bank slider, then the left arrow back down.
-                  ProgramFixture.Fire(main.tsBankR, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
-                  ProgramFixture.Fire(main.tsBankR, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
+                  ProgramFixture.Press(main.tsBankR, MouseButtons.Left)
                   Assert.Equal(16, CInt(iOffset))
                   main.tbBank.Value = 5
                   ProgramFixture.Fire(main.tbBank, "OnScroll", EventArgs.Empty)
                   Assert.Equal(64, CInt(iOffset))
                   Assert.Equal("B5", main.lblBank.Text)
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
+                  ProgramFixture.Press(main.tsBankL, MouseButtons.Left)
                   Assert.Equal(48, CInt(iOffset))
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Middle))
-                  ProgramFixture.Fire(main.tsBankL, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Middle))
+                  ProgramFixture.Press(main.tsBankL, MouseButtons.Middle)
                   Assert.Equal("1", main.lblBankBeg.Text)
                   ' A bank out of 1..32 falls back to 1.
                   main.tsBank.Text = "40"

@@ -111,6 +111,12 @@ Public Class ProgramFixture
         Fire(c, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>Presses and releases a mouse button on a control or tool strip item.</summary>
+    Public Shared Sub Press(ByVal target As Object, ByVal button As MouseButtons)
+        Fire(target, "OnMouseDown", Mouse(button))
+        Fire(target, "OnMouseUp", Mouse(button))
+    End Sub
+
     Public Shared Function Mouse(ByVal button As MouseButtons, Optional ByVal clicks As Integer = 1) As MouseEventArgs
         Return New MouseEventArgs(button, clicks, 1, 1, 0)
     End Function
