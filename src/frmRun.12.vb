@@ -614,7 +614,6 @@ L0:
         ElseIf ss = "mic" Then
             dgvMedia("mMod", i).Value = "Mic Sensitive=4"                     'default?
             dgvMedia("FadeIn", dgvMedia.CurrentRow.Index).Value = 0           'there is no crowd noise, maximize EFX
-            dgvMedia("Cue", dgvMedia.CurrentRow.Index).Value = 0            'remove cruft
             dgvMedia("Cue", i).Value = 0
 
         ElseIf ss = "cut mp" Then
