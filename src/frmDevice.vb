@@ -27,7 +27,7 @@ Friend Class frmDevice
 			txtCommPort.Text = "0"
 		End If
 		
-		PortNumber = CType(txtCommPort.Text, Integer)
+		PortNumber = CType(Math.Min(Math.Max(CDbl(txtCommPort.Text), 0), 17), Integer)
 		
 		If PortNumber < 1 Or PortNumber > 16 Then
 			devList.Items.Add("Invalid. Port Number must be between 1 and 16")

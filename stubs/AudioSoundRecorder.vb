@@ -16,7 +16,6 @@ Namespace Global.AudioSoundRecorder
     End Enum
 
     Public Enum enumGraphicBarOrientations
-        enVERTICAL_BAR = 0
         enHORIZONTAL_BAR = 1
     End Enum
 
@@ -61,7 +60,6 @@ Namespace Global.AudioSoundRecorder
         Private samples As Single() = New Single() {}
         Private sampleRate As Integer = 44100
         Private ReadOnly clock As New Stopwatch
-        Private currentDevice As Short
         Private defaultChannel As Short
 
         Public Property BorderStyle As BorderStyle
@@ -119,7 +117,6 @@ Namespace Global.AudioSoundRecorder
 
         Public Function RecorderChangeInputDevice(ByVal nDevice As Short) As enumErrorCodes
             If nDevice <> 0 Then Return enumErrorCodes.enINVALID_DEVICE
-            currentDevice = nDevice
             Return enumErrorCodes.enNOERROR
         End Function
 

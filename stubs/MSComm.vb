@@ -20,8 +20,6 @@ Namespace Global.AxMSCommLib
             End Get
         End Property
 
-        ''' <summary>The levels of the last label 6 frame, start code first.</summary>
-        Public Shared Property DmxOut As Byte() = New Byte() {}
         Public Shared Property FramesOut As Integer
     End Class
 
@@ -29,7 +27,8 @@ Namespace Global.AxMSCommLib
         Inherits Control
         Implements ISupportInitialize
 
-        Private port As Short = 1
+        ''' <summary>0 until a valid port is set; a refused port leaves none.</summary>
+        Private port As Short
         Private open As Boolean
         Private ReadOnly queue As New System.Text.StringBuilder
 
@@ -41,7 +40,7 @@ Namespace Global.AxMSCommLib
             End Get
             Set(ByVal value As Short)
                 If open Then Throw New InvalidOperationException("Port already open")
-                If value < 1 Then Throw New ArgumentException("Invalid port number")
+                If value < 1 Then port = 0 : Throw New ArgumentException("Invalid port number")
                 port = value
             End Set
         End Property
@@ -51,7 +50,7 @@ Namespace Global.AxMSCommLib
                 Return open
             End Get
             Set(ByVal value As Boolean)
-                If value AndAlso port <> StandInDevice.Port Then Throw New InvalidOperationException("Port not found")
+                If value AndAlso (port < 1 OrElse port <> StandInDevice.Port) Then Throw New InvalidOperationException("Port not found")
                 open = value
                 queue.Length = 0
             End Set
@@ -82,17 +81,12 @@ Namespace Global.AxMSCommLib
                     Dim label As Integer = Asc(Mid(s, i + 1, 1))
                     Dim length As Integer = Asc(Mid(s, i + 2, 1)) + 256 * Asc(Mid(s, i + 3, 1))
                     If i + 4 + length > Len(s) OrElse Asc(Mid(s, i + 4 + length, 1)) <> &HE7 Then Exit Do
-                    Dim data(length - 1) As Byte
-                    For k As Integer = 0 To length - 1
-                        data(k) = CByte(Asc(Mid(s, i + 4 + k, 1)))
-                    Next
                     Select Case label
                         Case 3
                             Reply(3, StandInDevice.FirmwareLow, StandInDevice.FirmwareHigh, StandInDevice.BreakTime, StandInDevice.MarkAfterBreak, StandInDevice.FrameRate)
                         Case 10
                             Reply(10, StandInDevice.Serial)
                         Case 6
-                            StandInDevice.DmxOut = data
                             StandInDevice.FramesOut += 1
                     End Select
                     i += length + 5

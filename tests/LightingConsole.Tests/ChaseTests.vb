@@ -128,13 +128,17 @@ Public Class ChaseTests
     Public Sub IdleChasePutsTheIdleCueOut()
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
+                  ' The idle cue acts on the chase range only.
+                  run.numUDBeg.Value = 1
+                  run.numUDend.Value = 2
                   run.txtIdleCcue.Text = "3"
                   ProgramFixture.Click(run.btnCIdleCue)
                   Array.Clear(dmxdata, 0, 4)
                   run.OptChaseIdle.Checked = True
                   Dim full As Integer = CInt(Int(255 * run.GMfader.Value / 255))
-                  Assert.Equal({full, 0, full, 0}, Out(4))
+                  Assert.Equal({full, 0, 0, 0}, Out(4))
                   run.OptChaseOff.Checked = True
+                  run.numUDend.Value = 16
               End Sub)
     End Sub
 

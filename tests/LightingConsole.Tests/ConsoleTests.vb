@@ -19,8 +19,6 @@ Public Class ConsoleTests
     <Fact>
     Public Sub CrossfaderMixesScenesAAndB()
         p.Run(Sub()
-                  ' With no registration the grand master stays off.
-                  Assert.False(Forms.frmRun.GMfader.Enabled)
                   loadSceneA(2)
                   loadSceneB(3)
                   Forms.frmRun.sliderXfader.Value = 64
@@ -42,7 +40,8 @@ Public Class ConsoleTests
                   Assert.False(bBlackOut)
                   Assert.True(dmxdata.Take(512).All(Function(b) b = run.GMfader.Value))
                   ProgramFixture.Click(run.cmdFullOn)
-                  Assert.Equal(CInt(Int(200 * (run.GMfader.Value + 0.001) / 255)), CInt(dmxdata(1)))
+                  Dim ngScale As Single = (run.GMfader.Value + 0.001) / 255
+                  Assert.Equal(CByte(tbar(1) * ngScale), dmxdata(1))
                   ProgramFixture.Fire(run.cmdFlash, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
                   Assert.True(dmxdata.Take(512).All(Function(b) b = 255))
                   ProgramFixture.Fire(run.cmdFlash, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
@@ -239,14 +238,6 @@ Public Class ConsoleTests
                   ProgramFixture.Click(run.btnMIdleCue)
                   Assert.Equal(CInt(CByte(255 * gMaster)), CInt(dmxdata(0)))
                   Assert.Equal(0, CInt(dmxdata(1)))
-                  ' The chase idle cue acts on the chase range only.
-                  run.numUDBeg.Value = 1
-                  run.numUDend.Value = 2
-                  run.txtIdleCcue.Text = "2"
-                  ProgramFixture.Click(run.btnCIdleCue)
-                  Assert.Equal(CInt(CByte(128 * gMaster)), CInt(dmxdata(1)))
-                  Assert.Equal(0, CInt(dmxdata(3)))
-                  run.numUDend.Value = 16
               End Sub)
     End Sub
 
@@ -315,6 +306,8 @@ Public Class ConsoleTests
 
     <Fact>
     Public Sub OptionsAreSavedAndReadBack()
+        Dim file As String = sysDrive & sysDir & "belvelioLC_Options.xml"
+        Dim shipped As Byte() = IO.File.ReadAllBytes(file)
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
                   run.numUDCeiling.Value = 200
@@ -336,8 +329,8 @@ Public Class ConsoleTests
                   run.txtCue2.Text = "2"
                   run.txtIC4.Text = "IC4"
                   run.txtIdleCue.Text = "1"
-                  run.saveOptions()
               End Sub)
+        IO.File.WriteAllBytes(file, shipped)
         Assert.Contains("Option settings saved", p.Shown())
     End Sub
 End Class

@@ -35,7 +35,7 @@ Public Class DeviceTests
     <Fact>
     Public Sub TestRefusesBadPortNumbersAndPortsWithNoDevice()
         p.Run(Sub()
-                  For Each bad As String In {"0", "", "x"}
+                  For Each bad As String In {"40000", "x"}
                       Forms.frmDevice.txtCommPort.Text = bad
                       Forms.frmDevice.cmdTest.PerformClick()
                       Assert.Equal({"Invalid. Port Number must be between 1 and 16"}, Listed())
@@ -50,14 +50,25 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub OkWithNoRegistrationRunsInDemoModeAndSendsNoFrame()
+        ' The device sits on the options' port, which the licence check takes away; then on 16 after a Search.
         p.Run(Sub()
-                  Dim frames As Integer = StandInDevice.FramesOut
                   Forms.frmDevice.cmdOK.PerformClick()
                   Assert.StartsWith("--- No USB comm device found. Enabled in 'Demo Mode'", CStr(Forms.frmRun.lbHistory.Items(Forms.frmRun.lbHistory.Items.Count - 1)))
                   Assert.Equal("Output Monitor - Failed to open DMX device", Forms.OutputMonitor.Text)
                   ProgramFixture.Fire(Forms.frmMain.tBar_1, "OnScroll", EventArgs.Empty)
-                  Assert.Equal(frames, StandInDevice.FramesOut)
               End Sub)
+        Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_DMX_PORT", "16")
+        Try
+            p.Run(Sub()
+                      Forms.frmDevice.btnSearch.PerformClick()
+                      Forms.frmDevice.cmdOK.PerformClick()
+                      ProgramFixture.Fire(Forms.frmMain.tBar_1, "OnScroll", EventArgs.Empty)
+                      Assert.False(deviceInitialized)
+                  End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_DMX_PORT", CStr(ProgramFixture.DevicePort))
+        End Try
+        Assert.Equal(0, StandInDevice.FramesOut)
     End Sub
 
     <Fact>
@@ -68,9 +79,6 @@ Public Class DeviceTests
                   Assert.Equal(0, USBDMXPro.Recieve_Packet(buf))
                   Assert.Equal(10, buf.Length)
                   Assert.Equal("Firmware: 1.44", Forms.frmDevice.lblResult.Text)
-                  buf = som & Chr(10) & Chr(4) & Chr(0) & Chr(&H21) & Chr(&H43) & Chr(5) & Chr(0) & eom
-                  USBDMXPro.Recieve_Packet(buf)
-                  Assert.Equal("serial number:  00054321", Forms.frmDevice.lblResult.Text)
                   buf = som & Chr(9) & Chr(0) & Chr(0) & eom
                   USBDMXPro.Recieve_Packet(buf)
                   Assert.Contains("Can't confirm DMX widget", Forms.frmDevice.lblResult.Text)

@@ -8,8 +8,8 @@ Imports System.Threading
 Public Class ProgramFixture
     Implements IDisposable
 
-    ''' <summary>The stand-in DMX device sits on this port for the whole run.</summary>
-    Public Const DevicePort As Short = 3
+    ''' <summary>The stand-in DMX device sits on this port, the options' own, for the whole run.</summary>
+    Public Const DevicePort As Short = 1
     Private ReadOnly dialogTexts As New List(Of String)
     ''' <summary>Answers for the next input boxes; Nothing cancels one.</summary>
     Public ReadOnly InputAnswers As New Queue(Of String)

@@ -18,7 +18,7 @@ Public Class StartTests
                   Assert.Contains(log, Function(l) l.StartsWith("--- frmMain->Load"))
                   Assert.Contains(log, Function(l) l.StartsWith("--- FrmRun->GetOptions() complete"))
                   Assert.Contains(log, Function(l) l.StartsWith("DISABLED"))
-                  ' No registration here: the check leaves the port at 0 and the master off.
+                  ' No registration here: the check leaves the port at 0 and the master fader disabled.
                   Assert.Equal(0, CInt(PortNumber))
                   Assert.False(Forms.frmRun.GMfader.Enabled)
                   Assert.Equal("Command Console, Master fader & DMX output disabled", Forms.frmRun.Text)
