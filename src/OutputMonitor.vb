@@ -1,6 +1,9 @@
 Friend Class OutputMonitor
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>False until Load has made the label arrays; a closed monitor's new instance waits for its Load.</summary>
+    Private labelsLoaded As Boolean
+
     Private Sub OutputMonitor_Load( _
     ByVal eventSender As System.Object, _
     ByVal eventArgs As System.EventArgs) _
@@ -23,12 +26,15 @@ Friend Class OutputMonitor
             lblChan(icw).Visible = True
             lblChan(icw).Text = CStr(icw + iOffset + 1)
         Next icw
+        labelsLoaded = True
+        updateOM(True)
     End Sub
 
     Public Sub updateOM(ByVal bAll As Boolean, Optional ByVal indx As Short = 512, Optional ByVal newDMX As Short = 512)
 
         Dim i As Short
         Dim fCtrl As Single
+        If Not labelsLoaded Then Exit Sub
 
         ' 512 is the default meaning no channel given; any other index at or past mainFaders folds
         ' back one bank, so 20 becomes 4 with sixteen faders.
@@ -119,7 +125,7 @@ Friend Class OutputMonitor
         If newDMX = 0 Then
             lblLevel(indx).Text = CStr(1)
         Else
-            lblLevel(indx).Text = CStr(Math.Round(newDMX * fCtrl, 0))
+            lblLevel(indx).Text = CStr(newDMX)
         End If
     End Sub
 

@@ -86,6 +86,7 @@ Partial Friend Class frmMain
             txtChanLabel(lf).Height = Me._txtChanLabel_1000.Height
             txtChanLabel(lf).Text = CStr(f + No_F)
             txtChanLabel(lf).Visible = True
+            txtChanLabel(lf).Tag = lf
             txtChanLabel(lf).BackColor = Color.IndianRed
             txtChanLabel(lf).ForeColor = Color.White
 
@@ -150,10 +151,13 @@ Partial Friend Class frmMain
                             'Set tBar in case buffer wants to access it and send to DMXdata
                             tbar(iRef) = CByte(BarValue)
                             dmxdata(iRef) = CByte(BarValue)
-                            Call setFaders(False, iRef, BarValue)
+                            ' Only a channel of the shown bank has a fader, box and bar, at its slot.
+                            If iRef - iOffset >= 0 And iRef - iOffset < mainFaders Then
+                            Call setFaders(False, iRef - iOffset, BarValue)
                             If BarNumber < 16 Then
-                                Call setDMXlevels(False, iRef, BarValue)
-                                OutputMonitor.updateOM(False, iRef, BarValue)
+                                Call setDMXlevels(False, iRef - iOffset, BarValue)
+                                OutputMonitor.updateOM(False, iRef - iOffset, BarValue)
+                            End If
                             End If
                         End If
                     End If
@@ -293,9 +297,9 @@ Partial Friend Class frmMain
                 tBar_31.Value = tbarB(15S + iOffset)
                 For d = mainFaders To mainFaders * 2S - 1S
                     If tsPercent.Tag = "255" Then
-                        txtLevel(d).Text = CStr(tbarB(d - mainFaders))
+                        txtLevel(d).Text = CStr(tbarB(d - mainFaders + iOffset))
                     Else
-                        txtLevel(d).Text = CStr(Math.Round((tbarB(d - mainFaders) + 1) / 2.55))
+                        txtLevel(d).Text = CStr(Math.Round((tbarB(d - mainFaders + iOffset) + 1) / 2.55))
                     End If
                 Next
 
@@ -319,22 +323,22 @@ Partial Friend Class frmMain
                 Case 14S : tBar_14.Value = tbar(14S + iOffset)
                 Case 15S : tBar_15.Value = tbar(15S + iOffset)
 
-                Case 16S : tBar_16.Value = tbarB(0)
-                Case 17S : tBar_17.Value = tbarB(1)
-                Case 18S : tBar_18.Value = tbarB(2)
-                Case 19S : tBar_19.Value = tbarB(3)
-                Case 20S : tBar_20.Value = tbarB(4)
-                Case 21S : tBar_21.Value = tbarB(5)
-                Case 22S : tBar_22.Value = tbarB(6)
-                Case 23S : tBar_23.Value = tbarB(7)
-                Case 24S : tBar_24.Value = tbarB(8)
-                Case 25S : tBar_25.Value = tbarB(9)
-                Case 26S : tBar_26.Value = tbarB(10)
-                Case 27S : tBar_27.Value = tbarB(11)
-                Case 28S : tBar_28.Value = tbarB(12)
-                Case 29S : tBar_29.Value = tbarB(13)
-                Case 30S : tBar_30.Value = tbarB(14)
-                Case 31S : tBar_31.Value = tbarB(15)
+                Case 16S : tBar_16.Value = tbarB(0S + iOffset)
+                Case 17S : tBar_17.Value = tbarB(1S + iOffset)
+                Case 18S : tBar_18.Value = tbarB(2S + iOffset)
+                Case 19S : tBar_19.Value = tbarB(3S + iOffset)
+                Case 20S : tBar_20.Value = tbarB(4S + iOffset)
+                Case 21S : tBar_21.Value = tbarB(5S + iOffset)
+                Case 22S : tBar_22.Value = tbarB(6S + iOffset)
+                Case 23S : tBar_23.Value = tbarB(7S + iOffset)
+                Case 24S : tBar_24.Value = tbarB(8S + iOffset)
+                Case 25S : tBar_25.Value = tbarB(9S + iOffset)
+                Case 26S : tBar_26.Value = tbarB(10S + iOffset)
+                Case 27S : tBar_27.Value = tbarB(11S + iOffset)
+                Case 28S : tBar_28.Value = tbarB(12S + iOffset)
+                Case 29S : tBar_29.Value = tbarB(13S + iOffset)
+                Case 30S : tBar_30.Value = tbarB(14S + iOffset)
+                Case 31S : tBar_31.Value = tbarB(15S + iOffset)
             End Select
             If indx < 16S Then
                 tbarBU(indx) = tbar(indx + iOffset)
@@ -345,9 +349,9 @@ Partial Friend Class frmMain
                 End If
             Else
                 If tsPercent.Tag = "255" Then
-                    txtLevel(indx).Text = CStr(tbarB(indx - mainFaders))
+                    txtLevel(indx).Text = CStr(tbarB(indx - mainFaders + iOffset))
                 Else
-                    txtLevel(indx).Text = CStr(Math.Round((tbarB(indx - mainFaders) + 1) / 2.55))
+                    txtLevel(indx).Text = CStr(Math.Round((tbarB(indx - mainFaders + iOffset) + 1) / 2.55))
                 End If
             End If
 
@@ -368,7 +372,7 @@ Partial Friend Class frmMain
             ' out and at 0 the next one (B), which bubbleUp then copies into A without a jump.
             x = frmRun.sliderXfader.Value / 255
             For ch = 0 To mainFaders - 1S
-                mix = x * tbar(ch + iOffset) + (1 - x) * tbarB(ch)
+                mix = x * tbar(ch + iOffset) + (1 - x) * tbarB(ch + iOffset)
                 dmxdata(ch + iOffset) = CByte(Int(gMaster * mix + 0.5))
             Next
         ElseIf indx < mainFaders Then
@@ -573,7 +577,7 @@ Partial Friend Class frmMain
         indx = CInt(ctl.Tag)
 
         ' A double-click toggles the label's text between yellow and dim gray.
-        If txtChanLabel(indx).ForeColor = Color.Yellow Then
+        If txtChanLabel(indx).ForeColor.ToArgb() = Color.Yellow.ToArgb() Then
             txtChanLabel(indx).ForeColor = Color.DimGray
             Exit Sub
         End If

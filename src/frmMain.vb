@@ -107,14 +107,17 @@ Partial Friend Class frmMain
         sysDir = IO.Path.DirectorySeparatorChar & "data" & IO.Path.DirectorySeparatorChar
         drawMainForm()
         sHistory(1) = "--- frmMain->drawMainForm complete, " & Now
+        ' The cue list comes first, so that the console's options find the chase cues in it.
+        frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
+        sHistory(3) = "--- frmMain->Cue_Default loaded, " & Now
         ' Showing the console runs its Load: options, fader patch, submasters and dgv3Cues rows.
         frmRun.Show()
         sHistory(2) = "--- frmMain->Command Console loaded, " & Now
-        frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
-        sHistory(3) = "--- frmMain->Cue_Default loaded, " & Now
         ' The licence check runs after the options are read, so that what it decides stands.
         isValidReg("belvelio_Lighting")
         sHistory(4) = "--- frmMain->isValidReg complete, " & Now
+        ' Scene B on the bank-B faders.
+        setFaders(True, mainFaders)
         ' Level changes update the Output Monitor's bars, so it is loaded before any output.
         OutputMonitor.Show()
         startDMX()

@@ -357,7 +357,7 @@ Partial Class frmRun
         For index As Short = 0 To mainFaders - 1
             ' tbarB is copied into tbar at iOffset before fetchBankB runs, so the outgoing bank B
             ' values are kept once the next cue is loaded.
-            tbar(index + iOffset) = tbarB(index)
+            tbar(index + iOffset) = tbarB(index + iOffset)
 
         Next
 

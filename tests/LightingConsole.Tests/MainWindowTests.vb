@@ -16,11 +16,20 @@ Public Class MainWindowTests
     <Fact>
     Public Sub BankBFaderChangesOnlySceneBAndItsLevelBox()
         p.Run(Sub()
+                  Dim main As frmMain = Forms.frmMain
+                  ' On bank 2 the fader holds channel 22 of scene B.
+                  main.upDateBank(2)
                   Dim before As Byte() = CType(dmxdata.Clone(), Byte())
-                  Scroll(Forms.frmMain.tBar_21, 77)
-                  Assert.Equal(77, CInt(tbarB(5)))
-                  Assert.Equal("77", Forms.frmMain.txtLevel(21).Text)
+                  Scroll(main.tBar_21, 77)
+                  Assert.Equal(77, CInt(tbarB(21)))
+                  Assert.Equal(77, main.tBar_21.Value)
+                  Assert.Equal("77", main.txtLevel(21).Text)
                   Assert.Equal(before, dmxdata)
+                  ' A cut brings bank 2's scene B up into scene A.
+                  ProgramFixture.Click(Forms.frmRun.cmdCut)
+                  Assert.Equal(77, CInt(tbar(21)))
+                  Assert.Equal(CInt(Int(77 * gMaster + 0.5)), CInt(dmxdata(21)))
+                  main.upDateBank(1)
               End Sub)
     End Sub
 
@@ -28,13 +37,18 @@ Public Class MainWindowTests
     Public Sub PatchedChannelFollowsItsFader()
         p.Run(Sub()
                   Dim patch As DataGridView = Forms.frmRun.dgvFaderPatch
-                  ' Fader 3 also drives channel 20; a double-click on the grid rebuilds the patch.
+                  ' Fader 3 also drives channels 20 and 40, outside bank 1; a double-click on the grid rebuilds the patch.
+                  patch("Chan", 1).Value = 40
+                  patch("Fader", 1).Value = 3
                   patch("Chan", 0).Value = 20
                   patch("Fader", 0).Value = 3
                   ProgramFixture.Fire(patch, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                  Dim bar4 As Integer = Forms.OutputMonitor.ProgBar_03.Value
                   Scroll(Forms.frmMain.tBar_2, 99)
                   Assert.Equal(99, CInt(tbar(19)))
                   Assert.Equal(99, CInt(dmxdata(19)))
+                  Assert.Equal(99, CInt(dmxdata(39)))
+                  Assert.Equal(bar4, Forms.OutputMonitor.ProgBar_03.Value)
                   Forms.frmRun.loadFAssigns()
                   ProgramFixture.Fire(patch, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
               End Sub)
@@ -139,6 +153,17 @@ Public Class MainWindowTests
                   Forms.frmMain.mnuLoadFaderInfo.PerformClick()
                   Assert.Equal("Spot", label.Text)
                   Assert.Equal(Color.LightYellow.ToArgb(), label.BackColor.ToArgb())
+                  ' A loaded colour toggles as a set one; a label of the bottom row toggles itself.
+                  label.ForeColor = Color.Yellow
+                  IO.File.Delete(file)
+                  p.FileAnswers.Enqueue(file)
+                  Forms.frmMain.mnuSaveFaderInfo.PerformClick()
+                  Forms.frmMain.loadFaderInfo(file)
+                  ProgramFixture.Fire(label, "OnMouseDoubleClick", ProgramFixture.Mouse(MouseButtons.Left, 2))
+                  Assert.Equal(Color.DimGray, label.ForeColor)
+                  ProgramFixture.Fire(Forms.frmMain.txtChanLabel(18), "OnMouseDoubleClick", ProgramFixture.Mouse(MouseButtons.Left, 2))
+                  Assert.Equal(Color.Yellow, Forms.frmMain.txtChanLabel(18).ForeColor)
+                  Assert.Equal(Color.DimGray, label.ForeColor)
                   Forms.frmMain.loadFaderInfo(other)
                   Assert.Equal("Spot", label.Text)
               End Sub)

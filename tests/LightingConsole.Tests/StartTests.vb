@@ -36,6 +36,13 @@ Public Class StartTests
                   Assert.Equal("200", Forms.frmMain.txtLevel(3).Text)
                   Assert.Equal(CInt(Int(200 * master + 0.5)), CInt(dmxdata(3 + iOffset)))
                   Assert.Equal(CInt(CShort(200 * master / 2.55)), Forms.OutputMonitor.ProgBar_03.Value)
+                  Assert.Equal(CStr(Forms.OutputMonitor.ProgBar_03.Value), Forms.OutputMonitor.lblLevel(3).Text)
+                  ' Closed, the monitor shows the current levels when it is opened again.
+                  Forms.OutputMonitor.Close()
+                  Forms.frmMain.tBar_3.Value = 100
+                  ProgramFixture.Fire(Forms.frmMain.tBar_3, "OnScroll", EventArgs.Empty)
+                  Forms.frmMain.mnuOutput.PerformClick()
+                  Assert.Equal(CInt(dmxdata(3) / 2.55), Forms.OutputMonitor.ProgBar_03.Value)
               End Sub)
     End Sub
 
