@@ -48,7 +48,7 @@ Partial Friend Class frmMain
     ''' <summary>
     ''' Loads the typed cue into scene B. An unknown cue shows "-" and a fade of 0.
     ''' </summary>
-    Private Sub tsCueNo_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCueNo.DoubleClick
+    Private Sub tsCueNo_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim iRow As Short
 
@@ -311,7 +311,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsBank_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBank.DoubleClick
+    Private Sub tsBank_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim iBankNumber As Short
         Dim fLeft As Single
@@ -372,6 +372,8 @@ lblErrL:
 
     Private Sub tbBank_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tbBank.MouseWheel
         Dim fLeft As Single
+        ' The slider takes a wheel step of its own after this one; it is made a step of 0 until then.
+        tbBank.SmallChange = 0 : BeginInvoke(New MethodInvoker(Sub() tbBank.SmallChange = 1))
 
         Select Case True
             ' Only moves within 1..32. Any other wheel movement keeps the bank and places the
@@ -639,7 +641,7 @@ lblErrL:
 
     End Sub
 
-    Private Sub tsCueDesc_DoubleClick1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCueDesc.DoubleClick
+    Private Sub tsCueDesc_DoubleClick1(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' Writes to the grid's current row. It throws if no row is current.
         frmCueList.dgvCues.Item("ShowName", frmCueList.dgvCues.CurrentRow.Index).Value = tsCueDesc.Text

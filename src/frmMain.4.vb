@@ -85,7 +85,7 @@ Partial Friend Class frmMain
     ''' Left adds one second, right subtracts one but never goes below 0, and any other button
     ''' resets to 0.
     ''' </summary>
-    Private Sub tsFadelen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tsFadelen.MouseDown
+    Private Sub tsFadelen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim ndx As Single = CSng(tsFadelen.Text)
 
         Select Case e.Button
@@ -119,7 +119,7 @@ Partial Friend Class frmMain
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         ' CByte throws for values outside 0..255, before the range check runs.
-        ibank = CByte(CShort(tsBank.Text))
+        ibank = CByte(Math.Min(Math.Max(CDbl(tsBank.Text), 0), 33))
         If ibank < 0 Or ibank > 32 Then
             ibank = 1
         End If

@@ -106,13 +106,17 @@ Partial Friend Class frmMain
         sysDrive = IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location)
         sysDir = IO.Path.DirectorySeparatorChar & "data" & IO.Path.DirectorySeparatorChar
         drawMainForm()
+        ' A press or double-click on a toolbar box reaches its hosted TextBox (under Mono only that).
+        AddHandler tsBank.TextBox.DoubleClick, AddressOf tsBank_DoubleClick
+        AddHandler tsCueNo.TextBox.DoubleClick, AddressOf tsCueNo_DoubleClick
+        AddHandler tsCueDesc.TextBox.DoubleClick, AddressOf tsCueDesc_DoubleClick1
+        AddHandler tsFadelen.TextBox.MouseDown, AddressOf tsFadelen_MouseDown
         sHistory(1) = "--- frmMain->drawMainForm complete, " & Now
-        ' The cue list comes first, so that the console's options find the chase cues in it.
-        frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
-        sHistory(3) = "--- frmMain->Cue_Default loaded, " & Now
         ' Showing the console runs its Load: options, fader patch, submasters and dgv3Cues rows.
         frmRun.Show()
         sHistory(2) = "--- frmMain->Command Console loaded, " & Now
+        frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
+        sHistory(3) = "--- frmMain->Cue_Default loaded, " & Now
         ' The licence check runs after the options are read, so that what it decides stands.
         isValidReg("belvelio_Lighting")
         sHistory(4) = "--- frmMain->isValidReg complete, " & Now

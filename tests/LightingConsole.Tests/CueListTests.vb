@@ -153,15 +153,15 @@ Public Class CueListTests
                   Assert.Equal(255, CInt(tbarB(2)))
                   Assert.Equal(0, CInt(tbarB(3)))
                   main.tsCueNo.Text = "2"
-                  ProgramFixture.Fire(main.tsCueNo, "OnDoubleClick", EventArgs.Empty)
+                  ProgramFixture.Fire(main.tsCueNo.TextBox, "OnDoubleClick", EventArgs.Empty)
                   Assert.Equal("Half", main.tsCueDesc.Text)
                   Assert.Equal(128, CInt(tbarB(3)))
                   main.tsCueNo.Text = "9"
-                  ProgramFixture.Fire(main.tsCueNo, "OnDoubleClick", EventArgs.Empty)
+                  ProgramFixture.Fire(main.tsCueNo.TextBox, "OnDoubleClick", EventArgs.Empty)
                   Assert.Equal("-", main.tsCueDesc.Text)
                   Cues.CurrentCell = Cues(0, 2)
                   main.tsCueDesc.Text = "Renamed"
-                  ProgramFixture.Fire(main.tsCueDesc, "OnDoubleClick", EventArgs.Empty)
+                  ProgramFixture.Fire(main.tsCueDesc.TextBox, "OnDoubleClick", EventArgs.Empty)
                   Assert.Equal("Renamed", CStr(Cues("ShowName", 2).Value))
               End Sub)
     End Sub
@@ -173,11 +173,11 @@ Public Class CueListTests
                   Dim main As frmMain = Forms.frmMain
                   master = Forms.frmRun.GMfader.Value / 255
                   main.tsFadelen.Text = "2"
-                  ProgramFixture.Fire(main.tsFadelen, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  ProgramFixture.Fire(main.tsFadelen.TextBox, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
                   Assert.Equal("3", main.tsFadelen.Text)
-                  ProgramFixture.Fire(main.tsFadelen, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Right))
+                  ProgramFixture.Fire(main.tsFadelen.TextBox, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Right))
                   Assert.Equal("2", main.tsFadelen.Text)
-                  ProgramFixture.Fire(main.tsFadelen, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Middle))
+                  ProgramFixture.Fire(main.tsFadelen.TextBox, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Middle))
                   Assert.Equal("0", main.tsFadelen.Text)
                   main.tsFadelen.Text = "abc"
                   Assert.Equal("0", main.tsFadelen.Text)

@@ -93,7 +93,7 @@ Public Class MainWindowTests
                   Assert.Equal(Color.BlanchedAlmond, header.BackColor)
                   ' A typed bank and a double-click, then the middle button back to 1.
                   main.tsBank.Text = "3"
-                  ProgramFixture.Fire(main.tsBank, "OnDoubleClick", EventArgs.Empty)
+                  ProgramFixture.Fire(main.tsBank.TextBox, "OnDoubleClick", EventArgs.Empty)
                   Assert.Equal(32, CInt(iOffset))
                   Assert.Equal("33", main.lblBankBeg.Text)
                   ProgramFixture.Press(main.tsBankL, MouseButtons.Middle)
@@ -106,12 +106,20 @@ Public Class MainWindowTests
                   ProgramFixture.Fire(main.tbBank, "OnScroll", EventArgs.Empty)
                   Assert.Equal(64, CInt(iOffset))
                   Assert.Equal("B5", main.lblBank.Text)
+                  ' A wheel notch steps one bank its way.
+                  ProgramFixture.Fire(main.tbBank, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 120))
+                  Assert.Equal(80, CInt(iOffset))
+              End Sub)
+        p.Run(Sub()
+                  Dim main As frmMain = Forms.frmMain
+                  ProgramFixture.Fire(main.tbBank, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 1, 1, -120))
+                  Assert.Equal(64, CInt(iOffset))
                   ProgramFixture.Press(main.tsBankL, MouseButtons.Left)
                   Assert.Equal(48, CInt(iOffset))
                   ProgramFixture.Press(main.tsBankL, MouseButtons.Middle)
                   Assert.Equal("1", main.lblBankBeg.Text)
                   ' A bank out of 1..32 falls back to 1.
-                  main.tsBank.Text = "40"
+                  main.tsBank.Text = "300"
                   Assert.Equal("1", main.tsBank.Text)
               End Sub)
     End Sub
