@@ -96,11 +96,12 @@ Module Module1
 
         numUpDnFade = CSng(frmCueList.dgvCues("Fade", cue).Value)
         numUpDnHold = CSng(frmCueList.dgvCues("Hold", cue).Value)
+        ' The boxes write back to the cue in dgv3Cues, so the new cue goes there first.
+        frmRun.dgv3Cues("cCueName", 1).Value = frmCueList.dgvCues("ShowName", cue).Value
+        frmRun.dgv3Cues("Cue", 1).Value = frmCueList.dgvCues("Cue", cue).Value
         frmRun.NumUpDownFade.Value = numUpDnFade
         frmRun.NumUpDownHold.Value = numUpDnHold
 
-        frmRun.dgv3Cues("cCueName", 1).Value = frmCueList.dgvCues("ShowName", cue).Value
-        frmRun.dgv3Cues("Cue", 1).Value = frmCueList.dgvCues("Cue", cue).Value
         fadeLen = frmRun.NumUpDownFade.Value * 1000
         holdTime = frmRun.NumUpDownHold.Value * 1000
         For iC = 0 To 512 - 1
@@ -137,11 +138,14 @@ Err_loadSceneA:
 
         numUpDnFadeB = CSng(frmCueList.dgvCues("Fade", cue).Value)
         numUpDnHoldB = CSng(frmCueList.dgvCues("Hold", cue).Value)
-        frmRun.NumUpDownFadeB.Value = numUpDnFadeB
-        frmRun.NumUpDownHoldB.Value = numUpDnHoldB
-
+        ' The boxes write back to the cue in dgv3Cues, so the new cue goes there first; their
+        ' findCueRow moves iNextCueRow, which cue may be, so it is kept.
         frmRun.dgv3Cues("cCueName", 2).Value = frmCueList.dgvCues("ShowName", cue).Value
         frmRun.dgv3Cues("Cue", 2).Value = frmCueList.dgvCues("Cue", cue).Value
+        Dim keepNext As Short = iNextCueRow
+        frmRun.NumUpDownFadeB.Value = numUpDnFadeB
+        frmRun.NumUpDownHoldB.Value = numUpDnHoldB
+        iNextCueRow = keepNext
 
         For iC = 0 To 512 - 1
             tbarB(iC) = 0

@@ -180,7 +180,12 @@ Partial Friend Class frmCueList
             End If
         Next I
 
-        dsCueXML.ReadXml(filename)
+        ' An empty channel element is a null level (Mono's reader throws on it), marked as such.
+        Dim cueDoc As XDocument = XDocument.Load(filename)
+        For Each empty As XElement In cueDoc.Root.Descendants().Where(Function(x) x.IsEmpty And x.Name.LocalName.StartsWith("f")).ToList()
+            empty.SetAttributeValue(XName.Get("nil", "http://www.w3.org/2001/XMLSchema-instance"), "true")
+        Next
+        dsCueXML.ReadXml(cueDoc.CreateReader())
         dgvCues.DataSource = dsCueXML.Tables(0)
         ', Unit has int8s only 
         dgvCues.RowHeadersWidth = 25
@@ -276,7 +281,7 @@ errLoadCueList:
                     ' Removing the column from the bound table also removes the grid column.
                     dsCueXML.Tables("CueList").Columns.Remove(dgvCues.Columns(col).Name)
                     rebindCues()
-                    cueFaders = dgvCues.ColumnCount
+                    cueFaders -= 1
                 End If
             Next col
         End If
@@ -394,7 +399,7 @@ errLoadCueList:
         If dupCol >= 0 Then
             MsgBox("Column already exists!")
         Else
-            dsCueXML.Tables("CueList").Columns.Add(newVal)
+            dsCueXML.Tables("CueList").Columns.Add(newVal, GetType(System.Byte))
             ApplyDGVstyle(newVal)
             ' The table's full column count is passed, so a scrub that removes nothing shows no
             ' message.
@@ -473,7 +478,7 @@ errLoadCueList:
         getCueFaders(cueFaders)
     End Sub
     Private Sub mnucc64_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnucc64.Click
-        If mnucc64.Selected Then cueFaders = 64
+        If mnucc64.Checked Then cueFaders = 64
         getCueFaders(cueFaders)
     End Sub
     Private Sub mnucc128_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnucc128.Click
@@ -570,12 +575,11 @@ errLoadCueList:
         dsCueXML.Tables("CueList").Columns.Item(3).DataType = GetType(System.String)
         dsCueXML.Tables("CueList").Columns.Item(3).DefaultValue = ""
         ' MAKE COL NAMES
-        If dmxFc = dmxLc Then dmxLc = dmxLc + 1
-        ' Columns are named from First+1 to Last. For example, First 1 and Last 8 give seven
-        ' columns named 2 to 8, and First = Last = 5 gives one column named 6.
-        For Col = 4 To dmxLc - dmxFc + 3
+        ' Columns are named from First to Last. For example, First 1 and Last 8 give eight
+        ' columns named 1 to 8, and First = Last = 5 gives one column named 5.
+        For Col = 4 To dmxLc - dmxFc + 4
             ' need to start at offset = 4, cuz base Cue,Fade,Hold,Text are yet to be added
-            dsCueXML.Tables("CueList").Columns.Add(Col + dmxFc - 3)
+            dsCueXML.Tables("CueList").Columns.Add(Col + dmxFc - 4)
             dsCueXML.Tables("CueList").Columns.Item(Col).DataType = GetType(System.Byte)
             dsCueXML.Tables("CueList").Columns.Item(Col).DefaultValue = 0
         Next Col
@@ -655,7 +659,7 @@ errLoadCueList:
                 If lastA - 1 <> Col Then
                     Dim colAsStr As String = CStr(Col + 1)
                     ' Note dgv col name = chan +1
-                    dsCueXML.Tables("CueList").Columns.Add(colAsStr)
+                    dsCueXML.Tables("CueList").Columns.Add(colAsStr, GetType(System.Byte))
                     ApplyDGVstyle(colAsStr)
                 End If
             End If
@@ -687,7 +691,7 @@ errLoadCueList:
                 If lastA - 1 <> Col Then
                     Dim colAsStr As String = CStr(Col + 1)
                     ' Note dgv col name = chan +1
-                    dsCueXML.Tables("CueList").Columns.Add(colAsStr)
+                    dsCueXML.Tables("CueList").Columns.Add(colAsStr, GetType(System.Byte))
                     ApplyDGVstyle(colAsStr)
                 End If
             End If
@@ -712,6 +716,12 @@ errLoadCueList:
     ''' <summary>Binds the grid again, so that its columns follow the table's.</summary>
     Private Sub rebindCues()
         dgvCues.DataSource = Nothing
+        ' Channel columns in channel order, placed from the left (Mono's grid does not move a
+        ' column for its DisplayIndex).
+        Dim channels As List(Of DataColumn) = dsCueXML.Tables("CueList").Columns.Cast(Of DataColumn)().Skip(4).OrderBy(Function(c) Val(c.ColumnName)).ToList()
+        For k As Integer = 0 To channels.Count - 1
+            channels(k).SetOrdinal(k + 4)
+        Next
         dgvCues.DataSource = dsCueXML.Tables("CueList")
     End Sub
 

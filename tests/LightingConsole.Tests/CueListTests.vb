@@ -41,11 +41,12 @@ Public Class CueListTests
         p.Run(Sub() Forms.frmCueList.mnuNewCueList.PerformClick())
         Assert.Contains("DMX channel must be between 1-512 and Last channel must be >= First channel", p.Shown())
         p.Run(Sub() Assert.Equal(20, Cues.ColumnCount))
-        p.InputAnswers.Enqueue("1") : p.InputAnswers.Enqueue("8") : p.InputAnswers.Enqueue("3")
+        p.InputAnswers.Enqueue("17") : p.InputAnswers.Enqueue("24") : p.InputAnswers.Enqueue("3")
         p.Run(Sub()
                   Forms.frmCueList.mnuNewCueList.PerformClick()
                   Assert.Equal(3, Cues.RowCount)
-                  Assert.Equal(4 + 7, Cues.ColumnCount)
+                  Assert.Equal({"17", "24"}, {Cues.Columns(4).Name, Cues.Columns(Cues.ColumnCount - 1).Name})
+                  Assert.Equal(4 + 8, Cues.ColumnCount)
                   Assert.Equal(" Row 3", CStr(Cues(3, 2).Value))
               End Sub)
     End Sub
@@ -80,36 +81,48 @@ Public Class CueListTests
               End Sub)
         Assert.Contains("Column already exists!", p.Shown())
         p.Run(Sub()
-                  ' A level outside 0..255 becomes 0 when the edit ends.
+                  ' Typed into the added column, a level outside 0..255 or a non-number is refused.
                   Dim col As Integer = Cues.Columns("20").Index
-                  Cues(col, 0).Value = "300"
-                  ProgramFixture.Fire(Cues, "OnCellEndEdit", New DataGridViewCellEventArgs(col, 0))
+                  For Each typed As String In {"300", "abc"}
+                      Cues.CurrentCell = Cues(col, 0)
+                      Cues.BeginEdit(True)
+                      Cues.EditingControl.Text = typed
+                      Cues.EndEdit()
+                      Cues.CancelEdit()
+                  Next
                   Assert.Equal(0, CInt(Cues(col, 0).Value))
                   Cues.CurrentCell = Cues(col, 0)
                   Forms.frmCueList.mnuDeleteColumn.PerformClick()
                   Assert.False(Cues.Columns.Contains("20"))
-                  Forms.frmCueList.mnucc32.PerformClick()
-                  Assert.Equal(32, CInt(cueFaders))
-                  Assert.True(Forms.frmCueList.mnucc32.Checked And Not Forms.frmCueList.mnucc16.Checked)
-                  ' A non-number in a level cell: the grid reports a data error.
-                  GetType(DataGridView).GetMethod("OnDataError", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Cues,
-                      New Object() {False, New DataGridViewDataErrorEventArgs(New FormatException(), 4, 0, DataGridViewDataErrorContexts.Commit)})
+                  Forms.frmCueList.mnucc64.PerformClick()
+                  Assert.Equal(64, CInt(cueFaders))
+                  Assert.True(Forms.frmCueList.mnucc64.Checked And Not Forms.frmCueList.mnucc16.Checked)
+                  Forms.frmCueList.mnucc16.PerformClick()
               End Sub)
-        Assert.Contains("Enter a number between 0-255", p.Shown())
+        Assert.Equal(2, p.Shown().Where(Function(m) m = "Enter a number between 0-255").Count())
     End Sub
 
     <Fact>
     Public Sub RemovesNullColumnsWhenAsked()
         Dim file As String = Path.Combine(Path.GetTempPath(), "Cue_nulls.xml")
-        IO.File.WriteAllText(file, "<NewDataSet><CueList><Cue>1</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>a</ShowName><f1>9</f1></CueList>" &
-                             "<CueList><Cue>2</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>b</ShowName><f1>8</f1><f2 /></CueList></NewDataSet>")
+        ' Channels out of order; channel 2 empty in every row, channel 3 in the second.
+        IO.File.WriteAllText(file, "<NewDataSet><CueList><Cue>1</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>a</ShowName><f3>7</f3><f1>9</f1><f2 /></CueList>" &
+                             "<CueList><Cue>2</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>b</ShowName><f3 /><f1>8</f1><f2 /></CueList></NewDataSet>")
         p.Run(Sub()
                   Forms.frmCueList.mnuDeleteNullCols.Checked = True
                   Forms.frmCueList.loadCueList(file)
-                  Assert.Equal(5, Cues.ColumnCount)
-                  Assert.Equal("1", Cues.Columns(4).Name)
+                  Assert.Equal(6, Cues.ColumnCount)
+                  Assert.Equal(New Decimal() {1, 2}, Enumerable.Range(0, Cues.RowCount).Select(Function(r) CDec(Cues(0, r).Value)).ToArray())
+                  Assert.Equal(0, CInt(Cues("3", 1).Value))
               End Sub)
-        Assert.Contains(p.Shown(), Function(m) m.StartsWith("FYI"))
+        Assert.Contains("FYI, 1 null column(s) were removed from cuelist", p.Shown())
+        ' Columns show in channel order, also after one is added.
+        p.InputAnswers.Enqueue("2")
+        p.Run(Sub()
+                  Forms.frmCueList.mnuDeleteNullCols.Checked = False
+                  Forms.frmCueList.mnuAddNewCol.PerformClick()
+                  Assert.Equal({"1", "2", "3"}, Cues.Columns.Cast(Of DataGridViewColumn)().Skip(4).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.Name).ToArray())
+              End Sub)
     End Sub
 
     <Fact>
@@ -120,7 +133,13 @@ Public Class CueListTests
                   Assert.Equal(0, Forms.frmMain.tBar_1.Value)
                   Assert.Equal("3", CStr(Forms.frmRun.dgv3Cues("Cue", 1).Value))
                   Assert.StartsWith("Last send, Cue 3 [Odds], Bank A", Forms.frmCueList.lblCueLoaded.Text)
+                  ' Loading a cue leaves the other cues' fade and hold, and the next cue row, as they were.
+                  iNextCueRow = 1
+                  loadSceneB(iNextCueRow)
+                  Assert.Equal(1, CInt(iNextCueRow))
+                  Assert.Equal(128, CInt(tbarB(5)))
                   ProgramFixture.Fire(Cues, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 3))
+                  Assert.Equal(New Decimal() {2, 3, 2, 1, 0, 2, 0, 0}, Enumerable.Range(0, 8).Select(Function(k) CDec(Cues(1 + k \ 4, k Mod 4).Value)).ToArray())
                   Assert.Equal({0, 255, 0, 255}, Enumerable.Range(0, 4).Select(Function(c) CInt(tbarB(c))).ToArray())
                   Assert.Equal("4", CStr(Forms.frmRun.dgv3Cues("Cue", 2).Value))
                   Assert.StartsWith("Last send, Cue 4 [Evens], Bank B", Forms.frmCueList.lblCueLoaded.Text)
