@@ -130,7 +130,7 @@ Err_loadSceneA:
         Resume Exit_loadSceneA
     End Sub
 
-    Sub loadSceneB(ByRef cue As Short)
+    Sub loadSceneB(ByVal cue As Short)
         On Error GoTo Err_loadSceneB
         Dim iC As Short, i As Short
 
@@ -139,13 +139,12 @@ Err_loadSceneA:
         numUpDnFadeB = CSng(frmCueList.dgvCues("Fade", cue).Value)
         numUpDnHoldB = CSng(frmCueList.dgvCues("Hold", cue).Value)
         ' The boxes write back to the cue in dgv3Cues, so the new cue goes there first; their
-        ' findCueRow moves iNextCueRow, which cue may be, so it is kept.
+        ' findCueRow moves iNextCueRow, which stays on scene B's row, for the cue after it.
         frmRun.dgv3Cues("cCueName", 2).Value = frmCueList.dgvCues("ShowName", cue).Value
         frmRun.dgv3Cues("Cue", 2).Value = frmCueList.dgvCues("Cue", cue).Value
-        Dim keepNext As Short = iNextCueRow
         frmRun.NumUpDownFadeB.Value = numUpDnFadeB
         frmRun.NumUpDownHoldB.Value = numUpDnHoldB
-        iNextCueRow = keepNext
+        iNextCueRow = cue
 
         For iC = 0 To 512 - 1
             tbarB(iC) = 0
