@@ -240,7 +240,7 @@ Partial Friend Class frmRun
 
         ' For an empty file, the grid stays bound to the empty table and none of the column sizing
         ' below is applied.
-        If dgvFaderPatch.Rows.Count = 0 Then
+        If dsPatchxml.Tables("Patch").Rows.Count = 0 Then
             MsgBox("Data error, No rows in selected file")
             Exit Sub
         End If
@@ -510,20 +510,15 @@ Partial Friend Class frmRun
         ' The button caption is the submaster number 1 to 8, set in loadFrmRun, and it is used
         ' directly as the smValues index.
         Dim idxSubMst As Short = sender.text
+        Dim bar As TrackBar = CType(Controls.Find("tbSubM" & idxSubMst, True)(0), TrackBar)
         ' A bump acts as a toggle. A level above 177 drops to 0, and anything else goes to full.
         ' Example: 178 becomes 0 and 177 becomes 255.
-        Dim toggleValue As Short = IIf(smValues(idxSubMst) > 177, 0, 255)
+        Dim toggleValue As Short = IIf(bar.Value > 177, 0, 255)
         smValues(idxSubMst) = toggleValue
-        ' All eight faders are rewritten from smValues, so every trackbar stays in step with the
-        ' array, not only the bumped one.
-        tbSubM1.Value = smValues(1)
-        tbSubM2.Value = smValues(2)
-        tbSubM3.Value = smValues(3)
-        tbSubM4.Value = smValues(4)
-        tbSubM5.Value = smValues(5)
-        tbSubM6.Value = smValues(6)
-        tbSubM7.Value = smValues(7)
-        tbSubM8.Value = smValues(8)
+        ' Only this submaster moves, and as by hand: its MouseDown loads its cue, its Scroll mixes.
+        bar.Value = toggleValue
+        loadSMcueArray(Controls.Find("txtSM" & idxSubMst, True)(0).Tag)
+        Me.GetType().GetMethod("tbSubM" & idxSubMst & "_Scroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, New Object() {bar, EventArgs.Empty})
     End Sub
 
 #End Region

@@ -435,10 +435,9 @@ Partial Friend Class frmRun
 
         numUDMbeg.Value = CShort(optionSettings.Item("MasterFirstChan"))
         numUDMend.Value = CShort(optionSettings.Item("MasterLastChan"))
-        ' The idle cues are passed through CShort, so a non-numeric entry in the file raises an
-        ' InvalidCastException.
-        txtIdleCue.Text = CShort(optionSettings.Item("MasterIdleCue"))
-        txtIdleCcue.Text = CShort(optionSettings.Item("ChaseIdleCue"))
+        ' The idle cues are cue numbers, such as 20.1, and read back as saved.
+        txtIdleCue.Text = optionSettings.Item("MasterIdleCue")
+        txtIdleCcue.Text = optionSettings.Item("ChaseIdleCue")
 
         ds.Dispose()
         tbl.Dispose()

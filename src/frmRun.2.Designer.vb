@@ -245,7 +245,7 @@ Partial Class frmRun
         Me.gbTest.TabIndex = 86
         Me.gbTest.TabStop = False
         Me.gbTest.Tag = "16"
-        Me.gbTest.Text = " 16 faders"
+        Me.gbTest.Text = " 16 Faders"
         Me.ToolTip1.SetToolTip(Me.gbTest, "Toggle either all '512' or selected 'Fader' bank channels to update")
         '
         'btnSetAll

@@ -195,11 +195,16 @@ Public Class ConsoleTests
                       ProgramFixture.Fire(run.tbSubM1, "OnScroll", EventArgs.Empty)
                       Assert.Equal(mode(2), CInt(dmxdata(0)))
                   Next
-                  smValues(2) = 0
+                  ' A bump toggles its own submaster, and its cue (2, at 128) follows; the others stay.
+                  run.tbSubM3.Value = 64
                   ProgramFixture.Click(run.smBtns(2))
                   Assert.Equal(255, run.tbSubM2.Value)
+                  Assert.Equal(128, CInt(dmxdata(0)))
+                  Assert.Equal(64, run.tbSubM3.Value)
                   ProgramFixture.Click(run.smBtns(2))
                   Assert.Equal(0, run.tbSubM2.Value)
+                  Assert.Equal(0, CInt(dmxdata(0)))
+                  run.tbSubM3.Value = 0
               End Sub)
         p.FileAnswers.Enqueue(file)
         p.Run(Sub()
@@ -245,19 +250,19 @@ Public Class ConsoleTests
     Public Sub TestLevelsCycleModesAndSetAll()
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
-                  run.gbTest.Text = " 512 DMX "
                   run.numUDsetAll.Value = 40
                   Dim seen As New List(Of String)
-                  For n As Integer = 1 To 4
+                  For n As Integer = 1 To 2
                       ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
                       seen.Add(CStr(run.gbTest.Tag))
                   Next
-                  Assert.Equal({"512+", "16", "16+", "512"}, seen.ToArray())
+                  Assert.Equal({"16+", "512"}, seen.ToArray())
                   ProgramFixture.Click(run.btnSetAll)
                   Assert.True(dmxdata.Take(512).All(Function(b) b = 40))
                   ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
                   ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
                   ProgramFixture.Fire(run.gbTest, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.Equal("16+", CStr(run.gbTest.Tag))
                   tbar(20) = 1
                   run.numUDsetAll.Value = 90
                   ProgramFixture.Click(run.btnSetAll)
@@ -298,10 +303,14 @@ Public Class ConsoleTests
         p.Run(Sub()
                   ProgramFixture.Click(Forms.frmRun.btnLoadF)
                   Assert.Equal(True, CBool(Forms.frmRun.dgvFaderPatch("Disable", 1).Value))
+                  ' A file with no Patch rows is refused.
+                  IO.File.WriteAllText(file, "<NewDataSet />")
+                  Forms.frmRun.loadFAssigns(file)
                   Forms.frmRun.loadFAssigns()
                   Array.Clear(tPatch, 0, tPatch.Length)
                   Forms.frmRun.numUDMend.Value = 512
               End Sub)
+        Assert.Contains("Data error, No rows in selected file", p.Shown())
     End Sub
 
     <Fact>
@@ -314,6 +323,7 @@ Public Class ConsoleTests
                   run.txtCue2.Text = "3"
                   run.txtIC4.Text = "IC four"
                   run.txtIdleCue.Text = "4"
+                  run.txtIdleCcue.Text = "2.1"
                   ProgramFixture.Click(run.btnSaveKeys)
                   run.numUDCeiling.Value = 250
                   run.txtCue2.Text = "2"
@@ -324,6 +334,7 @@ Public Class ConsoleTests
                   Assert.Equal("3", run.txtCue2.Text)
                   Assert.Equal("IC four", run.txtIC4.Text)
                   Assert.Equal("4", run.txtIdleCue.Text)
+                  Assert.Equal("2.1", run.txtIdleCcue.Text)
                   ' The shipped options go back for the next run.
                   run.numUDCeiling.Value = 250
                   run.txtCue2.Text = "2"
