@@ -407,7 +407,7 @@ Partial Friend Class frmRun
         iIncrement = (numUDIncrement.Value)
     End Sub
 
-    Private Sub txtCue2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCue2.TextChanged
+    Private Sub txtCue2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCue2.TextChanged, txtCue1.TextChanged
         ' Text set while the form is hidden, such as during start-up, must not trigger a reload
         ' from a cue list that may not be filled yet.
         If Me.Visible = False Then Exit Sub

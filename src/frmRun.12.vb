@@ -69,7 +69,7 @@ Partial Friend Class frmRun
                 lblSync.Text = "belvelio " + VB.Str(VB.Int(60000 / chaseDJtime + 0.5)) + " bpm"
             End If
 
-            TimerWatch.Interval = 60000 / chaseDJtime
+            TimerWatch.Interval = chaseDJtime
             TimerWatch.Start()                                      'MUST reset timer interval so BELVELIO uses UXP playlist time
 
         Else

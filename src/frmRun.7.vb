@@ -595,11 +595,11 @@ tErr:
             End If
 
 
-            ' A failure here leaves the watch started but TimerWatch not running.
+            ' A failure here waits: the watch and TimerWatch run idle, and the chase starts when the
+            ' file changes to Playing.
             If Not ParseWatchState() Then
                 lblComputer.Text = "waiting pws"
                 ToolTip1.SetToolTip(lblWatchFolder, "failed ParseWatchState")
-                Exit Sub
             End If
             If chaseTime < 5 Then chaseTime = 500
             TimerWatch.Start()
@@ -612,6 +612,7 @@ tErr:
             iddjChaseBeg = numUDBeg.Value - 1
             iWatch = 0
             bWatch = True
+            bPreset = False
         End If
     End Sub
 

@@ -159,14 +159,17 @@ Public Class ChaseTests
               End Sub)
         watch()
         Assert.Contains("Unable to find public 'belvelio' directory on  selected computer, see 'Log'.", p.Shown())
-        ' The console creates the missing state file, stopped, and replaces a stale one.
+        ' A preset chase's tick, such as one during that message, leaves its flag set.
+        p.Run(Sub() bPreset = True)
+        ' The console creates the missing state file, stopped, and replaces a stale one; it waits.
         IO.Directory.CreateDirectory(share)
         watch()
         Assert.Contains("<Running>Stopped</Running>", IO.File.ReadAllText(file))
         IO.File.SetLastWriteTime(file, Now.AddHours(-2))
         watch()
         p.Run(Sub()
-                  Assert.False(Forms.frmRun.TimerWatch.Enabled)
+                  Assert.True(Forms.frmRun.TimerWatch.Enabled)
+                  Assert.Equal("waiting pws", Forms.frmRun.lblComputer.Text)
                   Assert.Contains(Forms.frmRun.lbHistory.Items.Cast(Of String), Function(h) h.StartsWith("Expired Watchfile updated (120 minutes)"))
               End Sub)
         Dim state As Action(Of String, Integer) =
@@ -176,13 +179,10 @@ Public Class ChaseTests
                 ' The watcher listens for attribute changes: the writer stamps the file.
                 IO.File.SetLastWriteTime(file, Now)
             End Sub
-        ' Tango at 120 bpm: every chase channel takes one level and steps down together.
+        ' The DJ program plays Tango at 120 bpm: the waiting watch chases, every chase channel at
+        ' one level, stepping down together.
         state("Tango", 120)
-        watch()
-        p.Run(Sub()
-                  Assert.Equal("Tango", Forms.frmRun.lblGenre.Text)
-                  Assert.Equal(500, Forms.frmRun.TimerWatch.Interval)
-              End Sub)
+        p.WaitFor(Function() Forms.frmRun.lblGenre.Text = "Tango" AndAlso Forms.frmRun.TimerWatch.Interval = 500)
         Dim level As Byte
         p.WaitFor(Function()
                       level = dmxdata(0)
