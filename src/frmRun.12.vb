@@ -362,7 +362,7 @@ L0:
         TimerWatch.Stop()
         bInTrigger = False                                              'flag checked in Cue timer
         bInEFX = False
-        If TimerMusic.Enabled Then               'kill it
+        If TimerMusic.Enabled Or btnEnableMT.Text = "Stop" Then               'kill it, paused or not
             pbInEFX.Visible = False
             pbTactive.Visible = False
             pbTidle.Visible = False

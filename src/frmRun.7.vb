@@ -55,8 +55,8 @@ Partial Friend Class frmRun
                 ' For wall time, mMod holds the start date and EndTime the seconds after it, e.g.
                 ' 20:00:00 plus 90 gives 20:01:30.
                 TriggerOutWT = DateAdd(DateInterval.Second, dgvMedia.Item("EndTime", iCurrRow).Value, TriggerInWT)
-                ' Only true when EndTime is negative.
-                If TriggerOutWT < TriggerInWT Then
+                ' True when EndTime is 0 or negative.
+                If TriggerOutWT <= TriggerInWT Then
                     'set EndTime = BegTime to halt editing of EndTime and activate intriggering
                     TriggerOutWT = DateAdd(DateInterval.Second, 1, TriggerInWT) ' one sec later
                 End If
@@ -117,7 +117,7 @@ tErr:
         Select Case efx.ToLower
             Case "bubble up"
                 For I = 0 To mainFaders - 1
-                    tbar(I + iOffset) = tbarB(I)
+                    tbar(I + iOffset) = tbarB(I + iOffset)
                 Next
                 frmMain.setFaders(True, 0, 512)
                 frmMain.setDMXlevels(True, 0, 512)
@@ -337,9 +337,6 @@ tErr:
                 Exit For
             End If
         Next
-        lbHistory.Items.Add("New trigger row " & dgvMedia.Item("Num", iNxtRow).Value & ", T-" &
-                             inTrigger & " = " & bInTrigger)
-        lblTriggerStatus.Text = "New trigger set #" & dgvMedia.Item("Num", iNxtRow).Value & ", awaiting dispatch"
         lblTriggerStatus2.Text = ""
         bInTrigger = False
         Select Case iNxtRow
@@ -353,7 +350,9 @@ tErr:
                 lblTriggerStatus.Text = "Failed to advance to next trigger " & dgvMedia.Item("Num", iNxtRow).Value
                 timerMusicStop("Failed, TriggerOut, Cue failed to advance")
             Case Else
-                ' set up next row trigger goals
+                ' set up next row trigger goals; a finished run has no next row to name
+                lbHistory.Items.Add("New trigger row " & dgvMedia.Item("Num", iNxtRow).Value & ", T-" &
+                                     inTrigger & " = " & bInTrigger)
                 iCurrRow = iNxtRow
                 lblTriggerStatus.Text = "New trigger set #" & dgvMedia.Item("Num", iNxtRow).Value & ", awaiting dispatch"
                 TimerMusic.Start()
@@ -510,7 +509,9 @@ tErr:
 
             Case 4, 5
                 ' Times are captured only while playing, rounded to 0.1 s, e.g. 63.47 becomes
-                ' 63.5.
+                ' 63.5. An editor that the double-click opened (Mono) is closed first, so that
+                ' its old text is not written back.
+                dgvMedia.CancelEdit()
                 If e.ColumnIndex = 4 And wmp1.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                     ' get media player current return time, set time cell Begin time
                     dgvMedia.Item("BegTime", e.RowIndex).Value = Math.Round(wmp1.Ctlcontrols.currentPosition, 1)

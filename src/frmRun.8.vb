@@ -111,8 +111,8 @@ Partial Class frmRun
         Dim strArray() As String
 
 
-        'Retrieve the filename from the drop data(VB)
-        strArray = CType(e.Data.GetData("FileNameW"), String())
+        'Retrieve the filename from the drop data(VB), in the file-drop form that Windows and Mono both give
+        strArray = CType(e.Data.GetData(DataFormats.FileDrop), String())
 
         ' Only the first dropped file is used; any other files in the drop are ignored.
         sFileName = strArray(0)
@@ -125,6 +125,8 @@ Partial Class frmRun
         ' The last three characters are swapped for "xml", so show.mp3 pairs with show.xml. This
         ' only lines up for three-letter extensions.
         Dim hit As String = Mid(sFileName, 1, sFileName.Length - 3) & "xml"
+        ' Set before the triggers load, since the picker writes into the current trigger row.
+        DateTimePicker1.Value = Now
 
         If My.Computer.FileSystem.FileExists(hit) Then
             loadMedia(hit)
@@ -134,7 +136,6 @@ Partial Class frmRun
             loadMedia(sysDrive & sysDir & "trigger_default.xml")
         End If
 
-        DateTimePicker1.Value = Now
         DateTimePicker1.Visible() = True
     End Sub
 

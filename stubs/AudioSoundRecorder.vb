@@ -124,7 +124,14 @@ Namespace Global.AudioSoundRecorder
         Public Function RecorderStart(ByVal nSampleRate As Integer, ByVal nChannels As Short, ByVal nBits As Short, ByVal strOutputPath As String) As enumErrorCodes
             RecorderStop()
             If String.IsNullOrEmpty(WavPath) OrElse Not IO.File.Exists(WavPath) Then Return enumErrorCodes.enFILE_NOT_FOUND
-            Using reader As New WaveFileReader(WavPath)
+            Dim reader As WaveFileReader
+            Try
+                reader = New WaveFileReader(WavPath)
+            Catch ex As Exception
+                ' An input that cannot be opened as sound: the device is refused.
+                Return enumErrorCodes.enINVALID_DEVICE
+            End Try
+            Using reader
                 Dim provider As ISampleProvider = reader.ToSampleProvider()
                 Dim channels As Integer = provider.WaveFormat.Channels
                 sampleRate = provider.WaveFormat.SampleRate

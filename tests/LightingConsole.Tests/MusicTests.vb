@@ -18,7 +18,7 @@ Public Class MusicTests
 
     Private Sub Drop(ByVal file As String)
         p.Run(Sub() ProgramFixture.Fire(Forms.frmRun.txtFileName, "OnDragDrop",
-                  New DragEventArgs(New DataObject("FileNameW", New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
+                  New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)))
     End Sub
 
     <Fact>
@@ -27,6 +27,9 @@ Public Class MusicTests
         p.Run(Sub()
                   Assert.Equal(song, Forms.frmRun.wmp1.URL)
                   Assert.Equal("cue 3", CStr(Forms.frmRun.dgvMedia("Description", 1).Value))
+                  ' The drop leaves the first trigger as the file has it.
+                  Assert.Equal(0.6F, CSng(Forms.frmRun.dgvMedia("EndTime", 0).Value))
+                  Assert.Equal("-", CStr(Forms.frmRun.dgvMedia("mMod", 0).Value))
                   IO.File.Delete(Path.ChangeExtension(song, "xml"))
                   Forms.frmRun.dgvMedia("Description", 1).Value = "changed"
                   ProgramFixture.Click(Forms.frmRun.btnXML_SavM)
@@ -97,7 +100,11 @@ Public Class MusicTests
                   Assert.Equal(CByte(0), dmxdata(1))
                   Forms.frmRun.wmp1.Ctlcontrols.play()
                   Forms.frmRun.wmp1.Ctlcontrols.currentPosition = 12.34
+                  ' Under Mono a real double-click opens the cell's editor first; leaving the cell keeps the time.
+                  g.CurrentCell = g(4, 1)
+                  g.BeginEdit(True)
                   ProgramFixture.Fire(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(4, 1))
+                  g.CurrentCell = g(0, 1)
                   Assert.Equal(12.3F, CSng(g("BegTime", 1).Value))
               End Sub)
     End Sub
@@ -109,12 +116,14 @@ Public Class MusicTests
             Function(n, efx, trigger, beg, en, mmod) "<Cue><Num>" & n & "</Num><Description>r</Description><EFX>" & efx &
                 "</EFX><BegTime>" & beg & "</BegTime><EndTime>" & en & "</EndTime><Trigger>" & trigger &
                 "</Trigger><FadeIn>0</FadeIn><Cue>0</Cue><mMod>" & mmod & "</mMod></Cue>"
+        ' A wall-time row with End 0, as the trigger list gives it, runs its effect (cue 3).
         IO.File.WriteAllText(Path.ChangeExtension(show, "xml"), "<NewDataSet>" &
-            row(1, "pause", "musictime", 0.5, 3, "-") &
-            row(2, "start mp", "walltime", 0, 5, CStr(Now.AddSeconds(4))) &
-            row(3, "flash", "musictime", 1, 4, "Level=200 , Repeat=02, Interval=300") &
-            row(4, "mic", "musictime", 2, 3.5, "Mic Sensitive=4") &
-            row(5, "cut mp", "musictime", 4, 9, "-") & "</NewDataSet>")
+            row(1, "cue", "walltime", 0, 0, CStr(Now.AddSeconds(1))).Replace("<Cue>0</Cue>", "<Cue>3</Cue>") &
+            row(2, "pause", "musictime", 0.5, 3, "-") &
+            row(3, "start mp", "walltime", 0, 5, CStr(Now.AddSeconds(4))) &
+            row(4, "flash", "musictime", 1, 4, "Level=200 , Repeat=02, Interval=300") &
+            row(5, "mic", "musictime", 2, 3.5, "Mic Sensitive=4") &
+            row(6, "cut mp", "musictime", 4, 9, "-") & "</NewDataSet>")
         Drop(show)
         p.Run(Sub()
                   Forms.frmRun.dgvMedia.CurrentCell = Forms.frmRun.dgvMedia(0, 0)
@@ -139,15 +148,19 @@ Public Class MusicTests
         p.Run(Sub()
                   Assert.Equal(3, Forms.frmRun.wmp1.settings.volume)
                   Assert.Equal("Finished, processing complete. At your service.", Forms.frmRun.lblTriggerStatus.Text)
-                  For i As Integer = 0 To 4
+                  Assert.DoesNotContain(Forms.frmRun.lbHistory.Items.Cast(Of String), Function(h) h.StartsWith("Error in TriggerOut"))
+                  For i As Integer = 0 To 5
                       Assert.True(CBool(Forms.frmRun.dgvMedia("mTag", i).Value))
                   Next
+                  Assert.Contains("#1 - InTrigger EFX Cue 3", Forms.frmRun.lbHistory.Items.Cast(Of String))
                   ProgramFixture.Click(Forms.frmRun.btnReset)
                   Assert.False(CBool(Forms.frmRun.dgvMedia("mTag", 4).Value))
                   Assert.Equal(0, Forms.frmRun.dgvMedia.CurrentRow.Index)
-                  ' Stop ends a run at once.
+                  ' Stop ends a run at once, paused or not.
                   ProgramFixture.Click(Forms.frmRun.btnEnableMT)
+                  ProgramFixture.Click(Forms.frmRun.btnTrigPause)
                   ProgramFixture.Click(Forms.frmRun.btnEnableMT)
+                  Assert.Equal("Run", Forms.frmRun.btnEnableMT.Text)
                   Assert.False(Forms.frmRun.TimerMusic.Enabled)
                   Assert.Equal(WMPLib.WMPPlayState.wmppsStopped, Forms.frmRun.wmp1.playState)
               End Sub)
