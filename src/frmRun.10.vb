@@ -236,6 +236,11 @@ Partial Friend Class frmRun
         dsPatchxml.Tables("Patch").Columns(2).DataType = GetType(System.Boolean)
 
         dsPatchxml.ReadXml(fileName)
+        ' Rows in fader order, set once: a grid sorted on a bound column re-sorts an edited row,
+        ' which under Mono ends the program when the edit moves it.
+        For Each byFader As DataRow In dsPatchxml.Tables("Patch").Select("", "Fader")
+            dsPatchxml.Tables("Patch").ImportRow(byFader) : byFader.Delete()
+        Next
         dgvFaderPatch.DataSource = dsPatchxml.Tables("Patch")
 
         ' For an empty file, the grid stays bound to the empty table and none of the column sizing
@@ -261,7 +266,6 @@ Partial Friend Class frmRun
                 .Columns(2).Width = 50
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 .CurrentCell = .Rows(1).Cells(0)
-                .Sort(.Columns.Item(0), System.ComponentModel.ListSortDirection.Ascending)
 
                 lblXMfile.Text = GetName(ofd_fPatch.FileName)
             Else

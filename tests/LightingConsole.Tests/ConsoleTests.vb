@@ -307,6 +307,14 @@ Public Class ConsoleTests
                   IO.File.WriteAllText(file, "<NewDataSet />")
                   Forms.frmRun.loadFAssigns(file)
                   Forms.frmRun.loadFAssigns()
+                  ' A fader typed into the first row, above the second's, is kept when the cell is left.
+                  Dim patch As DataGridView = Forms.frmRun.dgvFaderPatch
+                  patch.CurrentCell = patch(0, 0)
+                  patch.BeginEdit(True)
+                  patch.EditingControl.Text = "3"
+                  patch.CurrentCell = patch(1, 0)
+                  Assert.Equal(3, CInt(patch("Fader", 0).Value))
+                  Forms.frmRun.loadFAssigns()
                   Array.Clear(tPatch, 0, tPatch.Length)
                   Forms.frmRun.numUDMend.Value = 512
               End Sub)
