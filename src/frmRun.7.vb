@@ -337,6 +337,9 @@ tErr:
                 Exit For
             End If
         Next
+        ' A finished run has no next row to name.
+        If iNxtRow < dgvMedia.RowCount Then lbHistory.Items.Add("New trigger row " & dgvMedia.Item("Num", iNxtRow).Value & ", T-" &
+                             inTrigger & " = " & bInTrigger)
         lblTriggerStatus2.Text = ""
         bInTrigger = False
         Select Case iNxtRow
@@ -350,9 +353,7 @@ tErr:
                 lblTriggerStatus.Text = "Failed to advance to next trigger " & dgvMedia.Item("Num", iNxtRow).Value
                 timerMusicStop("Failed, TriggerOut, Cue failed to advance")
             Case Else
-                ' set up next row trigger goals; a finished run has no next row to name
-                lbHistory.Items.Add("New trigger row " & dgvMedia.Item("Num", iNxtRow).Value & ", T-" &
-                                     inTrigger & " = " & bInTrigger)
+                ' set up next row trigger goals
                 iCurrRow = iNxtRow
                 lblTriggerStatus.Text = "New trigger set #" & dgvMedia.Item("Num", iNxtRow).Value & ", awaiting dispatch"
                 TimerMusic.Start()
