@@ -101,6 +101,8 @@ Module Module1
         frmRun.dgv3Cues("Cue", 1).Value = frmCueList.dgvCues("Cue", cue).Value
         frmRun.NumUpDownFade.Value = numUpDnFade
         frmRun.NumUpDownHold.Value = numUpDnHold
+        ' The next cue is the one after it, whatever its Fade and Hold, as findCueRow sets it.
+        iNextCueRow = cue + 1
 
         fadeLen = frmRun.NumUpDownFade.Value * 1000
         holdTime = frmRun.NumUpDownHold.Value * 1000
@@ -166,7 +168,7 @@ Err_loadSceneB:
     End Sub
 
     Function saveScene(ByRef Bank As String, ByRef sceneNum As String, _
-        Optional ByRef fadeRate As Short = 2, Optional ByVal Hold As Short = 0, Optional ByRef sceneName As String = "New") As Boolean
+        Optional ByVal fadeRate As Short = 2, Optional ByVal Hold As Short = 0, Optional ByRef sceneName As String = "New") As Boolean
         Dim tbar_val As Byte, x As Short
         Dim rowCount, colCount, i As Short, hmm As String, iC As Short
         Dim bResult As Boolean = False
@@ -351,10 +353,11 @@ Err_startWatching:
         On Error Resume Next
         frmRun.OptChaseOff.Checked = True
         frmRun.chaseIdle()
-        frmRun.gbBELVELIO.Visible = False
+        frmRun.gbDDJ.Visible = False
         frmRun.gbCue.Visible = False
         frmRun.gbPresets.Visible = False
         watchfolder.EnableRaisingEvents = False
+        bWatchChanged = False
     End Sub
 
     Function ParseWatchState() As Boolean

@@ -63,7 +63,8 @@ Module USBDMXPro
         ' MSComm rejects a CommPort change while the port is open, so the close above must come
         ' first.
         frmMain.MSComm1.CommPort = PortNumber
-        frmMain.MSComm1.PortOpen = True
+        ' No port opens while the licence check has disabled the output.
+        If InStr(frmMain.Tag, "DISABLED") = 0 Then frmMain.MSComm1.PortOpen = True
         ' Under On Error Resume Next a failed open raises nothing, so the PortOpen state is the
         ' only failure signal.
         If frmMain.MSComm1.PortOpen = False Then

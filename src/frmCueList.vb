@@ -182,7 +182,7 @@ Partial Friend Class frmCueList
 
         ' An empty channel element is a null level (Mono's reader throws on it), marked as such.
         Dim cueDoc As XDocument = XDocument.Load(filename)
-        For Each empty As XElement In cueDoc.Root.Descendants().Where(Function(x) x.IsEmpty And x.Name.LocalName.StartsWith("f")).ToList()
+        For Each empty As XElement In cueDoc.Root.Descendants().Where(Function(x) x.Value = "" And x.Name.LocalName.StartsWith("f")).ToList()
             empty.SetAttributeValue(XName.Get("nil", "http://www.w3.org/2001/XMLSchema-instance"), "true")
         Next
         dsCueXML.ReadXml(cueDoc.CreateReader())
@@ -553,7 +553,7 @@ errLoadCueList:
         dmxLc = CInt(InputBox("Last Channel", , , , ))
         newRows = CInt(InputBox("Number of Rows", , , , ))
         If dmxFc = 0 Or dmxLc = 0 Or dmxFc > 512 Or dmxLc > 512 _
-                Or Not IsNumeric(dmxFc) Or Not IsNumeric(dmxLc) Then
+                Or Not IsNumeric(dmxFc) Or Not IsNumeric(dmxLc) Or dmxLc < dmxFc Then
             MsgBox("DMX channel must be between 1-512 and Last channel must be >= First channel")
             Exit Sub
         End If

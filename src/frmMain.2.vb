@@ -402,7 +402,7 @@ Partial Friend Class frmMain
                 ' B slot, and adding mainFaders gives the fader index 16 to 31 that setFaders
                 ' expects.
                 Index = CShort(Index - 1000S)
-                If tbarB(Index) > 177 Then NewDMX = 0 Else NewDMX = 255
+                If tbarB(Index + iOffset) > 177 Then NewDMX = 0 Else NewDMX = 255
                 tbarBmpB(Index) = CByte(NewDMX)
                 Index = CShort(Index + mainFaders)
             End If
@@ -415,8 +415,8 @@ Partial Friend Class frmMain
                 tbar(Index + iOffset) = CByte(NewDMX)
             Else
                 Index = CShort(Index - 1000S)
-                tbarBmpB(Index) = tbarB(Index)
-                tbarB(Index) = CByte(NewDMX)
+                tbarBmpB(Index) = tbarB(Index + iOffset)
+                tbarB(Index + iOffset) = CByte(NewDMX)
                 Index = CShort(Index + mainFaders)
             End If
 
@@ -440,8 +440,8 @@ Partial Friend Class frmMain
             newDMX = tbarBmpA(Index)
         Else
             Index = CShort(Index - 1000S)
-            tbarB(Index) = tbarBmpB(Index)
-            newDMX = tbarB(Index)
+            tbarB(Index + iOffset) = tbarBmpB(Index)
+            newDMX = tbarB(Index + iOffset)
             Index = CShort(Index + mainFaders)
         End If
         Call setFaders(False, Index, newDMX)

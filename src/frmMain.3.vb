@@ -536,6 +536,7 @@ lblErrL:
 
     Private Sub pbBankA_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbBankA.MouseClick
         Dim iCueRow As Short
+        Dim sCue As String = tsCueNo.Text
 
         'pre-cache a blank cue-desc
         frmCueList.updateCueColumns()
@@ -543,6 +544,9 @@ lblErrL:
 
         Select Case e.Button
             Case MouseButtons.Left 'update current cue
+                ' The cue box as it was: an added column binds the grid again, and its RowEnter
+                ' rewrites the box.
+                tsCueNo.Text = sCue
                 iCueRow = frmRun.findCueRow(tsCueNo.Text)
             Case MouseButtons.Right 'add a new cue with current tbar info
                 ' A new cue is numbered 0.1 above the cue in the last grid row, e.g. 12 becomes
@@ -593,6 +597,7 @@ lblErrL:
 
     Private Sub pbBankB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbBankB.MouseClick
         Dim iCueRow As Short
+        Dim sCue As String = tsCueNo.Text
 
         'pre-cache a blank cue-desc
         frmCueList.updateCueColumnsB()
@@ -600,6 +605,9 @@ lblErrL:
 
         Select Case e.Button
             Case MouseButtons.Left 'update current cue
+                ' The cue box as it was: an added column binds the grid again, and its RowEnter
+                ' rewrites the box.
+                tsCueNo.Text = sCue
                 iCueRow = frmRun.findCueRow(tsCueNo.Text)
             Case MouseButtons.Right 'add a new cue with current tbar info
                 Dim sCueNo As Single = CSng(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.RowCount - 1).Value) + 0.1

@@ -120,7 +120,7 @@ Partial Friend Class frmMain
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         ' CByte throws for values outside 0..255, before the range check runs.
         ibank = CByte(Math.Min(Math.Max(CDbl(tsBank.Text), 0), 33))
-        If ibank < 0 Or ibank > 32 Then
+        If ibank < 1 Or ibank > 32 Then
             ibank = 1
         End If
         ' Writes the normalized bank number back to the box.

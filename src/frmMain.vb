@@ -117,9 +117,6 @@ Partial Friend Class frmMain
         sHistory(2) = "--- frmMain->Command Console loaded, " & Now
         frmCueList.loadCueList(sysDrive & sysDir & "Cue_Default.xml")
         sHistory(3) = "--- frmMain->Cue_Default loaded, " & Now
-        ' The licence check runs after the options are read, so that what it decides stands.
-        isValidReg("belvelio_Lighting")
-        sHistory(4) = "--- frmMain->isValidReg complete, " & Now
         ' Scene B on the bank-B faders.
         setFaders(True, mainFaders)
         ' Level changes update the Output Monitor's bars, so it is loaded before any output.

@@ -558,7 +558,7 @@ Partial Friend Class frmRun
 
         ' Header cells (negative row) and column 2 are left alone; the other columns hold DMX
         ' channel indices.
-        If e.RowIndex < 0 Or e.ColumnIndex = 2 Then Exit Sub
+        If e.RowIndex < 0 Or e.ColumnIndex = 2 OrElse dgvFaderPatch.Rows(e.RowIndex).IsNewRow Then Exit Sub
 
         ' An empty cell is set to 0 before the range check.
         If IsDBNull(dgvFaderPatch.Item(e.ColumnIndex, e.RowIndex).Value) Then

@@ -231,7 +231,7 @@ L0:
                 lblWatchFolder.Text = "//" & cboComputers.Text & "/belvelio"
                 OptChaseWatch.Enabled = True
                 If OptChaseWatch.Checked Then
-                    gbBELVELIO.Visible = True
+                    gbDDJ.Visible = True
                 End If
                 rb_watch.Visible = True
                 dbfAvailable = True
@@ -241,7 +241,7 @@ L0:
                 lblComputer.Text = "Watch n.a."
                 ToolTip1.SetToolTip(lblWatchFolder, "failed getComputers")
                 OptChaseWatch.Enabled = False
-                gbBELVELIO.Visible = False
+                gbDDJ.Visible = False
                 rb_watch.Visible = False
             End Try
         End If

@@ -234,6 +234,9 @@ Partial Class frmRun
         lblComputer.Text = Mid(System.Environment.MachineName.ToLower, 1, 12)
         ToolTip1.SetToolTip(lblWatchFolder, "")
         getOptions()
+        ' The licence check runs after the options are read, so that what it decides stands for
+        ' each console made.
+        isValidReg("belvelio_Lighting")
         frmMain.sHistory(11) = "--- FrmRun->GetOptions() complete. " & Now
         asr.InitRecorder(0, -1)
         frmMain.sHistory(12) = "--- FrmRun->asr.initRecorder complete, " & Now
@@ -276,11 +279,11 @@ loadErr:
 
         ' The BELVELIO panel replaces the cue panel and stops the watch-folder timer.
         If OptChase(1).Checked Then
-            gbBELVELIO.Visible = True
+            gbDDJ.Visible = True
             gbCue.Visible = False
             tbMicSntvty.Visible = True : TimerWatch.Stop()
         Else
-            gbBELVELIO.Visible = False
+            gbDDJ.Visible = False
             gbCue.Visible = True
         End If
     End Sub

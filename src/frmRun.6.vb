@@ -26,9 +26,9 @@ Partial Friend Class frmRun
         For ch = 0 To mainFaders - 1  'apply Xfade between 2 banks of faders
             ch2 = ch + mainFaders
             tFrom = tbar(ch + iOffset)                     'bank A
-            ' ch2 - mainFaders is just ch, so bank B is read from index 0 while bank A and the
-            ' output use iOffset.
-            tTo = tbarB(ch2 - mainFaders)                  'bank B
+            ' ch2 - mainFaders is just ch, so bank B is read with iOffset as bank A and the
+            ' output are.
+            tTo = tbarB(ch2 - mainFaders + iOffset)        'bank B
             ' Linear blend: xFade 0 gives bank A and 1 gives bank B. With xFade 0.5, A at 200 and
             ' B at 100, the level is 150.
             scrale = (xFade * tTo) + ((1 - xFade) * tFrom) 'xfade value
@@ -308,7 +308,8 @@ Err_:
             Case bPreset
                 chaseWatch(sPresetGenre)
 
-            Case (lblStatus.Text = "Paused")
+            ' While watching, any state but Playing or Running idles as Paused does.
+            Case (lblStatus.Text = "Paused"), bWatch And lblStatus.Text <> "Playing" And lblStatus.Text <> "Running"
                 chaseIdle()
 
             Case bWatch

@@ -546,7 +546,7 @@ tErr:
                 Exit Sub
             Else
                 gbCue.Visible = True
-                gbBELVELIO.Visible = False
+                gbDDJ.Visible = False
                 gbPresets.Visible = False
 
                 ' A chaseTime below 5 is replaced with 500.
@@ -607,7 +607,7 @@ tErr:
             TimerWatch.Start()
             switchTempoTime(chaseTime)
 
-            gbBELVELIO.Visible = True
+            gbDDJ.Visible = True
             gbChaseFloor.Visible = True
             ' The up-down controls count from 1; the chase indices count from 0.
             iddjChaseEnd = numUDend.Value - 1

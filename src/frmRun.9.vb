@@ -83,10 +83,10 @@ L0:
     Public Function loadSMcueArray(sCueRow As String) As Boolean   ' load new CUE to 512 list
         Dim iNumCues As Short, i As Short, iColIdx As Short, cNum As String, idx As Short, x As Short, iCount As Short
         loadSMcueArray = False
-        If sCueRow = vbNullString Then GoTo LX
         ' Clearing first means channels missing from the cue mix in as 0, and the Scroll handlers
         ' then leave them alone.
         Array.Clear(smCueValues, 0, 512)
+        If sCueRow = vbNullString Then GoTo LX
         iColIdx = findCueRow(sCueRow)
         If iColIdx < 0 Then GoTo LX
         iNumCues = frmCueList.dgvCues.ColumnCount - 4

@@ -68,6 +68,22 @@ Public Class DeviceTests
         Finally
             Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_DMX_PORT", CStr(ProgramFixture.DevicePort))
         End Try
+        ' The console and the device window closed and opened again, the device's port tested: the decision stands.
+        p.Run(Sub()
+                  Forms.frmRun.Close()
+                  ProgramFixture.Fire(Forms.frmMain.mnuRunConsole, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  Forms.frmDevice.cmdOK.PerformClick()
+                  Forms.frmDevice.Close()
+                  ProgramFixture.Fire(Forms.frmMain.mnuDeviceConfig, "OnMouseDown", ProgramFixture.Mouse(MouseButtons.Left))
+                  Forms.frmDevice.txtCommPort.Text = CStr(ProgramFixture.DevicePort)
+                  Forms.frmDevice.cmdTest.PerformClick()
+                  Forms.frmDevice.cmdOK.PerformClick()
+                  ProgramFixture.Fire(Forms.frmMain.tBar_1, "OnScroll", EventArgs.Empty)
+                  Assert.False(Forms.frmRun.GMfader.Enabled)
+                  Assert.Equal("Command Console, Master fader & DMX output disabled", Forms.frmRun.Text)
+                  Forms.frmDevice.txtCommPort.Text = "0"
+                  PortNumber = 0
+              End Sub)
         Assert.Equal(0, StandInDevice.FramesOut)
     End Sub
 
