@@ -234,6 +234,8 @@ Partial Friend Class frmRun
         dsPatchxml.Tables("Patch").Columns(1).DataType = GetType(System.Int16)
         dsPatchxml.Tables("Patch").Columns.Add("Disable")
         dsPatchxml.Tables("Patch").Columns(2).DataType = GetType(System.Boolean)
+        ' A row added by hand is not disabled until its box is ticked.
+        dsPatchxml.Tables("Patch").Columns(2).DefaultValue = False
 
         dsPatchxml.ReadXml(fileName)
         ' Rows in fader order, set once: a grid sorted on a bound column re-sorts an edited row,

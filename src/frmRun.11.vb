@@ -559,6 +559,8 @@ Partial Friend Class frmRun
         ' Header cells (negative row) and column 2 are left alone; the other columns hold DMX
         ' channel indices.
         If e.RowIndex < 0 Or e.ColumnIndex = 2 OrElse dgvFaderPatch.Rows(e.RowIndex).IsNewRow Then Exit Sub
+        ' So is a row with neither fader nor channel, as Mono makes of the new row when it is entered.
+        If IsDBNull(dgvFaderPatch("Fader", e.RowIndex).Value) And IsDBNull(dgvFaderPatch("Chan", e.RowIndex).Value) Then Exit Sub
 
         ' An empty cell is set to 0 before the range check.
         If IsDBNull(dgvFaderPatch.Item(e.ColumnIndex, e.RowIndex).Value) Then

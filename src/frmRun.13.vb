@@ -28,6 +28,8 @@ Partial Friend Class frmRun
         Array.Clear(tPatch, 0, 1536)
         ' The loop stops one row short of RowCount, so the grid's last row is left out.
         For i = 0 To dgvFaderPatch.RowCount - 2
+            ' A row with no fader patches nothing.
+            If IsDBNull(dgvFaderPatch("Fader", i).Value) Then Continue For
             faderC = i * 3
             ' The grid shows numbers from 1 but they are stored from 0. Max keeps 0 from going
             ' negative: fader 5 is stored as 4, fader 0 as 0.

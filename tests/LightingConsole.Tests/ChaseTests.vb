@@ -172,16 +172,16 @@ Public Class ChaseTests
                   Assert.Equal("waiting pws", Forms.frmRun.lblComputer.Text)
                   Assert.Contains(Forms.frmRun.lbHistory.Items.Cast(Of String), Function(h) h.StartsWith("Expired Watchfile updated (120 minutes)"))
               End Sub)
-        Dim state As Action(Of String, Integer) =
-            Sub(genre, tempo)
-                IO.File.WriteAllText(file, "<?xml version='1.0' standalone='yes' ?><LastState><Running>Playing</Running><Genre>" & genre &
+        Dim state As Action(Of String, String, Integer) =
+            Sub(running, genre, tempo)
+                IO.File.WriteAllText(file, "<?xml version='1.0' standalone='yes' ?><LastState><Running>" & running & "</Running><Genre>" & genre &
                     "</Genre><MID>0</MID><Tempo>" & tempo & "</Tempo><PlayOrder>0</PlayOrder></LastState>")
                 ' The watcher listens for attribute changes: the writer stamps the file.
                 IO.File.SetLastWriteTime(file, Now)
             End Sub
         ' The DJ program plays Tango at 120 bpm: the waiting watch chases, every chase channel at
         ' one level, stepping down together.
-        state("Tango", 120)
+        state("Playing", "Tango", 120)
         p.WaitFor(Function() Forms.frmRun.lblGenre.Text = "Tango" AndAlso Forms.frmRun.TimerWatch.Interval = 500)
         Dim level As Byte
         p.WaitFor(Function()
@@ -190,9 +190,28 @@ Public Class ChaseTests
                   End Function)
         p.WaitFor(Function() Out(4).Distinct().Count() = 1 AndAlso dmxdata(0) < level)
         ' A new state in the file changes the chase and its speed.
-        state("Foxtrot", 60)
+        state("Playing", "Foxtrot", 60)
         p.WaitFor(Function() Forms.frmRun.lblGenre.Text = "Foxtrot" AndAlso Forms.frmRun.TimerWatch.Interval = 1000)
-        p.Run(Sub() Forms.frmRun.OptChaseOff.Checked = True)
+        ' Stopped, with a genre: the watch idles, and the Current State panel shows it.
+        state("Stopped", "Tango", 120)
+        p.WaitFor(Function() Forms.frmRun.lblStatus.Text = "Stopped")
+        Threading.Thread.Sleep(2500)
+        p.Run(Sub()
+                  Forms.frmRun.tc.SelectedTab = Forms.frmRun.tabChase
+                  Assert.True(Forms.frmRun.gbDDJ.Visible)
+                  Assert.Equal(idleCueValues.Take(16), tbar.Take(16))
+              End Sub)
+        ' A change noticed just before the watch is left stays behind for no later chase.
+        p.Run(Sub()
+                  state("Playing", "Tango", 120)
+                  Dim limit As Date = Now.AddSeconds(10)
+                  Do Until bWatchChanged Or Now > limit
+                      Threading.Thread.Sleep(50)
+                  Loop
+                  Assert.True(bWatchChanged)
+                  Forms.frmRun.OptChaseOff.Checked = True
+                  Assert.False(bWatchChanged)
+              End Sub)
     End Sub
 
 End Class

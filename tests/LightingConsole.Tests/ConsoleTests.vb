@@ -26,6 +26,13 @@ Public Class ConsoleTests
                   Dim x As Single = 64 / 255
                   Assert.Equal(CInt(Int(Master() * (1 - x) * 255 + 0.5)), CInt(dmxdata(0)))
                   Assert.Equal(CInt(Int(Master() * x * 255 + 0.5)), CInt(dmxdata(1)))
+                  ' On bank 2 the crossfader mixes bank 2's scene B.
+                  Forms.frmMain.upDateBank(2)
+                  tbar(16) = 0
+                  tbarB(16) = 200
+                  ProgramFixture.Fire(Forms.frmRun.sliderXfader, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(CInt(Int(Master() * x * 200 + 0.5)), CInt(dmxdata(16)))
+                  tbarB(16) = 0
               End Sub)
     End Sub
 
@@ -151,8 +158,10 @@ Public Class ConsoleTests
                   ProgramFixture.Click(run.cmdSceneA)
                   Assert.Equal(255, CInt(tbar(2)))
                   tbar(2) = 17
+                  run.NumUpDownFade.Value = 0.5D
                   ProgramFixture.Click(run.cmdSaveA)
                   Assert.Equal(17, CInt(cues(6, 2).Value))
+                  Assert.Equal(0.5D, CDec(cues("Fade", 2).Value))
                   loadSceneB(3)
                   tbarB(1) = 33
                   cues.CurrentCell = cues(0, 0)
@@ -204,6 +213,12 @@ Public Class ConsoleTests
                   ProgramFixture.Click(run.smBtns(2))
                   Assert.Equal(0, run.tbSubM2.Value)
                   Assert.Equal(0, CInt(dmxdata(0)))
+                  ' A submaster with no cue mixes nothing.
+                  run.txtSM4.Tag = ""
+                  ProgramFixture.Click(run.smBtns(4))
+                  Assert.Equal(0, CInt(dmxdata(0)))
+                  ProgramFixture.Click(run.smBtns(4))
+                  run.txtSM4.Tag = "4"
                   run.tbSubM3.Value = 0
               End Sub)
         p.FileAnswers.Enqueue(file)
@@ -314,6 +329,10 @@ Public Class ConsoleTests
                   patch.EditingControl.Text = "3"
                   patch.CurrentCell = patch(1, 0)
                   Assert.Equal(3, CInt(patch("Fader", 0).Value))
+                  ' The grid's new row entered and left (Mono makes rows of blanks of it), then the patch applied.
+                  patch.CurrentCell = patch(0, 2)
+                  patch.CurrentCell = patch(0, 0)
+                  ProgramFixture.Fire(patch, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
                   Forms.frmRun.loadFAssigns()
                   Array.Clear(tPatch, 0, tPatch.Length)
                   Forms.frmRun.numUDMend.Value = 512

@@ -41,6 +41,9 @@ Public Class CueListTests
         p.Run(Sub() Forms.frmCueList.mnuNewCueList.PerformClick())
         Assert.Contains("DMX channel must be between 1-512 and Last channel must be >= First channel", p.Shown())
         p.Run(Sub() Assert.Equal(20, Cues.ColumnCount))
+        p.InputAnswers.Enqueue("24") : p.InputAnswers.Enqueue("17") : p.InputAnswers.Enqueue("3")
+        p.Run(Sub() Forms.frmCueList.mnuNewCueList.PerformClick())
+        p.Run(Sub() Assert.Equal(20, Cues.ColumnCount))
         p.InputAnswers.Enqueue("17") : p.InputAnswers.Enqueue("24") : p.InputAnswers.Enqueue("3")
         p.Run(Sub()
                   Forms.frmCueList.mnuNewCueList.PerformClick()
@@ -107,7 +110,7 @@ Public Class CueListTests
         Dim file As String = Path.Combine(Path.GetTempPath(), "Cue_nulls.xml")
         ' Channels out of order; channel 2 empty in every row, channel 3 in the second.
         IO.File.WriteAllText(file, "<NewDataSet><CueList><Cue>1</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>a</ShowName><f3>7</f3><f1>9</f1><f2 /></CueList>" &
-                             "<CueList><Cue>2</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>b</ShowName><f3 /><f1>8</f1><f2 /></CueList></NewDataSet>")
+                             "<CueList><Cue>2</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>b</ShowName><f3 /><f1>8</f1><f2></f2></CueList></NewDataSet>")
         p.Run(Sub()
                   Forms.frmCueList.mnuDeleteNullCols.Checked = True
                   Forms.frmCueList.loadCueList(file)
@@ -133,6 +136,10 @@ Public Class CueListTests
                   Assert.Equal(0, Forms.frmMain.tBar_1.Value)
                   Assert.Equal("3", CStr(Forms.frmRun.dgv3Cues("Cue", 1).Value))
                   Assert.StartsWith("Last send, Cue 3 [Odds], Bank A", Forms.frmCueList.lblCueLoaded.Text)
+                  ' Loaded again, with the same fade and hold, it still puts the next cue after it.
+                  iNextCueRow = 0
+                  ProgramFixture.Fire(Cues, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 2))
+                  Assert.Equal(3, CInt(iNextCueRow))
                   ' Loading a cue leaves the other cues' fade and hold, and the next cue row, as they were.
                   iNextCueRow = 1
                   loadSceneB(iNextCueRow)
@@ -242,6 +249,12 @@ Public Class CueListTests
                   Assert.Equal(5, Cues.RowCount)
                   Assert.Equal(4.1D, CDec(Cues(0, 4).Value))
                   Assert.Equal(Enumerable.Range(100, 16).ToArray(), Levels(4))
+                  ' A level on channel 20, which has no column yet: the column is added, and cue 3 takes the levels.
+                  tbar(19) = 5
+                  main.tsCueNo.Text = "3"
+                  ProgramFixture.Fire(main.pbBankA, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
+                  Assert.Equal(5, CInt(Cues("20", 2).Value))
+                  tbar(19) = 0
                   main.tsCueNo.Text = "99"
                   ProgramFixture.Fire(main.pbBankA, "OnMouseClick", ProgramFixture.Mouse(MouseButtons.Left))
               End Sub)

@@ -72,6 +72,11 @@ Public Class MainWindowTests
                   Assert.Equal(0, CInt(tbar(4)))
                   Assert.Equal(0, CInt(dmxdata(4)))
                   Assert.Equal("0", main.txtLevel(4).Text)
+                  ' On bank 2 a lower bump latches its own scene-B channel, 18.
+                  main.upDateBank(2)
+                  ProgramFixture.Press(main.cmdBump(1001), MouseButtons.Right)
+                  Assert.Equal(255, CInt(tbarB(17)))
+                  main.upDateBank(1)
               End Sub)
     End Sub
 
@@ -120,6 +125,8 @@ Public Class MainWindowTests
                   Assert.Equal("1", main.lblBankBeg.Text)
                   ' A bank out of 1..32 falls back to 1.
                   main.tsBank.Text = "300"
+                  Assert.Equal("1", main.tsBank.Text)
+                  main.tsBank.Text = "0"
                   Assert.Equal("1", main.tsBank.Text)
               End Sub)
     End Sub
