@@ -201,7 +201,8 @@ Public Class ChaseTests
                   Assert.True(Forms.frmRun.gbDDJ.Visible)
                   Assert.Equal(idleCueValues.Take(16), tbar.Take(16))
               End Sub)
-        ' A change noticed just before the watch is left stays behind for no later chase.
+        ' A change noticed just before the watch is left stays behind for no later chase. The wait
+        ' holds the program's thread, so that no watch tick takes the change first.
         p.Run(Sub()
                   state("Playing", "Tango", 120)
                   Dim limit As Date = Now.AddSeconds(10)
