@@ -122,6 +122,9 @@ Partial Friend Class frmMain
 
     'Track bar events
     Private Sub tBar_0_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles tBar_0.Scroll, tBar_16.Scroll, tBar_17.Scroll, tBar_18.Scroll, tBar_19.Scroll, tBar_20.Scroll, tBar_21.Scroll, tBar_22.Scroll, tBar_23.Scroll, tBar_1.Scroll, tBar_2.Scroll, tBar_3.Scroll, tBar_4.Scroll, tBar_5.Scroll, tBar_6.Scroll, tBar_7.Scroll, tBar_8.Scroll, tBar_9.Scroll, tBar_10.Scroll, tBar_11.Scroll, tBar_12.Scroll, tBar_13.Scroll, tBar_14.Scroll, tBar_15.Scroll, tBar_24.Scroll, tBar_25.Scroll, tBar_30.Scroll, tBar_29.Scroll, tBar_28.Scroll, tBar_27.Scroll, tBar_26.Scroll, tBar_31.Scroll
+        ' Mono repeats a step of a fader held down on its track from a timer thread; the step is
+        ' handed to the form's own thread, where the program's forms and levels are.
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tBar_0_Scroll), sender, e) : Exit Sub
 
         Dim BarNumber As Short
         Dim iRef As Short

@@ -409,6 +409,7 @@ lblErrL:
     End Sub
 
     Private Sub tbBank_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbBank.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbBank_Scroll), sender, e) : Exit Sub
         Dim fLeft As Single
 
         'update position

@@ -223,6 +223,9 @@ Partial Friend Class frmRun
 
         'On Screen
         dgvFaderPatch.DataSource = Nothing  'clear old data
+        ' Mono's grid stays marked as adding its new row once that row was entered and left, and then
+        ' binds the table's last row as its new row; cleared so that every row read is bound and shown.
+        GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.SetValue(dgvFaderPatch, False)
 
         'Internal DataSet
         If dsPatchxml.Tables.Count > 0 Then dsPatchxml.Tables.RemoveAt(0)

@@ -496,6 +496,7 @@ Partial Friend Class frmRun
     End Sub
 
     Private Sub tbVolIn_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVolIn.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbVolIn_Scroll), sender, e) : Exit Sub
         ' The trackbar works in tenths, so a value of 37 is shown as 3.7.
         lblMicSensitive.Text = Math.Round(tbVolIn.Value / 10, 1)
     End Sub

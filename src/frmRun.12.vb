@@ -311,6 +311,7 @@ L0:
     End Sub
 
     Private Sub tbMicSntvty_Scroll(sender As System.Object, e As System.EventArgs) Handles tbMicSntvty.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbMicSntvty_Scroll), sender, e) : Exit Sub
         ' The slider is inverted, so a higher value samples faster. Maximum 1000 with value 970
         ' gives 30 ms. The Max keeps the interval at 1 ms or more.
         timerMicIn.Interval = Max(1, tbMicSntvty.Maximum - tbMicSntvty.Value)

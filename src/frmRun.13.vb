@@ -28,9 +28,9 @@ Partial Friend Class frmRun
         Array.Clear(tPatch, 0, 1536)
         ' The loop stops one row short of RowCount, so the grid's last row is left out.
         For i = 0 To dgvFaderPatch.RowCount - 2
-            ' A row with no fader patches nothing.
+            ' A row with no fader patches nothing and takes no slot: the rows that patch fill tPatch
+            ' without a gap, as the fader loop stops at the first slot with fader 0.
             If IsDBNull(dgvFaderPatch("Fader", i).Value) Then Continue For
-            faderC = i * 3
             ' The grid shows numbers from 1 but they are stored from 0. Max keeps 0 from going
             ' negative: fader 5 is stored as 4, fader 0 as 0.
             tPatch(faderC) = Math.Max(dgvFaderPatch("Fader", i).Value - 1, 0)
@@ -41,6 +41,7 @@ Partial Friend Class frmRun
             End If
             tPatch(faderC + 1) = Math.Max(dgvFaderPatch("Chan", i).Value - 1, 0)
             tPatch(faderC + 2) = CBool(dgvFaderPatch("Disable", i).Value)
+            faderC += 3
         Next
     End Sub
     Private Sub btnCIdleCue_Click( _

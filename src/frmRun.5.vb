@@ -294,6 +294,7 @@ loadErr:
         Array.Copy(tbar, tbarBU, 512)
     End Sub
     Private Sub sliderGrandMaster_scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GMfader.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf sliderGrandMaster_scroll), eventSender, eventArgs) : Exit Sub
         '***************************************************************************************************
         'This sub adjusts the input analog values with the GMfader
         Dim i As Short

@@ -4,6 +4,7 @@ Partial Friend Class frmRun
 
 #Region "Dmxfaders"
     Private Sub sliderXfader_scroll(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles sliderXfader.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf sliderXfader_scroll), eventSender, eventArgs) : Exit Sub
         'scroll event for  horizontal X-fader. 0=cut>=255 cut
 
         Dim tFrom As Single

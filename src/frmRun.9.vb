@@ -143,6 +143,9 @@ LX:
     ''' was loaded last.
     ''' </summary>
     Private Sub tbSubM1_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM1.Scroll
+        ' Mono repeats a step of a fader held down on its track from a timer thread; the step is
+        ' handed to the form's own thread, where the program's forms and levels are.
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM1_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         ' At 0 the ratio keeps its default of 0. Otherwise the 0 to 255 fader maps to 0 to 1, e.g.
         ' 128 gives about 0.502.
@@ -170,6 +173,7 @@ LX:
         OutputMonitor.updateOM(True, 512, 512)
     End Sub
     Private Sub tbSubM2_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM2.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM2_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         If tbSubM2.Value > 0 Then ratio = tbSubM2.Value / 255
         ch = 0
@@ -189,6 +193,7 @@ LX:
         OutputMonitor.updateOM(True, 512, 512)
     End Sub
     Private Sub tbSubM3_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM3.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM3_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         If tbSubM3.Value > 0 Then ratio = tbSubM3.Value / 255
         ch = 0
@@ -208,6 +213,7 @@ LX:
         OutputMonitor.updateOM(True, 512, 512)
     End Sub
     Private Sub tbSubM4_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM4.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM4_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         If tbSubM4.Value > 0 Then ratio = tbSubM4.Value / 255
         ch = 0
@@ -227,6 +233,7 @@ LX:
         OutputMonitor.updateOM(True, 512, 512)
     End Sub
     Private Sub tbSubM5_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM5.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM5_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         If tbSubM5.Value > 0 Then ratio = tbSubM5.Value / 255
         ch = 0
@@ -246,6 +253,7 @@ LX:
         OutputMonitor.updateOM(True, 512, 512)
     End Sub
     Private Sub tbSubM6_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM6.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM6_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         If tbSubM6.Value > 0 Then ratio = tbSubM6.Value / 255
         ch = 0
@@ -265,6 +273,7 @@ LX:
         OutputMonitor.updateOM(True, 512, 512)
     End Sub
     Private Sub tbSubM7_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM7.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM7_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         If tbSubM7.Value > 0 Then ratio = tbSubM7.Value / 255
         ch = 0
@@ -284,6 +293,7 @@ LX:
         OutputMonitor.updateOM(True, 512, 512)
     End Sub
     Private Sub tbSubM8_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM8.Scroll
+        If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM8_Scroll), sender, e) : Exit Sub
         Dim ratio As Single, ch As Short
         If tbSubM8.Value > 0 Then ratio = tbSubM8.Value / 255
         ch = 0

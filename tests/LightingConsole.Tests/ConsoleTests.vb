@@ -332,8 +332,14 @@ Public Class ConsoleTests
                   ' The grid's new row entered and left (Mono makes rows of blanks of it), then the patch applied.
                   patch.CurrentCell = patch(0, 2)
                   patch.CurrentCell = patch(0, 0)
+                  ' A row typed below a blank one takes the next slot of the patch.
+                  patch("Chan", 3).Value = 40
+                  patch("Fader", 3).Value = 5
                   ProgramFixture.Fire(patch, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
+                  Assert.Equal(4, CInt(tPatch(6)))
                   Forms.frmRun.loadFAssigns()
+                  ' Loaded again once the new row was entered, the grid shows both rows of the file and its new row.
+                  Assert.Equal(3, patch.RowCount)
                   Array.Clear(tPatch, 0, tPatch.Length)
                   Forms.frmRun.numUDMend.Value = 512
               End Sub)

@@ -44,6 +44,12 @@ Public Class StartTests
                   Forms.frmMain.mnuOutput.PerformClick()
                   Assert.Equal(CInt(dmxdata(3) / 2.55), Forms.OutputMonitor.ProgBar_03.Value)
               End Sub)
+        ' Held down on its track, a fader steps from Mono's timer thread: the step reaches the program's own forms.
+        Dim bar As TrackBar = p.Run(Function() Forms.frmMain.tBar_3)
+        p.Run(Sub() bar.Value = 150)
+        ProgramFixture.Fire(bar, "OnScroll", EventArgs.Empty)
+        p.WaitFor(Function() Forms.OutputMonitor.ProgBar_03.Value = CShort(150 * Forms.frmRun.GMfader.Value / 255 / 2.55))
+        p.Run(Sub() Assert.Equal(CInt(Int(150 * Forms.frmRun.GMfader.Value / 255 + 0.5)), CInt(dmxdata(3))))
     End Sub
 
     <Fact>
