@@ -584,6 +584,12 @@ Partial Friend Class frmRun
 
     End Sub
 
+    Private Sub dgvFaderPatch_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvFaderPatch.MouseDown
+        ' Mono's grid, left to add the table row of its new row itself, adds two and ties the next row
+        ' typed to none; a press on the new row adds the table row first, and the press lands on it.
+        If dgvFaderPatch.HitTest(e.X, e.Y).RowIndex = dgvFaderPatch.NewRowIndex Then dsPatchxml.Tables("Patch").Rows.Add()
+    End Sub
+
     Private Sub chkBankAhot_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBankAhot.CheckedChanged
         ' Red shows that the bank is active, and pale green shows that it is inactive.
         If chkBankAhot.Checked = True Then

@@ -138,14 +138,14 @@ LX:
         loadSMcueArray(txtSM8.Tag)
     End Sub
     ''' <summary>
-    ''' smCueValues is shared by all eight faders and is filled by that fader's MouseDown, which
-    ''' comes before Scroll. A Scroll raised without a mouse press on this fader mixes whichever cue
-    ''' was loaded last.
+    ''' smCueValues is shared by all eight faders and is filled with this fader's cue by its Scroll
+    ''' as by its MouseDown: under Mono a press on the track steps the fader before the form's MouseDown.
     ''' </summary>
     Private Sub tbSubM1_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM1.Scroll
         ' Mono repeats a step of a fader held down on its track from a timer thread; the step is
         ' handed to the form's own thread, where the program's forms and levels are.
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM1_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM1.Tag)
         Dim ratio As Single, ch As Short
         ' At 0 the ratio keeps its default of 0. Otherwise the 0 to 255 fader maps to 0 to 1, e.g.
         ' 128 gives about 0.502.
@@ -174,6 +174,7 @@ LX:
     End Sub
     Private Sub tbSubM2_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM2.Scroll
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM2_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM2.Tag)
         Dim ratio As Single, ch As Short
         If tbSubM2.Value > 0 Then ratio = tbSubM2.Value / 255
         ch = 0
@@ -194,6 +195,7 @@ LX:
     End Sub
     Private Sub tbSubM3_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM3.Scroll
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM3_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM3.Tag)
         Dim ratio As Single, ch As Short
         If tbSubM3.Value > 0 Then ratio = tbSubM3.Value / 255
         ch = 0
@@ -214,6 +216,7 @@ LX:
     End Sub
     Private Sub tbSubM4_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM4.Scroll
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM4_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM4.Tag)
         Dim ratio As Single, ch As Short
         If tbSubM4.Value > 0 Then ratio = tbSubM4.Value / 255
         ch = 0
@@ -234,6 +237,7 @@ LX:
     End Sub
     Private Sub tbSubM5_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM5.Scroll
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM5_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM5.Tag)
         Dim ratio As Single, ch As Short
         If tbSubM5.Value > 0 Then ratio = tbSubM5.Value / 255
         ch = 0
@@ -254,6 +258,7 @@ LX:
     End Sub
     Private Sub tbSubM6_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM6.Scroll
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM6_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM6.Tag)
         Dim ratio As Single, ch As Short
         If tbSubM6.Value > 0 Then ratio = tbSubM6.Value / 255
         ch = 0
@@ -274,6 +279,7 @@ LX:
     End Sub
     Private Sub tbSubM7_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM7.Scroll
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM7_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM7.Tag)
         Dim ratio As Single, ch As Short
         If tbSubM7.Value > 0 Then ratio = tbSubM7.Value / 255
         ch = 0
@@ -294,6 +300,7 @@ LX:
     End Sub
     Private Sub tbSubM8_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSubM8.Scroll
         If InvokeRequired Then BeginInvoke(New EventHandler(AddressOf tbSubM8_Scroll), sender, e) : Exit Sub
+        loadSMcueArray(txtSM8.Tag)
         Dim ratio As Single, ch As Short
         If tbSubM8.Value > 0 Then ratio = tbSubM8.Value / 255
         ch = 0

@@ -218,6 +218,9 @@ Public Class ConsoleTests
                   ProgramFixture.Click(run.smBtns(4))
                   Assert.Equal(0, CInt(dmxdata(0)))
                   ProgramFixture.Click(run.smBtns(4))
+                  ' A step with no press first, as Mono's press on the track makes, mixes its own cue.
+                  ProgramFixture.Fire(run.tbSubM1, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(128, CInt(dmxdata(0)))
                   run.txtSM4.Tag = "4"
                   run.tbSubM3.Value = 0
               End Sub)
@@ -340,6 +343,13 @@ Public Class ConsoleTests
                   Forms.frmRun.loadFAssigns()
                   ' Loaded again once the new row was entered, the grid shows both rows of the file and its new row.
                   Assert.Equal(3, patch.RowCount)
+                  ' Each press on the new row gives a table row to type into.
+                  For Each fader As Short In {3, 4}
+                      Dim cell As Rectangle = patch.GetCellDisplayRectangle(0, patch.NewRowIndex, False)
+                      ProgramFixture.Fire(patch, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, cell.X + 2, cell.Y + 2, 0))
+                      patch.CurrentCell.Value = fader
+                  Next
+                  Assert.Equal(4, CInt(CType(patch.DataSource, DataTable).Rows(3)("Fader")))
                   Array.Clear(tPatch, 0, tPatch.Length)
                   Forms.frmRun.numUDMend.Value = 512
               End Sub)
