@@ -524,9 +524,8 @@ Partial Friend Class frmRun
         ' Example: 178 becomes 0 and 177 becomes 255.
         Dim toggleValue As Short = IIf(bar.Value > 177, 0, 255)
         smValues(idxSubMst) = toggleValue
-        ' Only this submaster moves, and as by hand: its MouseDown loads its cue, its Scroll mixes.
+        ' Only this submaster moves, and as by hand: its Scroll loads its cue and mixes it.
         bar.Value = toggleValue
-        loadSMcueArray(Controls.Find("txtSM" & idxSubMst, True)(0).Tag)
         Me.GetType().GetMethod("tbSubM" & idxSubMst & "_Scroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, New Object() {bar, EventArgs.Empty})
     End Sub
 
