@@ -590,6 +590,13 @@ Partial Friend Class frmRun
         If dgvFaderPatch.HitTest(e.X, e.Y).RowIndex = dgvFaderPatch.NewRowIndex Then dsPatchxml.Tables("Patch").Rows.Add()
     End Sub
 
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        ' So does a key that moves from the grid's last row into its new row (Down, Enter, Tab from the
+        ' last cell), before the grid or its cell editor moves: it lands on that table row.
+        If dgvFaderPatch.ContainsFocus AndAlso dgvFaderPatch.CurrentCellAddress.Y = dgvFaderPatch.NewRowIndex - 1 AndAlso (keyData = Keys.Down Or keyData = Keys.Enter Or (keyData = Keys.Tab And dgvFaderPatch.CurrentCellAddress.X = dgvFaderPatch.ColumnCount - 1)) Then dsPatchxml.Tables("Patch").Rows.Add()
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub chkBankAhot_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBankAhot.CheckedChanged
         ' Red shows that the bank is active, and pale green shows that it is inactive.
         If chkBankAhot.Checked = True Then

@@ -350,6 +350,13 @@ Public Class ConsoleTests
                       patch.CurrentCell.Value = fader
                   Next
                   Assert.Equal(4, CInt(CType(patch.DataSource, DataTable).Rows(3)("Fader")))
+                  ' So does a Tab from the last row's last cell, as the key comes to the focused grid.
+                  Forms.frmRun.tc.SelectedTab = Forms.frmRun.tabPatch
+                  patch.Focus()
+                  patch.CurrentCell = patch(2, 3)
+                  patch.PreProcessMessage(Message.Create(patch.Handle, &H100, New IntPtr(Keys.Tab), IntPtr.Zero))
+                  patch.CurrentCell.Value = 6
+                  Assert.Equal(6, CInt(CType(patch.DataSource, DataTable).Rows(4)("Fader")))
                   Array.Clear(tPatch, 0, tPatch.Length)
                   Forms.frmRun.numUDMend.Value = 512
               End Sub)
