@@ -28,7 +28,7 @@ Public Class ControlArrayUtils
             ' separator.
             pos = ctlControl.Name.ToLower.IndexOf(controlName.ToLower & separator)
             If pos = 0 Then
-                strIndex = ctlControl.Name.Substring(controlName.Length)
+                strIndex = ctlControl.Name.Substring(controlName.Length + separator.Length)
                 If IsInteger(strIndex) Then
                     If Val(strIndex) > index Then index = Val(strIndex)
                 End If
@@ -45,7 +45,9 @@ Public Class ControlArrayUtils
                 ctlArrayList.Add(ctl)
             Next
         End If
-        ' The element type comes from the last control found, the one with the highest number.
+        ' The element type comes from the last control found, the one with the highest number;
+        ' with none found the empty array is of Control.
+        If ctlType Is Nothing Then ctlType = GetType(Control)
         Return ctlArrayList.ToArray(ctlType)
     End Function
 

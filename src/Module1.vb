@@ -31,7 +31,7 @@ Module Module1
     Public Unsaved, bHolding, isGold As Boolean, UnsavedPatch As Boolean, numChanChanged As Boolean
     Public deviceInitialized As Boolean
 
-    Public dmxdata(512), sliderDMX(16), tbar(512), tbarBmpA(16), tbarB(512), tbarBmpB(16), tbarBU(512), tPatch(1536) As Byte, tSpectrum(52) As Short
+    Public dmxdata(512), sliderDMX(16), tbar(512), tbarBmpA(16), tbarB(512), tbarBmpB(16), tbarBU(512) As Byte, tPatch(1536) As Short, tSpectrum(52) As Short
     Public Chase1(512), Chase2(512), Chase3(512), Chase4(512) As Byte
     Public smValues(9), smValuesBump(9) As Byte, smCue(9) As Short
     Public smCueValues(512), idleCueValues(512) As Byte
@@ -211,7 +211,7 @@ Err_loadSceneB:
 
             Next
             rowCount += 1
-        Loop While rowCount <= 511
+        Loop While rowCount <= 512
         saveScene = bResult
     End Function
 
@@ -332,6 +332,7 @@ Err_newLastState:
         f.NotifyFilter = NotifyFilters.DirectoryName
         f.NotifyFilter = f.NotifyFilter Or NotifyFilters.FileName
         f.NotifyFilter = f.NotifyFilter Or NotifyFilters.Attributes
+        f.NotifyFilter = f.NotifyFilter Or NotifyFilters.LastWrite
         AddHandler f.Changed, AddressOf logChange
         f.EnableRaisingEvents = True
         watchfolder = f

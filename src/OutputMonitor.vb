@@ -123,7 +123,7 @@ Friend Class OutputMonitor
                 ProgBar_15.Value = newDMX
         End Select
         If newDMX = 0 Then
-            lblLevel(indx).Text = CStr(1)
+            lblLevel(indx).Text = CStr(0)
         Else
             lblLevel(indx).Text = CStr(newDMX)
         End If

@@ -218,7 +218,7 @@ errHandler:
                     PacketRecieved = Recieve_Packet(Dmx)
                     If PacketRecieved = 10 Then  ' Serial number packet
                         FT_Close(OpenDmx.lngHandle)
-                        If FT_Open(0, OpenDmx.lngHandle) <> 0 Then
+                        If FT_Open(0, OpenDmx.lngHandle) = 0 Then
                             Widgets_Found(i) = True
                             Dmx = "... ftd2xx.dll response "
                             FT_Close(OpenDmx.lngHandle)
@@ -251,8 +251,8 @@ errHandler:
     End Sub
 
     ''' <summary>
-    ''' Trims buf in place to the SOM..EOM span, then parses by label; returns -1 under 4
-    ''' characters, -3 over 600.
+    ''' Trims buf in place to the SOM..EOM span, then parses by label; returns the label, -1 under
+    ''' 4 characters, -3 over 600.
     ''' </summary>
     Function Recieve_Packet(ByRef buf As String) As Integer
         ' PACKET STRUCTURE
@@ -289,7 +289,7 @@ errHandler:
             End If
         Next i
 
-        For index = i To Len(buf)
+        For index = 1 To Len(buf)
             If Mid(buf, index, 1) = EOM Then
                 ' Keeps the EOM byte; with no EOM the rest of buf is kept.
                 buf = Left(buf, index)
@@ -349,6 +349,7 @@ errHandler:
             Case Else
                 frmDevice.lblResult.Text = "Case " & Packet_Label & ", Can't confirm DMX widget / " & msg
         End Select
+        If Recieve_Packet = 0 Then Recieve_Packet = Packet_Label
 
         Exit Function
 

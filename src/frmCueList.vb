@@ -139,12 +139,12 @@ Partial Friend Class frmCueList
 
         ' read col hdr XML and get faders from Cue file
 
-        Dim orgFadersOrder(iMax - 5) As Byte
+        Dim orgFadersOrder(iMax - 5) As Short
         Dim I As Short
         For I = 0 To iMax - 1
             chaRead(I) = testds.Tables(0).Columns(I).ColumnName
             If I > 3 Then
-                ' Drops the first character and converts to Byte, e.g. "f12" gives 12.
+                ' Drops the first character and converts to Short, e.g. "f12" gives 12.
                 orgFadersOrder(I - 4) = Mid$(chaRead(I), 2)
             End If
         Next I
@@ -220,7 +220,7 @@ Partial Friend Class frmCueList
 
         For dgvCol = 4 To dgvCues.ColumnCount - 1
             For Fdr = 0 To orgFadersOrder.Length - 1
-                If CByte(dgvCues.Columns(dgvCol).Name) = orgFadersOrder(Fdr) Then
+                If CShort(dgvCues.Columns(dgvCol).Name) = orgFadersOrder(Fdr) Then
                     ' Example: file order f12, f3, f7 displays as 3, 7, 12 at positions 4, 5, 6.
                     dgvCues.Columns(dgvCol).DisplayIndex = Fdr + 4
                     Exit For
@@ -339,6 +339,7 @@ errLoadCueList:
                 dgvCues.Columns(I).DefaultCellStyle = JR
             Next
             Dim lastIndx As Short = dgvCues.ColumnCount - 1
+            JR = New DataGridViewCellStyle(JR)
             JR.ForeColor = System.Drawing.Color.White
             For I = 4 To lastIndx
                 dgvCues.Columns(I).DefaultCellStyle = JR
@@ -591,7 +592,7 @@ errLoadCueList:
         ' MAKE HEADERS
         dgvCues.DataSource = dsCueXML.Tables("Cuelist")
 
-        For I = 0 To newRows
+        For I = 0 To Math.Max((newRows - 1), 0)
             dgvCues.Item(0, I).Value = I + 1
             dgvCues.Item(3, I).Value = " Row " & (I + 1)
         Next I

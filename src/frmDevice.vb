@@ -92,7 +92,7 @@ Friend Class frmDevice
 	
 	Private Sub txtCommPort_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCommPort.DoubleClick
 		
-		PortNumber = CType(txtCommPort.Text, Integer)
+		PortNumber = CType(Math.Min(Math.Max(Val(txtCommPort.Text), 0), 17), Integer)
 
 		
 	End Sub

@@ -25,10 +25,10 @@ Partial Friend Class frmMain
         'First, copy the base output in dmxdata() so it can be overwritten with the patch.
         For c = 1 To 511
             For p = 0 To tPatch.Length - 1 Step 3
-                ' A zero fader number in any triple, even the first, ends the scan here.
-                If tPatch(p) = 0 Then Exit For
+                ' A zero fader number past the first triple ends the scan; fader 0 is the first fader.
+                If p > 0 And tPatch(p) = 0 Then Exit For
                 If c = tPatch(p + 1) Then
-                    dmxdata(c) = dmxdata(tPatch(p + 1))
+                    dmxdata(c) = dmxdata(tPatch(p))
                 End If
             Next p
         Next c
@@ -368,7 +368,7 @@ Partial Friend Class frmMain
         Dim ch As Short
         Dim x As Single
 
-        If frmRun.GMfader.Value > 0 Then gMaster = frmRun.GMfader.Value / 255
+        gMaster = frmRun.GMfader.Value / 255
 
         If bAll Then
             ' A cue fade moves the crossfader from 255 down to 0: at 255 the current scene (A) goes
@@ -470,8 +470,7 @@ Partial Friend Class frmMain
 
     Public Sub FadeMusicCues()
 
-        ' When the slider is at 0, xFade keeps whatever value it had before.
-        If frmRun.sliderXfader.Value > 0 Then xFade = frmRun.sliderXfader.Value / 255
+        xFade = frmRun.sliderXfader.Value / 255
         Dim i As Short
 
         For i = 0 To mainFaders - 1

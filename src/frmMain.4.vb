@@ -118,7 +118,7 @@ Partial Friend Class frmMain
     Private Sub tsBank_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsBank.TextChanged
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
-        ' CByte throws for values outside 0..255, before the range check runs.
+        ' Clamped to 0..33 before CByte, which then cannot throw; the range check resets 0 and 33.
         ibank = CByte(Math.Min(Math.Max(CDbl(tsBank.Text), 0), 33))
         If ibank < 1 Or ibank > 32 Then
             ibank = 1

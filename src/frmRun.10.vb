@@ -83,7 +83,7 @@ Partial Friend Class frmRun
             '-------------------  5  ---------------------------------------
             textWriter.WriteStartElement("SM")                 '(3)
             'label
-            textWriter.WriteElementString("SM4", "5")    '(4)
+            textWriter.WriteElementString("SM5", "5")    '(4)
             textWriter.WriteElementString("Head", txtSM5.Text)    '(5)
             textWriter.WriteElementString("CueNum", txtSM5.Tag)
             textWriter.WriteElementString("ColorB", txtSM5.BackColor.ToArgb())

@@ -25,7 +25,7 @@ Partial Friend Class frmRun
 
         If Not frmCueList.Visible Then Exit Sub
 
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         ' Column 0 of the cue list holds the cue number and column 3 the cue name.
@@ -99,7 +99,7 @@ Partial Friend Class frmRun
 
         If Not frmCueList.Visible Then Exit Sub
 
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         cueNum = Trim(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
@@ -157,7 +157,7 @@ Partial Friend Class frmRun
 
         If Not frmCueList.Visible Then Exit Sub
 
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         cueNum = Trim(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
@@ -215,7 +215,7 @@ Partial Friend Class frmRun
 
         If Not frmCueList.Visible Then Exit Sub
 
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         cueNum = Trim(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
@@ -251,6 +251,7 @@ Partial Friend Class frmRun
         Dim n As Short
 
         If loadSMcueArray(txtIC4.Tag) Then
+            Array.Copy(tbar, tbarBU, 512)
             Array.Copy(smCueValues, tbar, 512)
             'load the display faders
             For n = mbeg To mend
@@ -272,7 +273,7 @@ Partial Friend Class frmRun
 
         If Not frmCueList.Visible Then Exit Sub
 
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         cueNum = Trim(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
@@ -615,10 +616,10 @@ Partial Friend Class frmRun
             Dim iCol As Short = dgv3Cues.CurrentCell.ColumnIndex
 
             If iCol = 5 Then  'Change cue comment  'edit previous cue
-                ' The cue number always comes from row 2 and the new name from row 5, whatever row
-                ' was clicked. iCueRow is a form-level field, not a local.
-                iCueRow = findCueRow(dgv3Cues("Cues", 2).Value)
-                If iCueRow >= 0 Then frmCueList.dgvCues.Item("ShowName", iCueRow).Value = dgv3Cues.Item("cCueName", 5).Value
+                ' The cue number and the new name come from the clicked row. iCueRow is a
+                ' form-level field, not a local.
+                iCueRow = findCueRow(dgv3Cues("Cue", iRow).Value)
+                If iCueRow >= 0 Then frmCueList.dgvCues.Item("ShowName", iCueRow).Value = dgv3Cues.Item("cCueName", iRow).Value
                 MsgBox("Cue Name updated")
             End If
 

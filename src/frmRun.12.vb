@@ -44,7 +44,7 @@ Partial Friend Class frmRun
                 chaseTime = CInt(2000.0) 'canned 30bpm
             End If
             switchChaseTime(chaseTime)
-            lblSync.Text = "Tap " + VB.Str(VB.Int(60000 / chaseTapTime + 0.5)) + " bpm"
+            lblSync.Text = "Tap " + VB.Str(VB.Int(60000 / chaseTime + 0.5)) + " bpm"
         Else
         End If
        
@@ -61,8 +61,8 @@ Partial Friend Class frmRun
                 sendDMXpro()
                 OutputMonitor.updateOM(True, 512, 512)
             End If
-            ' A DJ time below 0 or above 100000 falls back to 2000.
-            If chaseDJtime < 0 Or chaseDJtime > 100000 Then
+            ' A DJ time of 0 or below or above 100000 falls back to 2000.
+            If chaseDJtime <= 0 Or chaseDJtime > 100000 Then
                 lblSync.Text = "na 30 bpm"
                 chaseDJtime = CInt(2000.0)          '30 bpm on data errors
             Else
@@ -302,7 +302,7 @@ L0:
         For i1 = iBeg1 To iEnd
             ' Channels past the 16 bars repeat them every 16 channels. With iBeg1 = 0, channels 0,
             ' 16 and 32 all take bar 0.
-            dmxdata(i1) = tbar(i1 Mod 16 + iBeg1)
+            dmxdata(i1) = tbar((i1 - iBeg1) Mod 16 + iBeg1)
         Next
 
         sendDMXpro()
@@ -460,7 +460,7 @@ L0:
             cueLocal = frmCueList.dgvCues.Item(0, i).Value
             ' The comparison is numeric, so "1.0" matches "1". Returns -1 when the cue is empty,
             ' not numeric or not found.
-            If CDbl(cueLocal) = CDbl(cue) Then   'cuelist may have strings, firstcue may be string
+            If VB.IsNumeric(cueLocal) AndAlso CDbl(cueLocal) = CDbl(cue) Then   'cuelist may have strings, firstcue may be string
                 findCueRow = i         'set next cue pointer, return(i)
                 ' Points the next cue at the row after the match.
                 iNextCueRow = i + 1

@@ -40,7 +40,7 @@ Partial Friend Class frmRun
                 dgvFaderPatch("Chan", i).Value = 0
             End If
             tPatch(faderC + 1) = Math.Max(dgvFaderPatch("Chan", i).Value - 1, 0)
-            tPatch(faderC + 2) = CBool(dgvFaderPatch("Disable", i).Value)
+            tPatch(faderC + 2) = CByte(CBool(dgvFaderPatch("Disable", i).Value))
             faderC += 3
         Next
     End Sub
@@ -75,7 +75,7 @@ Partial Friend Class frmRun
         Dim cueDesc As String
         Dim cue As String
         If frmCueList.Visible = 0 Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
         cue = Trim(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
         cueDesc = Trim(frmCueList.dgvCues.Item(3, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
@@ -86,10 +86,10 @@ Partial Friend Class frmRun
 
     Private Sub txtIdleCcue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIdleCcue.TextChanged
         If IsDBNull(txtIdleCcue.Text) Then : txtIdleCcue.Text = 1 : End If
-        ' IsNumeric has to pass before CShort runs. Empty or non-numeric text becomes "1" at once,
+        ' IsNumeric has to pass before CDbl runs. Empty or non-numeric text becomes "1" at once,
         ' and that change fires this handler again.
         If Not IsNumeric(txtIdleCcue.Text) Then : txtIdleCcue.Text = 1 : End If
-        If CShort(txtIdleCcue.Text) < 1 Or CShort(txtIdleCcue.Text) > 512 Then : txtIdleCcue.Text = 1 : End If
+        If CDbl(txtIdleCcue.Text) < 1 Or CDbl(txtIdleCcue.Text) > 512 Then : txtIdleCcue.Text = 1 : End If
     End Sub
 
     Private Sub txtIdleCue_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtIdleCue.MouseDoubleClick
@@ -99,7 +99,7 @@ Partial Friend Class frmRun
         ' Exit unless the cue list is open with a valid current row. Column 0 holds the cue number
         ' and column 3 its description.
         If frmCueList.Visible = 0 Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
         cue = Trim(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
         cueDesc = Trim(frmCueList.dgvCues.Item(3, frmCueList.dgvCues.CurrentCell.RowIndex).Value)
@@ -111,7 +111,7 @@ Partial Friend Class frmRun
     Private Sub txtIdleCue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIdleCue.TextChanged
         If IsDBNull(txtIdleCue.Text) Then : txtIdleCue.Text = 1 : End If
         If Not IsNumeric(txtIdleCue.Text) Then : txtIdleCue.Text = 1 : End If
-        If CShort(txtIdleCue.Text) < 1 Or CShort(txtIdleCue.Text) > 512 Then : txtIdleCue.Text = 1 : End If
+        If CDbl(txtIdleCue.Text) < 1 Or CDbl(txtIdleCue.Text) > 512 Then : txtIdleCue.Text = 1 : End If
 
     End Sub
 

@@ -542,11 +542,11 @@ Partial Class frmRun
         'ofd_fPatch
         '
         Me.ofd_fPatch.FileName = "faders_default"
-        Me.ofd_fPatch.Filter = " ""Fader (*.xml)|*.xml|All files (*.*)|*.*"""
+        Me.ofd_fPatch.Filter = "Fader (*.xml)|*.xml|All files (*.*)|*.*"
         '
         'sfd_fPatch
         '
-        Me.sfd_fPatch.Filter = """Fader (*.xml)|*.xml|All files (*.*)|*.*"""
+        Me.sfd_fPatch.Filter = "Fader (*.xml)|*.xml|All files (*.*)|*.*"
         Me.sfd_fPatch.InitialDirectory = "c:\program files\belvelio\ShowControl"
         '
         'ofd_SMa

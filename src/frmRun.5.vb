@@ -75,7 +75,7 @@ Partial Class frmRun
     End Sub
     Private Sub cmdFlash_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles cmdFlash.MouseUp
         PictFullOn.Visible = False : bFlash = False
-        If GMfader.Value > 0 Then gMaster = GMfader.Value / 255
+        gMaster = GMfader.Value / 255
         Dim I As Short = 0
         For I = 0 To 511
             ' On release, rebuild the output from the fader levels scaled by the master.
@@ -139,8 +139,8 @@ Partial Class frmRun
     Private Sub cmdSaveB_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSaveB.Click
         dgv3Cues.CurrentCell = dgv3Cues.Rows(2).Cells(1)
         iCueRow = findCueRow(dgv3Cues("Cue", 2).Value)
-        ' The save uses the cue list's current row, not the row found for bank B's cue.
-        iCueRow = frmCueList.dgvCues.CurrentRow.Index
+        ' A bank B cue not in the list falls back to the cue list's current row.
+        If iCueRow < 0 Then iCueRow = frmCueList.dgvCues.CurrentRow.Index
         Dim cue As String
         If iCueRow < 0 Then
         Else
@@ -172,8 +172,9 @@ Partial Class frmRun
     Public Sub cmdBlackout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBlackout.Click
         If bBlackOut Then
             bBlackOut = False : pictBlackout.Visible = False : frmMain.getFaders()
-            ' The restore copies tbar unscaled, so the grand master is not applied here.
-            Array.Copy(tbar, dmxdata, 512)
+            ' The restore scales tbar by the grand master, as the release of flash does.
+            gMaster = GMfader.Value / 255
+            For i As Short = 0 To 511 : dmxdata(i) = tbar(i) * gMaster : Next
         Else
             ' Blackout and full on cancel each other, so only one of their indicators is ever
             ' shown.
@@ -299,10 +300,9 @@ loadErr:
         'This sub adjusts the input analog values with the GMfader
         Dim i As Short
 
-        ' At zero the previous gMaster is kept, so the master only scales between its last nonzero
-        ' value and full. For example, a value of 128 gives about 0.502, so a tbar level of 200
-        ' sends 100.
-        If GMfader.Value > 0 Then gMaster = GMfader.Value / 255
+        ' The master scales from 0 to full. For example, a value of 128 gives about 0.502, so a
+        ' tbar level of 200 sends 100.
+        gMaster = GMfader.Value / 255
         ' The start and end boxes count channels from 1, while dmxdata counts from 0. Channels 1
         ' to 512 become indices 0 to 511.
         For i = CShort(numUDMbeg.Value - 1) To CShort(numUDMend.Value - 1)

@@ -14,12 +14,8 @@ Partial Friend Class frmRun
         Dim ch2 As Byte
         Dim scrale As Single
 
-        If GMfader.Value > 0 Then 'set master level 
-            gMaster = GMfader.Value / 255
-        End If
-        If sliderXfader.Value > 0 Then 'set xFade
-            xFade = sliderXfader.Value / 255
-        End If
+        gMaster = GMfader.Value / 255 'set master level
+        xFade = sliderXfader.Value / 255 'set xFade
 
 
         setFaderBank(xFade * 255) 'If Xfading, set A,B flag
@@ -149,9 +145,9 @@ Partial Friend Class frmRun
         txtCue1.Tag = cueRow1
         cueRow2 = IIf(CDbl(txtCue2.Text) > 0, findCueRow(txtCue2.Text), 0)
         txtCue2.Tag = cueRow2
-        cueRow3 = IIf(CDbl(txtCue1.Text) > 0, findCueRow(txtCue3.Text), 0)
+        cueRow3 = IIf(CDbl(txtCue3.Text) > 0, findCueRow(txtCue3.Text), 0)
         txtCue3.Tag = cueRow3
-        cueRow4 = IIf(CDbl(txtCue1.Text) > 0, findCueRow(txtCue4.Text), 0)
+        cueRow4 = IIf(CDbl(txtCue4.Text) > 0, findCueRow(txtCue4.Text), 0)
         txtCue4.Tag = cueRow4
 
         bSetChase = True
@@ -202,7 +198,7 @@ Err_:
                 txtCue4.BackColor = Color.NavajoWhite
         End Select
 
-        ' Unlike the crossfader, a master fader at 0 here gives gMaster 0 and a black chase.
+        ' A master fader at 0 gives gMaster 0 and a black chase.
         gMaster = 0
         If GMfader.Value > 0 Then gMaster = GMfader.Value / 255
 
@@ -324,7 +320,8 @@ Err_:
         End Select
 
         'so either 1)genre both no change, or 2)watchChanged or 3)presechanged
-        If GMfader.Value > 0 Then gMaster = GMfader.Value / 255
+        gMaster = GMfader.Value / 255
+        n = dgvFaderPatch.RowCount - 1
 
         For i = iddjChaseBeg To iddjChaseEnd  'real fc5000 channels
             ' Every chase channel is scaled by the master. Active patched channels are restored
@@ -460,7 +457,7 @@ Err_:
                 ' gMaster is used here as the midpoint of the range, so floor 15 and ceiling 200
                 ' give 107.5. The increment is capped at that value.
                 If iIncrement > gMaster Then iIncrement = gMaster 'cap it
-                If (tbar(ch) >= gMaster And tbar(ch) <= gMaster + iIncrement) Then
+                If (tbar(iddjChaseBeg) >= gMaster And tbar(iddjChaseBeg) <= gMaster + iIncrement) Then
                     If chaseUpDn(iddjChaseBeg) = chaseUpDn(iddjChaseBeg + 1) Then
                         For n = iddjChaseBeg To iddjChaseEnd
                             ' Odd channels start rising and even ones falling from the midpoint,

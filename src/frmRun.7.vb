@@ -426,8 +426,7 @@ tErr:
         Exit Sub
 tErr:
         lblTriggerStatus.Text = "Flash error, see log."
-        ' The error path also ends the row through triggerOut.
-        triggerOut("Error in tMFlash")
+        ' The error path returns to doEFX, whose triggerOut ends the row once.
         lbHistory.Items.Add("Flash error in tmFlash(), " & Err.Description)
         Exit Sub
     End Sub

@@ -175,7 +175,7 @@ Partial Class frmRun
 
     End Sub
     ''' <summary>
-    ''' Builds tPatch at three bytes per grid row: fader minus 1, channel minus 1, and the disable
+    ''' Builds tPatch at three entries per grid row: fader minus 1, channel minus 1, and the disable
     ''' flag.
     ''' </summary>
     Sub loadFA2tPatch()
@@ -187,19 +187,19 @@ Partial Class frmRun
 
         If dgvFaderPatch.Columns(0).Name = "Fader" Then
 
-            ' Runs only when the first column is "Fader". All 1536 bytes (512 rows × 3) are
+            ' Runs only when the first column is "Fader". All 1536 entries (512 rows × 3) are
             ' cleared first, so rows removed since the last load leave nothing behind.
             Array.Clear(tPatch, 0, 1536)
             For j As Short = 0 To dgvFaderPatch.RowCount - 2
-                ' Row j fills bytes 3j to 3j+2. For example, row 4 uses bytes 12, 13 and 14.
+                ' Row j fills entries 3j to 3j+2. For example, row 4 uses entries 12, 13 and 14.
                 iPatchIndex = CShort(j * 3)
                 ' Values of 0 and 1 both map to 0 after the clamp.
-                tPatch(iPatchIndex) = CByte(Math.Max(CInt(dgvFaderPatch.Item("Fader", j).Value - 1), 0))
+                tPatch(iPatchIndex) = CShort(Math.Max(CInt(dgvFaderPatch.Item("Fader", j).Value - 1), 0))
                 ' A blank channel becomes 0 and then clamps to 0, like channel 1.
                 If IsDBNull(dgvFaderPatch.Item("Chan", j).Value) Then dgvFaderPatch.Item("Chan", j).Value = 0
-                tPatch(iPatchIndex + 1) = CByte(Math.Max(CInt(dgvFaderPatch.Item("Chan", j).Value - 1), 0))
+                tPatch(iPatchIndex + 1) = CShort(Math.Max(CInt(dgvFaderPatch.Item("Chan", j).Value - 1), 0))
 
-                ' A disabled row stores a nonzero byte and an enabled row stores 0.
+                ' A disabled row stores a nonzero value and an enabled row stores 0.
                 tPatch(iPatchIndex + 2) = CByte(CBool(dgvFaderPatch.Item("Disable", j).Value))
             Next j
 
@@ -444,7 +444,7 @@ Partial Class frmRun
     ''' </summary>
     Private Sub txtSM1_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM1.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String
@@ -458,7 +458,7 @@ Partial Class frmRun
 
     Private Sub txtSM2_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM2.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String
@@ -472,7 +472,7 @@ Partial Class frmRun
 
     Private Sub txtSM3_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM3.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String
@@ -486,7 +486,7 @@ Partial Class frmRun
 
     Private Sub txtSM4_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM4.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String
@@ -500,7 +500,7 @@ Partial Class frmRun
 
     Private Sub txtSM5_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM5.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String
@@ -514,7 +514,7 @@ Partial Class frmRun
 
     Private Sub txtSM6_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM6.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String
@@ -528,7 +528,7 @@ Partial Class frmRun
 
     Private Sub txtSM7_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM7.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String
@@ -542,7 +542,7 @@ Partial Class frmRun
 
     Private Sub txtSM8_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM8.MouseDoubleClick
         If frmCueList.Visible() = False Then Exit Sub
-        If frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
+        If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
         Dim queued, cueName As String

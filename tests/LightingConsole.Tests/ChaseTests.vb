@@ -121,6 +121,15 @@ Public Class ChaseTests
                   ProgramFixture.Click(Forms.frmRun.btnTap)
                   Assert.InRange(chaseTime, 550.0F, 1500.0F)
                   Assert.Equal("Tap " & Str(Int(60000 / chaseTime + 0.5)) & " bpm", Forms.frmRun.lblSync.Text)
+                  ' Watch with no DJ time and no state file: 2000 ms, 30 bpm.
+                  Dim computer As String = Forms.frmRun.cboComputers.Text
+                  Forms.frmRun.cboComputers.Text = ""
+                  chaseDJtime = 0
+                  Forms.frmRun.rb_watch.Checked = True
+                  Assert.Equal(2000, Forms.frmRun.TimerWatch.Interval)
+                  Forms.frmRun.TimerWatch.Stop()
+                  Forms.frmRun.rb_tap.Checked = True
+                  Forms.frmRun.cboComputers.Text = computer
               End Sub)
     End Sub
 
@@ -176,8 +185,6 @@ Public Class ChaseTests
             Sub(running, genre, tempo)
                 IO.File.WriteAllText(file, "<?xml version='1.0' standalone='yes' ?><LastState><Running>" & running & "</Running><Genre>" & genre &
                     "</Genre><MID>0</MID><Tempo>" & tempo & "</Tempo><PlayOrder>0</PlayOrder></LastState>")
-                ' The watcher listens for attribute changes: the writer stamps the file.
-                IO.File.SetLastWriteTime(file, Now)
             End Sub
         ' The DJ program plays Tango at 120 bpm: the waiting watch chases, every chase channel at
         ' one level, stepping down together.
@@ -192,6 +199,23 @@ Public Class ChaseTests
         ' A new state in the file changes the chase and its speed.
         state("Playing", "Foxtrot", 60)
         p.WaitFor(Function() Forms.frmRun.lblGenre.Text = "Foxtrot" AndAlso Forms.frmRun.TimerWatch.Interval = 1000)
+        ' Rumba with the master at 0: the chase goes dark, but for channel 2, held by the second
+        ' row of the patch.
+        Dim gm As Integer
+        p.Run(Sub()
+                  gm = Forms.frmRun.GMfader.Value
+                  Forms.frmRun.GMfader.Value = 0
+                  tPatch(3) = 1 : tPatch(5) = 1
+              End Sub)
+        state("Playing", "Rumba", 120)
+        p.WaitFor(Function() Forms.frmRun.lblGenre.Text = "Rumba")
+        Threading.Thread.Sleep(1200)
+        p.Run(Sub()
+                  Assert.True(tbar(1) > 0)
+                  Assert.Equal({0, CInt(tbar(1)), 0, 0}, Out(4))
+                  Forms.frmRun.GMfader.Value = gm
+                  Array.Clear(tPatch, 0, 6)
+              End Sub)
         ' Stopped, with a genre: the watch idles, and the Current State panel shows it.
         state("Stopped", "Tango", 120)
         p.WaitFor(Function() Forms.frmRun.lblStatus.Text = "Stopped")

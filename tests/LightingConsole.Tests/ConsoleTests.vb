@@ -26,6 +26,16 @@ Public Class ConsoleTests
                   Dim x As Single = 64 / 255
                   Assert.Equal(CInt(Int(Master() * (1 - x) * 255 + 0.5)), CInt(dmxdata(0)))
                   Assert.Equal(CInt(Int(Master() * x * 255 + 0.5)), CInt(dmxdata(1)))
+                  ' A channel patched to fader 1 follows it.
+                  tPatch(1) = 40
+                  ProgramFixture.Fire(Forms.frmRun.sliderXfader, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(dmxdata(0), dmxdata(40))
+                  tPatch(1) = 0
+                  ' At 0 the crossfader gives scene A alone.
+                  Forms.frmRun.sliderXfader.Value = 0
+                  ProgramFixture.Fire(Forms.frmRun.sliderXfader, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(0, CInt(dmxdata(1)))
+                  Forms.frmRun.sliderXfader.Value = 64
                   ' On bank 2 the crossfader mixes bank 2's scene B.
                   Forms.frmMain.upDateBank(2)
                   tbar(16) = 0
@@ -53,6 +63,19 @@ Public Class ConsoleTests
                   Assert.True(dmxdata.Take(512).All(Function(b) b = 255))
                   ProgramFixture.Fire(run.cmdFlash, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
                   Assert.Equal(CInt(CByte(200 * gMaster)), CInt(dmxdata(1)))
+                  ' With the master below full, a released blackout puts the faders back scaled; at 0
+                  ' the master puts its range out dark.
+                  Dim gm As Integer = run.GMfader.Value, title As String = run.Text
+                  run.GMfader.Value = 128
+                  ProgramFixture.Click(run.cmdBlackout)
+                  ProgramFixture.Click(run.cmdBlackout)
+                  Assert.Equal(CInt(CByte(tbar(1) * 128 / 255)), CInt(dmxdata(1)))
+                  run.GMfader.Value = 0
+                  ProgramFixture.Fire(run.GMfader, "OnScroll", EventArgs.Empty)
+                  Assert.Equal(0, CInt(dmxdata(1)))
+                  run.GMfader.Value = gm
+                  ProgramFixture.Fire(run.GMfader, "OnScroll", EventArgs.Empty)
+                  run.Text = title
               End Sub)
     End Sub
 
@@ -157,6 +180,11 @@ Public Class ConsoleTests
                   run.dgv3Cues("Cue", 1).Value = "3"
                   ProgramFixture.Click(run.cmdSceneA)
                   Assert.Equal(255, CInt(tbar(2)))
+                  ' A name typed into scene A's row and double-clicked renames its cue.
+                  run.dgv3Cues("cCueName", 1).Value = "Odd ones"
+                  run.dgv3Cues.CurrentCell = run.dgv3Cues(5, 1)
+                  ProgramFixture.Fire(run.dgv3Cues, "OnMouseDoubleClick", ProgramFixture.Mouse(MouseButtons.Left, 2))
+                  Assert.Equal("Odd ones", CStr(cues("ShowName", 2).Value))
                   tbar(2) = 17
                   run.NumUpDownFade.Value = 0.5D
                   ProgramFixture.Click(run.cmdSaveA)
@@ -165,8 +193,12 @@ Public Class ConsoleTests
                   loadSceneB(3)
                   tbarB(1) = 33
                   cues.CurrentCell = cues(0, 0)
+                  ' Scene B's cue 4 is saved into cue 4 while the list is on cue 1.
+                  ProgramFixture.Click(run.cmdSaveB)
+                  Assert.Equal(33, CInt(cues(5, 3).Value))
+                  run.dgv3Cues("Cue", 2).Value = "7"
               End Sub)
-        ' Scene B shows cue 4 while the list is on cue 1: a number is asked; an empty answer saves nothing.
+        ' Scene B shows cue 7, not in the list, while the list is on cue 1: a number is asked; an empty answer saves nothing.
         p.InputAnswers.Enqueue("")
         p.Run(Sub() ProgramFixture.Click(Forms.frmRun.cmdSaveB))
         p.Run(Sub() Assert.Equal(4, Forms.frmCueList.dgvCues.RowCount))
@@ -257,6 +289,18 @@ Public Class ConsoleTests
                   Assert.Equal(255, CInt(tbar(1)))
                   Assert.Equal(CInt(CByte(255 * gMaster)), CInt(dmxdata(1)))
                   Assert.Equal(0, CInt(dmxdata(0)))
+                  ' The fourth instant cue, as the others, leaves a held patched channel at its level.
+                  tPatch(0) = 5 : tPatch(2) = 1
+                  tbar(5) = 77 : tbarBU(5) = 0
+                  run.txtIC4.Tag = "4"
+                  ProgramFixture.Click(run.btnIC4)
+                  Assert.Equal(77, CInt(dmxdata(5)))
+                  Array.Clear(tPatch, 0, 3)
+                  ' A cue number out of range goes back to 1; a double-click with no cell in the list takes nothing.
+                  run.txtIdleCue.Text = "100000"
+                  Assert.Equal("1", run.txtIdleCue.Text)
+                  Forms.frmCueList.dgvCues.CurrentCell = Nothing
+                  ProgramFixture.Fire(run.txtIdleCue, "OnMouseDoubleClick", ProgramFixture.Mouse(MouseButtons.Left, 2))
                   run.txtIdleCue.Text = "3"
                   ProgramFixture.Click(run.btnMIdleCue)
                   Assert.Equal(CInt(CByte(255 * gMaster)), CInt(dmxdata(0)))
@@ -336,10 +380,11 @@ Public Class ConsoleTests
                   patch.CurrentCell = patch(0, 2)
                   patch.CurrentCell = patch(0, 0)
                   ' A row typed below a blank one takes the next slot of the patch.
-                  patch("Chan", 3).Value = 40
+                  patch("Chan", 3).Value = 300
                   patch("Fader", 3).Value = 5
                   ProgramFixture.Fire(patch, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
                   Assert.Equal(4, CInt(tPatch(6)))
+                  Assert.Equal(299, CInt(tPatch(7)))
                   Forms.frmRun.loadFAssigns()
                   ' Loaded again once the new row was entered, the grid shows both rows of the file and its new row.
                   Assert.Equal(3, patch.RowCount)

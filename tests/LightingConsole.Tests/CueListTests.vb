@@ -108,13 +108,14 @@ Public Class CueListTests
     <Fact>
     Public Sub RemovesNullColumnsWhenAsked()
         Dim file As String = Path.Combine(Path.GetTempPath(), "Cue_nulls.xml")
-        ' Channels out of order; channel 2 empty in every row, channel 3 in the second.
-        IO.File.WriteAllText(file, "<NewDataSet><CueList><Cue>1</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>a</ShowName><f3>7</f3><f1>9</f1><f2 /></CueList>" &
-                             "<CueList><Cue>2</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>b</ShowName><f3 /><f1>8</f1><f2></f2></CueList></NewDataSet>")
+        ' Channels out of order up to 512; channel 2 empty in every row, channel 3 in the second.
+        IO.File.WriteAllText(file, "<NewDataSet><CueList><Cue>1</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>a</ShowName><f512>5</f512><f3>7</f3><f1>9</f1><f2 /></CueList>" &
+                             "<CueList><Cue>2</Cue><Fade>0</Fade><Hold>0</Hold><ShowName>b</ShowName><f512>6</f512><f3 /><f1>8</f1><f2></f2></CueList></NewDataSet>")
         p.Run(Sub()
                   Forms.frmCueList.mnuDeleteNullCols.Checked = True
                   Forms.frmCueList.loadCueList(file)
-                  Assert.Equal(6, Cues.ColumnCount)
+                  Assert.Equal(7, Cues.ColumnCount)
+                  Assert.Equal({"1", "3", "512"}, Cues.Columns.Cast(Of DataGridViewColumn)().Skip(4).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.Name).ToArray())
                   Assert.Equal(New Decimal() {1, 2}, Enumerable.Range(0, Cues.RowCount).Select(Function(r) CDec(Cues(0, r).Value)).ToArray())
                   Assert.Equal(0, CInt(Cues("3", 1).Value))
               End Sub)
@@ -124,7 +125,14 @@ Public Class CueListTests
         p.Run(Sub()
                   Forms.frmCueList.mnuDeleteNullCols.Checked = False
                   Forms.frmCueList.mnuAddNewCol.PerformClick()
-                  Assert.Equal({"1", "2", "3"}, Cues.Columns.Cast(Of DataGridViewColumn)().Skip(4).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.Name).ToArray())
+                  Assert.Equal({"1", "2", "3", "512"}, Cues.Columns.Cast(Of DataGridViewColumn)().Skip(4).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.Name).ToArray())
+                  ' A scene saved into the list, channel 512 last, is marked unsaved.
+                  Unsaved = False
+                  tbar(511) = 21
+                  Assert.True(saveScene("A", "1"))
+                  Assert.True(Unsaved)
+                  Assert.Equal(21, CInt(Cues("512", 0).Value))
+                  tbar(511) = 0
               End Sub)
     End Sub
 

@@ -18,7 +18,7 @@ Public Class DeviceTests
     Public Sub SearchListsThePortWithTheDeviceAndItsSerialNumber()
         p.Run(Sub()
                   Forms.frmDevice.btnSearch.PerformClick()
-                  Assert.Equal({"Com: " & ProgramFixture.DevicePort & " found"}, Listed())
+                  Assert.Equal({"Com: " & ProgramFixture.DevicePort & " found", "... ftd2xx.dll response "}, Listed())
                   Assert.Equal("serial number:  00054321", Forms.frmDevice.lblResult.Text)
               End Sub)
         Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_DMX_PORT", Nothing)
@@ -40,6 +40,10 @@ Public Class DeviceTests
                       Forms.frmDevice.cmdTest.PerformClick()
                       Assert.Equal({"Invalid. Port Number must be between 1 and 16"}, Listed())
                   Next
+                  ' A double-click takes the box's port; text that is no number gives none.
+                  Forms.frmDevice.txtCommPort.Text = "x"
+                  ProgramFixture.Fire(Forms.frmDevice.txtCommPort, "OnDoubleClick", EventArgs.Empty)
+                  Assert.Equal(0S, PortNumber)
                   Forms.frmDevice.txtCommPort.Text = "5"
                   Forms.frmDevice.cmdTest.PerformClick()
                   Assert.Equal("Failed to open port:  5", Listed()(0))
@@ -92,12 +96,16 @@ Public Class DeviceTests
         Dim som As String = Chr(&H7E), eom As String = Chr(&HE7)
         p.Run(Sub()
                   Dim buf As String = "xx" & som & Chr(3) & Chr(5) & Chr(0) & Chr(44) & Chr(1) & Chr(9) & Chr(1) & Chr(40) & eom & "yy"
-                  Assert.Equal(0, USBDMXPro.Recieve_Packet(buf))
+                  Assert.Equal(3, USBDMXPro.Recieve_Packet(buf))
                   Assert.Equal(10, buf.Length)
                   Assert.Equal("Firmware: 1.44", Forms.frmDevice.lblResult.Text)
                   buf = som & Chr(9) & Chr(0) & Chr(0) & eom
                   USBDMXPro.Recieve_Packet(buf)
                   Assert.Contains("Can't confirm DMX widget", Forms.frmDevice.lblResult.Text)
+                  ' Leading bytes before the start: the packet still ends at its own end marker.
+                  buf = "xxxxxxxxxx" & som & Chr(9) & Chr(0) & Chr(0) & eom & "yy"
+                  USBDMXPro.Recieve_Packet(buf)
+                  Assert.Equal(5, buf.Length)
                   Assert.Equal(-1, USBDMXPro.Recieve_Packet(som & Chr(3) & eom))
                   Assert.Equal(-3, USBDMXPro.Recieve_Packet(som & Chr(6) & New String("a"c, 600) & eom))
               End Sub)

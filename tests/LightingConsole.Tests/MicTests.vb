@@ -28,10 +28,10 @@ Public Class MicTests
         Environment.SetEnvironmentVariable("LIGHTINGCONSOLE_MIC_WAV", ToneWav(60, 20))
         p.Run(Sub()
                   Dim run As frmRun = Forms.frmRun
-                  run.numUDBeg.Value = 1
-                  run.numUDend.Value = 32
+                  run.numUDBeg.Value = 3
+                  run.numUDend.Value = 34
                   run.numUDfloor.Value = 0
-                  Array.Clear(tbar, 0, 32)
+                  Array.Clear(tbar, 0, 34)
                   run.chkChaseHot.Checked = True
                   run.OptChaseMic.Checked = True
                   Assert.True(run.timerMicIn.Enabled)
@@ -43,18 +43,20 @@ Public Class MicTests
                   ProgramFixture.Fire(run.tbVolIn, "OnMouseUp", ProgramFixture.Mouse(MouseButtons.Left))
                   Assert.False(run.lblMicSensitive.Visible)
               End Sub)
-        ' 60 Hz lies in the fifth band the chase reads (channel 5), far from the first (channel 1).
-        p.WaitFor(Function() tbar(4) > 100)
+        ' 60 Hz lies in the fifth band the chase reads (channel 7 from channel 3), far from the first.
+        p.WaitFor(Function() tbar(6) > 100)
         p.Run(Sub()
-                  Assert.True(tbar(4) > tbar(0) + 50)
-                  Assert.True(tbar(4) <= Forms.frmRun.numUDCeiling.Value)
-                  Assert.Equal(tbar(4), dmxdata(20))
+                  Assert.True(tbar(6) > tbar(2) + 50)
+                  Assert.True(tbar(6) <= Forms.frmRun.numUDCeiling.Value)
+                  Assert.Equal(tbar(6), dmxdata(6))
+                  Assert.Equal(tbar(6), dmxdata(22))
                   Assert.Equal(CInt(Math.Round(dmxdata(4) / 2.55, 0)), CInt(Forms.OutputMonitor.lblLevel(4).Text))
                   Forms.frmRun.tbMicSntvty.Value = 900
                   ProgramFixture.Fire(Forms.frmRun.tbMicSntvty, "OnScroll", EventArgs.Empty)
                   Assert.Equal(100, Forms.frmRun.timerMicIn.Interval)
                   Forms.frmRun.OptChaseOff.Checked = True
                   Assert.False(Forms.frmRun.timerMicIn.Enabled)
+                  Forms.frmRun.numUDBeg.Value = 1
                   Forms.frmRun.numUDend.Value = 16
                   Forms.frmRun.tbMicSntvty.Value = 970
               End Sub)

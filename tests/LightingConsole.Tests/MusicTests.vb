@@ -122,8 +122,9 @@ Public Class MusicTests
             row(2, "pause", "musictime", 0.5, 3, "-") &
             row(3, "start mp", "walltime", 0, 5, CStr(Now.AddSeconds(4))) &
             row(4, "flash", "musictime", 1, 4, "Level=200 , Repeat=02, Interval=300") &
-            row(5, "mic", "musictime", 2, 3.5, "Mic Sensitive=4") &
-            row(6, "cut mp", "musictime", 4, 9, "-") & "</NewDataSet>")
+            row(5, "flash", "musictime", 1.5, 2, "Level=abc") &
+            row(6, "mic", "musictime", 2, 3.5, "Mic Sensitive=4") &
+            row(7, "cut mp", "musictime", 4, 9, "-") & "</NewDataSet>")
         Drop(show)
         p.Run(Sub()
                   Forms.frmRun.dgvMedia.CurrentCell = Forms.frmRun.dgvMedia(0, 0)
@@ -149,7 +150,7 @@ Public Class MusicTests
                   Assert.Equal(3, Forms.frmRun.wmp1.settings.volume)
                   Assert.Equal("Finished, processing complete. At your service.", Forms.frmRun.lblTriggerStatus.Text)
                   Assert.DoesNotContain(Forms.frmRun.lbHistory.Items.Cast(Of String), Function(h) h.StartsWith("Error in TriggerOut"))
-                  For i As Integer = 0 To 5
+                  For i As Integer = 0 To 6
                       Assert.True(CBool(Forms.frmRun.dgvMedia("mTag", i).Value))
                   Next
                   Assert.Contains("#1 - InTrigger EFX Cue 3", Forms.frmRun.lbHistory.Items.Cast(Of String))
