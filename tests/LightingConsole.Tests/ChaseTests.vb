@@ -206,6 +206,7 @@ Public Class ChaseTests
                   gm = Forms.frmRun.GMfader.Value
                   Forms.frmRun.GMfader.Value = 0
                   tPatch(3) = 1 : tPatch(5) = 1
+                  tbar(1) = 50 : tbarBU(1) = 50
               End Sub)
         state("Playing", "Rumba", 120)
         p.WaitFor(Function() Forms.frmRun.lblGenre.Text = "Rumba")

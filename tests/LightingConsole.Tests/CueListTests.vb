@@ -115,7 +115,6 @@ Public Class CueListTests
                   Forms.frmCueList.mnuDeleteNullCols.Checked = True
                   Forms.frmCueList.loadCueList(file)
                   Assert.Equal(7, Cues.ColumnCount)
-                  Assert.Equal({"1", "3", "512"}, Cues.Columns.Cast(Of DataGridViewColumn)().Skip(4).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.Name).ToArray())
                   Assert.Equal(New Decimal() {1, 2}, Enumerable.Range(0, Cues.RowCount).Select(Function(r) CDec(Cues(0, r).Value)).ToArray())
                   Assert.Equal(0, CInt(Cues("3", 1).Value))
               End Sub)

@@ -122,7 +122,7 @@ Public Class MusicTests
             row(2, "pause", "musictime", 0.5, 3, "-") &
             row(3, "start mp", "walltime", 0, 5, CStr(Now.AddSeconds(4))) &
             row(4, "flash", "musictime", 1, 4, "Level=200 , Repeat=02, Interval=300") &
-            row(5, "flash", "musictime", 1.5, 2, "Level=abc") &
+            row(5, "flash", "musictime", 1.5, 3, "Level=abc") &
             row(6, "mic", "musictime", 2, 3.5, "Mic Sensitive=4") &
             row(7, "cut mp", "musictime", 4, 9, "-") & "</NewDataSet>")
         Drop(show)
