@@ -61,8 +61,8 @@ Partial Friend Class frmRun
                 sendDMXpro()
                 OutputMonitor.updateOM(True, 512, 512)
             End If
-            ' A DJ time of 0 or below or above 100000 falls back to 2000.
-            If chaseDJtime <= 0 Or chaseDJtime > 100000 Then
+            ' A DJ time under 1 ms or above 100000 falls back to 2000.
+            If chaseDJtime < 1 Or chaseDJtime > 100000 Then
                 lblSync.Text = "na 30 bpm"
                 chaseDJtime = CInt(2000.0)          '30 bpm on data errors
             Else

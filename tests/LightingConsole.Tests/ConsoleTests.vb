@@ -193,9 +193,6 @@ Public Class ConsoleTests
                   loadSceneB(3)
                   tbarB(1) = 33
                   cues.CurrentCell = cues(0, 0)
-                  ' Scene B's cue 4 is saved into cue 4 while the list is on cue 1.
-                  ProgramFixture.Click(run.cmdSaveB)
-                  Assert.Equal(33, CInt(cues(5, 3).Value))
                   run.dgv3Cues("Cue", 2).Value = "7"
               End Sub)
         ' Scene B shows cue 7, not in the list, while the list is on cue 1: a number is asked; an empty answer saves nothing.

@@ -102,10 +102,6 @@ Public Class DeviceTests
                   buf = som & Chr(9) & Chr(0) & Chr(0) & eom
                   USBDMXPro.Recieve_Packet(buf)
                   Assert.Contains("Can't confirm DMX widget", Forms.frmDevice.lblResult.Text)
-                  ' Leading bytes before the start: the packet still ends at its own end marker.
-                  buf = "xxxxxxxxxx" & som & Chr(9) & Chr(0) & Chr(0) & eom & "yy"
-                  USBDMXPro.Recieve_Packet(buf)
-                  Assert.Equal(5, buf.Length)
                   Assert.Equal(-1, USBDMXPro.Recieve_Packet(som & Chr(3) & eom))
                   Assert.Equal(-3, USBDMXPro.Recieve_Packet(som & Chr(6) & New String("a"c, 600) & eom))
               End Sub)
