@@ -170,11 +170,11 @@ Err_loadSceneB:
     Function saveScene(ByRef Bank As String, ByRef sceneNum As String, _
         Optional ByVal fadeRate As Short = 2, Optional ByVal Hold As Short = 0, Optional ByRef sceneName As String = "New") As Boolean
         Dim tbar_val As Byte, x As Short
-        Dim rowCount, colCount, i As Short, hmm As String, iC As Short
+        Dim rowCount, colCount, i As Short, colName As String, iC As Short
         Dim bResult As Boolean = False
         Dim iRow As Short = 0
 
-        hmm = ""
+        colName = ""
         rowCount = 0
         iC = 0
 
@@ -187,8 +187,8 @@ Err_loadSceneB:
         colCount = frmCueList.dgvCues.ColumnCount - 4
         Do
             For i = 4 To colCount + 3
-                hmm = frmCueList.dgvCues.Columns.Item(i).Name
-                x = CShort(hmm) - 1
+                colName = frmCueList.dgvCues.Columns.Item(i).Name
+                x = CShort(colName) - 1
 
                 If rowCount = x Then
                     Select Case Bank

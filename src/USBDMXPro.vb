@@ -124,26 +124,24 @@ Module USBDMXPro
     Sub sendDMXpro()
         ' Errors are logged to the history list and execution resumes at the next line.
         On Error GoTo errHandler
-        Dim continuum As Boolean
-        Dim i, StartByte, FlagByte, LenLSB, LenMSB As Int16
-        Dim buf, startCode As String
-        Dim b As String = Chr(0)
-        startCode = ""
+        Dim i, dataLen, LenLSB, LenMSB As Int16
+        Dim buf, levels As String
+        Dim startCode As String = Chr(0)
+        levels = ""
 
-        If frmMain.mnuDMXLevels.Checked Then continuum = True Else continuum = False
         OutputMonitor.lblOut.Text = ""
 
         ' Get outputstream
         For i = 0 To UBound(dmxdata)
-            startCode = startCode & Chr(dmxdata(i))
+            levels = levels & Chr(dmxdata(i))
         Next i
 
         ' Convert to length of data LSB MSB format
-        StartByte = Len(startCode) + 1
+        dataLen = Len(levels) + 1
         ' Splits the length by subtracting 256 at most twice; 512 levels give 513, sent as LSB 1,
         ' MSB 2.
-        If StartByte >= 256 Then
-            LenLSB = StartByte - 256
+        If dataLen >= 256 Then
+            LenLSB = dataLen - 256
             LenMSB = 1
             If LenLSB >= 256 Then
                 ' not entec pro compliant - difference of stream too large
@@ -151,12 +149,12 @@ Module USBDMXPro
                 LenMSB = 2
             End If
         Else
-            LenLSB = StartByte
+            LenLSB = dataLen
             LenMSB = 0
         End If
 
         ' Send packet
-        buf = Chr(126) & Chr(6) & Chr(LenLSB) & Chr(LenMSB) & b & startCode & Chr(231)
+        buf = Chr(126) & Chr(6) & Chr(LenLSB) & Chr(LenMSB) & startCode & levels & Chr(231)
 
         ' This test for deviceInitialized is not necessary - it fixes a bug in the distributed software.  See frmMain initDevice(0)
         If deviceInitialized Then frmMain.MSComm1.Output = buf
@@ -260,12 +258,9 @@ errHandler:
         'SOM       Label     Data Len     Data    EOM
         '0x7E    1 byte    2 bytes    n bytes    0xE7
 
-        Dim datalen As Int16      ' number of data bytes and packet info bytes
-        Dim i, Byte3, Byte4 As Int16    ' index into the packet byte stream
-        Dim msg, o As String
+        Dim i As Int16    ' index into the packet byte stream
+        Dim msg As String
         Dim index As Long
-        Dim temp As String
-        Dim Packet_Complete As Boolean
         Dim Packet_Label As Int16
         Packet_Label = 0
 

@@ -5,7 +5,6 @@ Partial Friend Class frmMain
 		Dim txtBox As TextBox
 		Dim index As Short
 		If e.Button = System.Windows.Forms.MouseButtons.Right Then
-			txtBox = New TextBox
 			txtBox = sender
 			' Each label's Tag holds its own index in txtChanLabel.
 			index = CInt(txtBox.Tag)

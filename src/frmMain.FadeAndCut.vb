@@ -86,18 +86,18 @@ Partial Friend Class frmMain
     ''' resets to 0.
     ''' </summary>
     Private Sub tsFadelen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Dim ndx As Single = CSng(tsFadelen.Text)
+        Dim seconds As Single = CSng(tsFadelen.Text)
 
         Select Case e.Button
             Case System.Windows.Forms.MouseButtons.Left
-                ndx += 1
+                seconds += 1
             Case System.Windows.Forms.MouseButtons.Right
-                ndx = Math.Max(ndx - 1, 0.0F)
+                seconds = Math.Max(seconds - 1, 0.0F)
             Case Else
-                ndx = 0
+                seconds = 0
         End Select
-        fadeLen = CInt(ndx * 1000)
-        tsFadelen.Text = CStr(ndx)
+        fadeLen = CInt(seconds * 1000)
+        tsFadelen.Text = CStr(seconds)
     End Sub
 
 #End Region
@@ -116,7 +116,6 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub tsBank_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsBank.TextChanged
-        If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         If Not IsNumeric(tsBank.Text) Then tsBank.Text = "1"
         ' Clamped to 0..33 before CByte, which then cannot throw; the range check resets 0 and 33.
         ibank = CByte(Math.Min(Math.Max(CDbl(tsBank.Text), 0), 33))

@@ -1,12 +1,10 @@
 Option Explicit On
 Imports System
-Imports LightingConsole.Io
 Imports System.Drawing
 Imports System.Data
 Imports Microsoft.VisualBasic
 Imports System.Windows.Forms
 Imports System.Runtime.InteropServices
-Imports LightingConsole.LightingConsole
 Imports AxWMPLib
 Imports System.Xml
 Imports System.IO
@@ -132,11 +130,11 @@ Partial Friend Class frmMain
         Dim pIndex As Short
 
         Dim controlName As String = CType(sender, TrackBar).Name
-        Dim buf As TrackBar
-        buf = CType(sender, TrackBar)
+        Dim bar As TrackBar
+        bar = CType(sender, TrackBar)
         BarNumber = indxOf(controlName)
 
-        BarValue = CShort(Int(buf.Value + 0.5))
+        BarValue = bar.Value
 
         ' The literal 16 and mainFaders both mark the split between bank A and bank B, so they
         ' have to stay equal.

@@ -282,20 +282,18 @@ Partial Friend Class frmRun
 
     ' use to toggle between 16 and 512 DMX for Generic Channel fader assignments in tab1
     Private Sub gbTest_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles gbTest.MouseClick
-        Dim bVrfy As Boolean = True
-        ' Each test reads as (Text = literal) = True. The texts must match exactly, including
-        ' their leading and trailing spaces. The cycle runs 512 -> 512+ -> 16 -> 16+ -> 512, and
-        ' any other text resets to 16 Faders.
-        If gbTest.Text = " 512 DMX " = bVrfy Then
+        ' The texts must match exactly, including their leading and trailing spaces. The cycle
+        ' runs 512 -> 512+ -> 16 -> 16+ -> 512, and any other text resets to 16 Faders.
+        If gbTest.Text = " 512 DMX " Then
             gbTest.Text = " 512 DMX+ "
             gbTest.Tag = "512+"
-        ElseIf gbTest.Text = " 512 DMX+ " = bVrfy Then
+        ElseIf gbTest.Text = " 512 DMX+ " Then
             gbTest.Text = " 16 Faders"
             gbTest.Tag = "16"
-        ElseIf gbTest.Text = " 16 Faders" = bVrfy Then
+        ElseIf gbTest.Text = " 16 Faders" Then
             gbTest.Text = " 16 Fader+"
             gbTest.Tag = "16+"
-        ElseIf gbTest.Text = " 16 Fader+" = bVrfy Then
+        ElseIf gbTest.Text = " 16 Fader+" Then
             gbTest.Text = " 512 DMX "
             gbTest.Tag = "512"
         Else
@@ -423,7 +421,7 @@ Partial Friend Class frmRun
         If (loadCueChase() = False) Then
             lbHistory.Items.Add("Failed to load Cuelist cue ur " & Now)
             Exit Sub
-        Else : End If
+        End If
     End Sub
 
     Private Sub txtCue3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCue3.TextChanged
@@ -431,7 +429,7 @@ Partial Friend Class frmRun
         If (loadCueChase() = False) Then
             lbHistory.Items.Add("Failed to load Cuelist cue br " & Now)
             Exit Sub
-        Else : End If
+        End If
     End Sub
 
     Private Sub txtCue4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCue4.TextChanged
@@ -439,15 +437,15 @@ Partial Friend Class frmRun
         If (loadCueChase() = False) Then
             lbHistory.Items.Add("Failed to load Cuelist cue bl " & Now)
             Exit Sub
-        Else : End If
+        End If
     End Sub
 
     Public Function loadCueChase() As Boolean
         Dim success As Boolean = False
-        Dim iCol1 As Short
-        Dim iCol2 As Short
-        Dim iCol3 As Short
-        Dim iCol4 As Short
+        Dim iRow1 As Short
+        Dim iRow2 As Short
+        Dim iRow3 As Short
+        Dim iRow4 As Short
         Dim sCellValue As String
         Dim columnIDX As Short
         Dim iFader As Short
@@ -456,14 +454,14 @@ Partial Friend Class frmRun
         ' without touching the chase arrays.
         If frmCueList.dgvCues.RowCount < 4 Then Return success 'no data loaded
 
-        iCol1 = findCueRow(txtCue1.Text)
-        iCol2 = findCueRow(txtCue2.Text)
-        iCol3 = findCueRow(txtCue3.Text)
-        iCol4 = findCueRow(txtCue4.Text)
+        iRow1 = findCueRow(txtCue1.Text)
+        iRow2 = findCueRow(txtCue2.Text)
+        iRow3 = findCueRow(txtCue3.Text)
+        iRow4 = findCueRow(txtCue4.Text)
 
         ' findCueRow signals a missing cue with a negative row. If any of the four is missing, the
         ' function returns False and the chase arrays keep their old values.
-        If iCol1 < 0 Or iCol2 < 0 Or iCol3 < 0 Or iCol4 < 0 Then
+        If iRow1 < 0 Or iRow2 < 0 Or iRow3 < 0 Or iRow4 < 0 Then
             MsgBox("Warning, tab 'Chase cue calls for a cue missing from your cuelist.")
             Exit Function
         End If
@@ -472,7 +470,6 @@ Partial Friend Class frmRun
         ' channel, whose number is its header text. CInt throws on a header that is not numeric.
         For columnIDX = 4 To frmCueList.dgvCues.ColumnCount - 1 'for each fader assignment skipping 4 fixed columns
             sCellValue = frmCueList.dgvCues.Columns(columnIDX).HeaderText
-            iFader = CInt(sCellValue) 'this is the header of this column's dmx channel
             ' Headers hold 1-based DMX channel numbers; subtracting 1 gives the array index,
             ' clamped so a header of "0" still maps to 0. Example: header "1" goes to index 0,
             ' header "512" to index 511.
@@ -480,10 +477,10 @@ Partial Friend Class frmRun
 
             ' Each cue row is copied by channel index, so Chase1 to Chase4 must have an element
             ' for the highest channel number found in the headers.
-            Chase1(iFader) = frmCueList.dgvCues(columnIDX, iCol1).Value
-            Chase2(iFader) = frmCueList.dgvCues(columnIDX, iCol2).Value
-            Chase3(iFader) = frmCueList.dgvCues(columnIDX, iCol3).Value
-            Chase4(iFader) = frmCueList.dgvCues(columnIDX, iCol4).Value
+            Chase1(iFader) = frmCueList.dgvCues(columnIDX, iRow1).Value
+            Chase2(iFader) = frmCueList.dgvCues(columnIDX, iRow2).Value
+            Chase3(iFader) = frmCueList.dgvCues(columnIDX, iRow3).Value
+            Chase4(iFader) = frmCueList.dgvCues(columnIDX, iRow4).Value
         Next
         Return True
     End Function

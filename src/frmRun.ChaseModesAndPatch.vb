@@ -99,7 +99,6 @@ Partial Class frmRun
             gbVU.Visible = False
             lblSync.Text = "-"
             OptChaseWatch.ForeColor = Color.White
-            OptChaseWatch.ForeColor = Color.White
             OptChaseCue.ForeColor = Color.White
         End If
 
@@ -116,7 +115,7 @@ Partial Class frmRun
 
         ' Only the first dropped file is used; any other files in the drop are ignored.
         sFileName = strArray(0)
-        txtFileName.Text() = sFileName
+        txtFileName.Text = sFileName
 
         ' autoStart is turned off before the URL is set, so the track loads without playing.
         wmp1.settings.autoStart = False
@@ -124,19 +123,19 @@ Partial Class frmRun
 
         ' The last three characters are swapped for "xml", so show.mp3 pairs with show.xml. This
         ' only lines up for three-letter extensions.
-        Dim hit As String = Mid(sFileName, 1, sFileName.Length - 3) & "xml"
+        Dim xmlFile As String = Mid(sFileName, 1, sFileName.Length - 3) & "xml"
         ' Set before the triggers load, since the picker writes into the current trigger row.
         DateTimePicker1.Value = Now
 
-        If My.Computer.FileSystem.FileExists(hit) Then
-            loadMedia(hit)
+        If My.Computer.FileSystem.FileExists(xmlFile) Then
+            loadMedia(xmlFile)
         Else
             ' Tracks with no trigger file of their own fall back to the default trigger file in
             ' the system directory.
             loadMedia(sysDrive & sysDir & "trigger_default.xml")
         End If
 
-        DateTimePicker1.Visible() = True
+        DateTimePicker1.Visible = True
     End Sub
 
     Private Sub txtFileName_DragEnter(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles txtFileName.DragEnter
@@ -224,19 +223,19 @@ Partial Class frmRun
 
         ' declare dgv variable
         ' defines variable type in Cuelist data
-        Dim iEndCue As String
+        Dim sEndCue As String
         ' get end Loop Cue Value
 
         ' these must get the dgv cuelist cell value
         ' This is a string often with spaces signalling a whole number
-        iEndCue = CStr(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value)
+        sEndCue = CStr(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value)
         ' The number cell displayed is trimmed (no leading or ending spaces)
-        txtEndCue.Text = Trim(iEndCue)
+        txtEndCue.Text = Trim(sEndCue)
 
         ' find - converts to decimal cue
         ' returns autoEndCueRow variable 
         ' replaces dgv value in Cuelist untrimmed cue number (with leading or ending spaces)
-        autoEndCueRow = findCueRow(iEndCue)
+        autoEndCueRow = findCueRow(sEndCue)
         ' these must get the dgv row number Value
 
         ' Ensures we avoid header
@@ -251,7 +250,7 @@ Partial Class frmRun
         ' Cell index - endCue
 
 
-        frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value = iEndCue
+        frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value = sEndCue
     End Sub
 
 
@@ -259,18 +258,18 @@ Partial Class frmRun
 
         ' declare dgv variable
         ' defines variable type in Cuelist data
-        Dim iStartCue As String
+        Dim sStartCue As String
         ' get start Loop Cue Value
 
         ' these must get the dgv cuelist cell value
         ' This is a string often with spaces signalling a whole number
-        iStartCue = CStr(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value)
+        sStartCue = CStr(frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value)
         ' The number cell displayed is trimmed (no leading or ending spaces)
-        txtStartCue.Text = Trim(iStartCue)
+        txtStartCue.Text = Trim(sStartCue)
 
         ' find - converts to decimal cue
         ' returns autoStartCueRow variable 
-        autoStartCueRow = findCueRow(iStartCue)
+        autoStartCueRow = findCueRow(sStartCue)
         ' these must get the dgv row number Value
 
         ' Ensures we avoid header
@@ -283,7 +282,7 @@ Partial Class frmRun
         ' Cell index - endCue
 
 
-        frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value = iStartCue
+        frmCueList.dgvCues.Item(0, frmCueList.dgvCues.CurrentRow.Index).Value = sStartCue
     End Sub
     ''' <summary>
     ''' gbTest.Tag picks the scope. "512" sets all 512 channels and "16" sets 16 channels from
@@ -443,7 +442,7 @@ Partial Class frmRun
     ''' txtSM2 to txtSM8 do the same.
     ''' </summary>
     Private Sub txtSM1_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM1.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -457,7 +456,7 @@ Partial Class frmRun
     End Sub
 
     Private Sub txtSM2_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM2.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -471,7 +470,7 @@ Partial Class frmRun
     End Sub
 
     Private Sub txtSM3_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM3.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -485,7 +484,7 @@ Partial Class frmRun
     End Sub
 
     Private Sub txtSM4_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM4.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -499,7 +498,7 @@ Partial Class frmRun
     End Sub
 
     Private Sub txtSM5_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM5.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -513,7 +512,7 @@ Partial Class frmRun
     End Sub
 
     Private Sub txtSM6_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM6.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -527,7 +526,7 @@ Partial Class frmRun
     End Sub
 
     Private Sub txtSM7_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM7.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -541,7 +540,7 @@ Partial Class frmRun
     End Sub
 
     Private Sub txtSM8_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtSM8.MouseDoubleClick
-        If frmCueList.Visible() = False Then Exit Sub
+        If frmCueList.Visible = False Then Exit Sub
         If frmCueList.dgvCues.CurrentCell Is Nothing OrElse frmCueList.dgvCues.CurrentCell.RowIndex < 0 Then Exit Sub
         If frmCueList.dgvCues.CurrentCell.RowIndex > frmCueList.dgvCues.RowCount - 1 Then Exit Sub
 
@@ -562,7 +561,7 @@ Partial Class frmRun
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
             If clrDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                txtSM1.BackColor = clrDlg.Color()
+                txtSM1.BackColor = clrDlg.Color
                 If clrDlg.Color.GetBrightness > 0.4 Then
                     txtSM1.ForeColor = Color.Black
                 Else
@@ -576,7 +575,7 @@ Partial Class frmRun
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
             If clrDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                txtSM2.BackColor = clrDlg.Color()
+                txtSM2.BackColor = clrDlg.Color
                 If clrDlg.Color.GetBrightness > 0.4 Then
                     txtSM2.ForeColor = Color.Black
                 Else
@@ -590,7 +589,7 @@ Partial Class frmRun
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
             If clrDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                txtSM3.BackColor = clrDlg.Color()
+                txtSM3.BackColor = clrDlg.Color
                 If clrDlg.Color.GetBrightness > 0.4 Then
                     txtSM3.ForeColor = Color.Black
                 Else
@@ -604,7 +603,7 @@ Partial Class frmRun
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
             If clrDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                txtSM4.BackColor = clrDlg.Color()
+                txtSM4.BackColor = clrDlg.Color
                 If clrDlg.Color.GetBrightness > 0.4 Then
                     txtSM4.ForeColor = Color.Black
                 Else
@@ -617,7 +616,7 @@ Partial Class frmRun
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
             If clrDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                txtSM5.BackColor = clrDlg.Color()
+                txtSM5.BackColor = clrDlg.Color
                 If clrDlg.Color.GetBrightness > 0.4 Then
                     txtSM5.ForeColor = Color.Black
                 Else
@@ -631,7 +630,7 @@ Partial Class frmRun
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
             If clrDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                txtSM6.BackColor = clrDlg.Color()
+                txtSM6.BackColor = clrDlg.Color
                 If clrDlg.Color.GetBrightness > 0.4 Then
                     txtSM6.ForeColor = Color.Black
                 Else

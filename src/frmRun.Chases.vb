@@ -11,8 +11,7 @@ Partial Friend Class frmRun
         Dim tTo As Single
         Dim x As Byte
         Dim ch As Short
-        Dim ch2 As Byte
-        Dim scrale As Single
+        Dim mix As Single
 
         gMaster = GMfader.Value / 255 'set master level
         xFade = sliderXfader.Value / 255 'set xFade
@@ -21,17 +20,14 @@ Partial Friend Class frmRun
         setFaderBank(xFade * 255) 'If Xfading, set A,B flag
 
         For ch = 0 To mainFaders - 1  'apply Xfade between 2 banks of faders
-            ch2 = ch + mainFaders
             tFrom = tbar(ch + iOffset)                     'bank A
-            ' ch2 - mainFaders is just ch, so bank B is read with iOffset as bank A and the
-            ' output are.
-            tTo = tbarB(ch2 - mainFaders + iOffset)        'bank B
+            tTo = tbarB(ch + iOffset)                      'bank B
             ' Linear blend: xFade 0 gives bank A and 1 gives bank B. With xFade 0.5, A at 200 and
             ' B at 100, the level is 150.
-            scrale = (xFade * tTo) + ((1 - xFade) * tFrom) 'xfade value
+            mix = (xFade * tTo) + ((1 - xFade) * tFrom) 'xfade value
             ' Adding 0.5 before Int rounds to the nearest step, so 150 at master 0.8 is 120.5 and
             ' is sent as 121.
-            x = Int(gMaster * scrale + 0.5)                'apply Master
+            x = Int(gMaster * mix + 0.5)                'apply Master
             frmMain.softPatch()
             dmxdata(ch + iOffset) = x                      'tbase=1
         Next ch
@@ -56,7 +52,6 @@ Partial Friend Class frmRun
     Private Sub TimerCues_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerCues.Tick
         'Timer for Xfades between banks of faders, sub of cueGo() (stripped FadeCue())
         Dim bMoveSlider As Boolean = True
-        Dim x As Boolean
 
         ' While flash, full on or blackout is active, the tick writes no levels.
         If bFlash Or bFullOn Or bBlackOut Then 'bypassing

@@ -389,11 +389,9 @@ Partial Friend Class frmRun
 
         Dim optionSettings As DataRow
         Dim ds As DataSet
-        Dim tbl As DataTable
         Dim filePath As String = sysDrive & sysDir & "belvelioLC_Options.xml"
 
         ds = New DataSet
-        tbl = New DataTable
 
         ds.ReadXml(filePath)
         ' With only simple child elements, ReadXml infers the root element as a table of that name
@@ -441,7 +439,6 @@ Partial Friend Class frmRun
         txtIdleCcue.Text = optionSettings.Item("ChaseIdleCue")
 
         ds.Dispose()
-        tbl.Dispose()
         optionSettings = Nothing
 
         'get cueFaders for save

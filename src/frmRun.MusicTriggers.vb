@@ -368,7 +368,7 @@ tErr:
         Dim rateFl As Single  ' Flash 2...rate between data reads, ms
         Dim dmxOn As Byte
         Dim repeatRF As Int16
-        Dim effeCt As String
+        Dim effect As String
 
         lbHistory.Items.Add("Entered tmFlash()")
         Dim flashMsg As String
@@ -378,27 +378,27 @@ tErr:
         flashMsg = "inTrigger->Flash"
         lblTriggerStatus.Text = flashMsg
         TimerMusic.Stop()
-        effeCt = dgvMedia.Item("mMod", iCurrRow).Value
-        effeCt = effeCt.ToLower
-        ' decode effeCt ..."flash,level=100,repeat=6,interval=250"
+        effect = dgvMedia.Item("mMod", iCurrRow).Value
+        effect = effect.ToLower
+        ' decode effect ..."flash,level=100,repeat=6,interval=250"
 
         ' dmxOn is the ON LEVEL value for all channels on the chase
-        aRd = InStr(effeCt, "level=")
+        aRd = InStr(effect, "level=")
         ' Reads the three characters after "level=", e.g. "level=100" gives 100.
-        dmxOn = Mid(effeCt, aRd + 6, 3)
+        dmxOn = Mid(effect, aRd + 6, 3)
         If Not IsNumeric(dmxOn) Or dmxOn < 0 Or dmxOn > 255 Then dmxOn = 128
 
         ' the repeat value to play 0 through 99 times
-        aRd = InStr(effeCt, "repeat=")
+        aRd = InStr(effect, "repeat=")
         ' Reads two characters, so at most 99 repeats, e.g. "repeat=12" gives 12.
-        repeatRF = CByte(Mid(effeCt, aRd + 7, 2))
+        repeatRF = CByte(Mid(effect, aRd + 7, 2))
         If Not IsNumeric(repeatRF) Or repeatRF < 1 Or repeatRF > 1000 Then repeatRF = 5
 
         ' "flash,level=255,repeat=9,interval=999"
-        aRd = InStr(effeCt, "interval=")
+        aRd = InStr(effect, "interval=")
         ' Reads three characters, so intervals above 999 ms cannot be written, e.g. "interval=250"
         ' gives 250 ms.
-        rateFl = Mid(effeCt, aRd + 9, 3)
+        rateFl = Mid(effect, aRd + 9, 3)
         If Not IsNumeric(rateFl) Or rateFl < 1 Or rateFl > 10000 Then rateFl = 100 ' default 100 ms
 
         ' Snapshot of the current levels, restored after every flash.

@@ -42,16 +42,16 @@ Partial Friend Class frmRun
         ' A column name that is not a number makes CInt fail, and the failure is logged to
         ' lbHistory instead of raised.
         On Error GoTo L0 ' Will occur if try to load column not listed in CueList
-        Dim j As Short, i As Short, iColIdx As Short, cNum As String, x As Short, iCount As Short
+        Dim j As Short, i As Short, iRow As Short, cNum As String, x As Short, iCount As Short
         loadIdleCue = False
         ' An empty row name returns before the copy, leaving idleCueValues as it was.
         If sCueRow = vbNullString Then GoTo LX
         ' Starting from a copy of the main fader levels means channels outside iBeg to iEnd, or
         ' absent from the cue list, still output their tbar level.
         Array.Copy(tbar, idleCueValues, 512)
-        iColIdx = findCueRow(sCueRow)
+        iRow = findCueRow(sCueRow)
         ' When the row is not found, idleCueValues already holds the tbar copy.
-        If iColIdx < 0 Then GoTo LX
+        If iRow < 0 Then GoTo LX
         ' The first four grid columns are not channels. Every later column is named by its 1-based
         ' channel number, so column "12" fills index 11.
         j = frmCueList.dgvCues.ColumnCount - 4
@@ -61,7 +61,7 @@ Partial Friend Class frmRun
             ' Only channels between iBeg and iEnd, as 0-based indexes, are taken from the cue.
             For idx As Short = iBeg To iEnd Step 1
                 If idx = i Then
-                    idleCueValues(i) = frmCueList.dgvCues.Item(x, iColIdx).Value
+                    idleCueValues(i) = frmCueList.dgvCues.Item(x, iRow).Value
                     iCount += 1
                     ' Once every channel column has matched, there is nothing left to scan.
                     If iCount >= j Then loadIdleCue = True : GoTo LX
@@ -81,26 +81,26 @@ L0:
     ''' handler.
     ''' </summary>
     Public Function loadSMcueArray(sCueRow As String) As Boolean   ' load new CUE to 512 list
-        Dim iNumCues As Short, i As Short, iColIdx As Short, cNum As String, idx As Short, x As Short, iCount As Short
+        Dim iChanCols As Short, i As Short, iRow As Short, cNum As String, idx As Short, x As Short, iCount As Short
         loadSMcueArray = False
         ' Clearing first means channels missing from the cue mix in as 0, and the Scroll handlers
         ' then leave them alone.
         Array.Clear(smCueValues, 0, 512)
         If sCueRow = vbNullString Then GoTo LX
-        iColIdx = findCueRow(sCueRow)
-        If iColIdx < 0 Then GoTo LX
-        iNumCues = frmCueList.dgvCues.ColumnCount - 4
-        For x = 4 To iNumCues + 3 Step 1
+        iRow = findCueRow(sCueRow)
+        If iRow < 0 Then GoTo LX
+        iChanCols = frmCueList.dgvCues.ColumnCount - 4
+        For x = 4 To iChanCols + 3 Step 1
             cNum = frmCueList.dgvCues.Columns(x).Name
             i = CInt(cNum) - 1
             For idx = 0 To 511 Step 1
                 If idx = i Then
-                    smCueValues(i) = frmCueList.dgvCues.Item(x, iColIdx).Value
+                    smCueValues(i) = frmCueList.dgvCues.Item(x, iRow).Value
                     iCount += 1
                     ' True only when every channel column named a channel from 1 to 512. A column
                     ' outside that range leaves the result False, but values already copied stay
                     ' in smCueValues.
-                    If iCount >= iNumCues Then
+                    If iCount >= iChanCols Then
                         loadSMcueArray = True
                         GoTo LX
                     End If
@@ -332,7 +332,6 @@ LX:
         If fileName = "default" Then fileName = sysDrive & sysDir & "subMHeads_default.xml"
         Dim nRow As DataRow
         Dim dsSubs As New DataSet
-        Dim dtSubs As New DataTable
         ' ReadXml runs before the error handler, so a missing or malformed file raises to the
         ' caller.
         dsSubs.ReadXml(fileName)

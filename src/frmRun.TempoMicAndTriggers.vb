@@ -41,7 +41,7 @@ Partial Friend Class frmRun
             If chaseTapTime > 0 Then
                 chaseTime = chaseTapTime
             Else
-                chaseTime = CInt(2000.0) 'canned 30bpm
+                chaseTime = 2000 'canned 30bpm
             End If
             switchChaseTime(chaseTime)
             lblSync.Text = "Tap " + VB.Str(VB.Int(60000 / chaseTime + 0.5)) + " bpm"
@@ -64,7 +64,7 @@ Partial Friend Class frmRun
             ' A DJ time under 1 ms or above 100000 falls back to 2000.
             If chaseDJtime < 1 Or chaseDJtime > 100000 Then
                 lblSync.Text = "na 30 bpm"
-                chaseDJtime = CInt(2000.0)          '30 bpm on data errors
+                chaseDJtime = 2000          '30 bpm on data errors
             Else
                 lblSync.Text = "belvelio " + VB.Str(VB.Int(60000 / chaseDJtime + 0.5)) + " bpm"
             End If
@@ -184,7 +184,7 @@ L0:
         Dim df As New System.IO.DirectoryInfo(sFolder)
         If Not df.Exists Then
             lblWatchFolder.Text = cboComputers.Text + "\belvelio is invalid. Please create as shared_ (networked) read/write directory. " & CStr(Now)
-            Dim rc As Short = MsgBox("Unable to find public 'belvelio' directory on  selected computer, see 'Log'.")
+            MsgBox("Unable to find public 'belvelio' directory on  selected computer, see 'Log'.")
             Exit Function
         End If
 
@@ -330,7 +330,7 @@ L0:
         Dim s As String = wmp1.URL
         ' A URL under 3 characters means no song is loaded. All media rows but one are removed.
         If s.Length < 3 Then
-            Dim rc As Short = MsgBox("Please add music before building music cues!")
+            MsgBox("Please add music before building music cues!")
             While dgvMedia.RowCount > 1             'May ctrl-Delete rows to trash those cues, ...always leave ONE
                 dsMusicXML.Tables("Cue").DefaultView.Delete(0)  'the grid's row 0; Mono's grid does not remove bound rows
             End While
@@ -345,7 +345,7 @@ L0:
             sFile = Mid(s, 1, s.Length - 3) + "xml"
             dsMusicXML.WriteXml(sFile)
         Else
-            Dim rc As Short = MsgBox("No data to save")
+            MsgBox("No data to save")
         End If
 
         Return
