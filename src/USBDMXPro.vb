@@ -43,14 +43,7 @@ Module USBDMXPro
 
     ' Returns true if the current com port is available
     Private Com_Ports(MaxPorts) As Boolean
-    ''' <summary>
-    ''' VB array bounds are inclusive, so these hold indexes 0 to MaxPorts; the port scan uses 1 to
-    ''' MaxPorts.
-    ''' </summary>
     Private Widgets_Found(MaxPorts) As Boolean
-    ''' <summary>
-    ''' SOM is set to "~", the character for 0x7E.
-    ''' </summary>
     Dim SOM, EOM As String
 
     ' Enttec Pro calls

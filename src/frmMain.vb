@@ -3,29 +3,13 @@ Option Explicit On
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
-    ''' <summary>
-    ''' Short limits these to -32768 through 32767. Values beyond that range raise an
-    ''' OverflowException under the default checked arithmetic.
-    ''' </summary>
     Dim i, indx As Short
     Dim afader, bfader As Short
     Dim DMXlevel As Short
     Dim mix As Single
-	''' <summary>
-	''' Declared without a size, this stays Nothing until it is assigned or ReDim'd, so indexing it
-	''' earlier throws a NullReferenceException.
-	''' </summary>
 	Dim mSliders() As TrackBar
-    ''' <summary>
-    ''' Upper bound 16 gives 17 slots, indexes 0 through 16. It is Public, so other forms can read
-    ''' and change it.
-    ''' </summary>
     Public sHistory(16) As String
 #Region "Windows Form Designer generated code "
-	''' <summary>
-	''' Every control field below is Nothing until InitializeComponent returns. Any setup that
-	''' touches controls must come after that call.
-	''' </summary>
 	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
 		MyBase.New()
 		'This call is required by the Windows Form Designer.
@@ -33,31 +17,20 @@ Partial Friend Class frmMain
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
-		' Components are released only on an explicit Dispose, not when called from the finalizer,
-		' where managed objects may already be gone.
 		If Disposing Then
 			If Not components Is Nothing Then
 				components.Dispose()
 			End If
 		End If
-		' Runs whether or not components exist, so the base form always frees its own handle.
 		MyBase.Dispose(Disposing)
 	End Sub
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public ToolTip1 As System.Windows.Forms.ToolTip
-	''' <summary>
-	''' WithEvents lets Handles clauses hook the ActiveX control's events. Replacing the reference
-	''' moves those handlers to the new instance.
-	''' </summary>
 	Public WithEvents MSComm1 As AxMSCommLib.AxMSComm
     Public WithEvents _txtLevel_0 As System.Windows.Forms.TextBox
     Public WithEvents _txtChanLabel_0 As System.Windows.Forms.TextBox
     Public WithEvents _cmdBump_0 As System.Windows.Forms.Button
-	''' <summary>
-	''' These VB6 compatibility arrays group controls by index, so one handler can serve every
-	''' button or text box in the group.
-	''' </summary>
 	Public WithEvents cmdBump As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
     Public WithEvents txtChanLabel As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
 	Public WithEvents txtLevel As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray

@@ -22,12 +22,6 @@ Imports System.Xml.XPath
 Partial Friend Class frmRun
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Declared WithEvents so any part of this partial class can attach handlers with a Handles
-    ''' clause. Assigning another control to one of these fields moves those handlers to the new
-    ''' instance and detaches them from the old one. Public members of a Friend class are still
-    ''' reachable only inside this assembly.
-    ''' </summary>
     Public WithEvents cmdSceneB As System.Windows.Forms.Button
     Public WithEvents cmdSaveA As System.Windows.Forms.Button
     Public WithEvents cmdSceneA As System.Windows.Forms.Button

@@ -7,9 +7,6 @@ Partial Friend Class frmRun
     Public dsXMLf As New DataSet
     Dim dsPatchxml As New DataSet
     Public stopWatchCues As New Stopwatch
-    ''' <summary>
-    ''' An upper bound of 8 gives nine preset buttons, indices 0 to 8.
-    ''' </summary>
     Public smBtns(8) As Button
 
     Private m_nCurrInputDevice As Short = 0
@@ -17,14 +14,8 @@ Partial Friend Class frmRun
     Private m_nCurrInputChannel As Short = 0
 
    
-    ''' <summary>
-    ''' Each meter array holds four handles, indices 0 to 3, not three.
-    ''' </summary>
     Private m_hWndVuMeterLeft(3) As IntPtr
     Private m_hWndVuMeterRight(3) As IntPtr
-    ''' <summary>
-    ''' VB array bounds are inclusive, so this holds 52 band handles, indices 0 to 51.
-    ''' </summary>
     Private m_hWndSpectrumBands(51) As IntPtr
 
 #Region "Windows Form Designer generated code "
@@ -35,8 +26,6 @@ Partial Friend Class frmRun
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
-		' components is disposed only on an explicit Dispose, not on the finalizer path, where
-		' managed objects may already be gone.
 		If Disposing Then
 			If Not components Is Nothing Then
 				components.Dispose()
