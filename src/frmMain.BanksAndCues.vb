@@ -167,7 +167,7 @@ Partial Friend Class frmMain
         Next
 
         'turn on cues that are in the current faderbank
-        iFirstChan = (tbBank.Value - 1) * 16 + 1
+        iFirstChan = (tbBank.Value - 1) * mainFaders + 1
         iLastChan = iFirstChan + 15
 
         iLastColumn = frmCueList.dgvCues.ColumnCount
@@ -331,7 +331,7 @@ lblErrL:
 
         'The bank numbering now begins at 1 instead of 0. In order for me to handle the params I have to account for this, but only on the program interface
         lblBankBeg.Text = iOffset + 1
-        lblBankEnd.Text = iOffset + 16
+        lblBankEnd.Text = iOffset + mainFaders
 
         'get new working levels
         upDateBank(tbBank.Value)
@@ -358,7 +358,7 @@ lblErrL:
         iOffset = (tbBank.Value - 1) * mainFaders
         'The bank numbering now begins at 1 instead of 0. In order for me to handle the params I have to account for this, but only on the program interface
         lblBankBeg.Text = iOffset + 1
-        lblBankEnd.Text = iOffset + 16
+        lblBankEnd.Text = iOffset + mainFaders
 
         'set faders to new working levels
         upDateBank(tbBank.Value)
@@ -398,7 +398,7 @@ lblErrL:
         iOffset = (tbBank.Value - 1) * mainFaders
         'The bank numbering now begins at 1 instead of 0. In order for me to handle the params I have to account for this, but only on the program interface
         lblBankBeg.Text = iOffset + 1
-        lblBankEnd.Text = iOffset + 16
+        lblBankEnd.Text = iOffset + mainFaders
 
         'set faders to new working levels
         upDateBank(tbBank.Value)
@@ -424,7 +424,7 @@ lblErrL:
         iOffset = (tbBank.Value - 1) * mainFaders
         'The bank numbering now begins at 1 instead of 0. In order for me to handle the params I have to account for this, but only on the program interface
         lblBankBeg.Text = iOffset + 1
-        lblBankEnd.Text = iOffset + 16
+        lblBankEnd.Text = iOffset + mainFaders
 
 
 
@@ -450,7 +450,7 @@ lblErrL:
         iOffset = (tbBank.Value - 1) * mainFaders
         'The bank numbering now begins at 1 instead of 0. In order for me to handle the params I have to account for this, but only on the program interface
         lblBankBeg.Text = iOffset + 1
-        lblBankEnd.Text = iOffset + 16
+        lblBankEnd.Text = iOffset + mainFaders
 
         'set faders to new working levels
         Call upDateBank(tbBank.Value)
@@ -666,7 +666,7 @@ lblErrL:
 
         ' Both rows of faders are redrawn in the new unit.
         setFaders(True)
-        setFaders(True, 16)
+        setFaders(True, mainFaders)
     End Sub
 
 End Class

@@ -136,9 +136,7 @@ Partial Friend Class frmMain
 
         BarValue = bar.Value
 
-        ' The literal 16 and mainFaders both mark the split between bank A and bank B, so they
-        ' have to stay equal.
-        If BarNumber < 16 Then
+        If BarNumber < mainFaders Then
             ' Bank A levels are stored at BarNumber + iOffset, so the same 16 bars reach a
             ' different block of channels when iOffset changes.
             tbar(BarNumber + iOffset) = CByte(BarValue)
@@ -155,7 +153,7 @@ Partial Friend Class frmMain
                             ' Only a channel of the shown bank has a fader, box and bar, at its slot.
                             If iRef - iOffset >= 0 And iRef - iOffset < mainFaders Then
                             Call setFaders(False, iRef - iOffset, BarValue)
-                            If BarNumber < 16 Then
+                            If BarNumber < mainFaders Then
                                 Call setDMXlevels(False, iRef - iOffset, BarValue)
                                 OutputMonitor.updateOM(False, iRef - iOffset, BarValue)
                             End If
@@ -341,7 +339,7 @@ Partial Friend Class frmMain
                 Case 30S : tBar_30.Value = tbarB(14S + iOffset)
                 Case 31S : tBar_31.Value = tbarB(15S + iOffset)
             End Select
-            If indx < 16S Then
+            If indx < mainFaders Then
                 tbarBU(indx) = tbar(indx + iOffset)
                 If tsPercent.Tag = "255" Then
                     txtLevel(indx).Text = CStr(tbar(indx + iOffset))
@@ -394,7 +392,7 @@ Partial Friend Class frmMain
         ' A right press latches. The stored bump level becomes the new level, so MouseUp leaves it
         ' in place: a level above 177 goes to 0, and anything else goes to 255.
         If Button = 2 Then
-            If Index < 16S Then
+            If Index < mainFaders Then
                 NewDMX = CShort(IIf((tbar(Index + iOffset) > 177S), 0, 255))
                 tbarBmpA(Index) = CByte(NewDMX)
 
@@ -411,7 +409,7 @@ Partial Friend Class frmMain
             ' A left press is momentary. The current level is kept in the bump array, and MouseUp
             ' puts it back.
             NewDMX = 255
-            If Index < 16 Then
+            If Index < mainFaders Then
                 tbarBmpA(Index) = tbar(Index + iOffset)
                 tbar(Index + iOffset) = CByte(NewDMX)
             Else
@@ -425,7 +423,7 @@ Partial Friend Class frmMain
         ' Bank B only moves its bar and text. Only bank A goes on to the DMX levels and the output
         ' monitor.
         Call setFaders(False, Index, NewDMX)
-        If Index < 16 Then
+        If Index < mainFaders Then
             Call setDMXlevels(False, Index, NewDMX)
             OutputMonitor.updateOM(False, Index, NewDMX)
         End If
@@ -436,7 +434,7 @@ Partial Friend Class frmMain
         Dim Button As Short = CShort(eventArgs.Button \ &H100000)
         Dim newDMX As Short
 
-        If Index < 16S Then
+        If Index < mainFaders Then
             tbar(Index + iOffset) = tbarBmpA(Index)
             newDMX = tbarBmpA(Index)
         Else
@@ -446,7 +444,7 @@ Partial Friend Class frmMain
             Index = CShort(Index + mainFaders)
         End If
         Call setFaders(False, Index, newDMX)
-        If Index < 16 Then
+        If Index < mainFaders Then
             Call setDMXlevels(False, Index, newDMX)
             OutputMonitor.updateOM(False, Index, newDMX)
         End If
