@@ -71,7 +71,6 @@ Friend Class OutputMonitor
                 If newDMX = 0 Then
                     lblLevel(i).Text = CStr(0)
                 Else
-                    fCtrl = CSng(dmxdata(15 + iOffset) / 2.55)
                     lblLevel(i).Text = CStr(Math.Round(dmxdata(CShort(i + iOffset)) / 2.55, 0))
                 End If
             Next i

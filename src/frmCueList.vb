@@ -118,13 +118,13 @@ Partial Friend Class frmCueList
         On Error GoTo errLoadCueList
         ' The form stays hidden while the grid is rebuilt and is shown again at the end.
         Me.Hide()
-        Dim testds As DataSet
+        Dim scratchDS As DataSet
 
         If cueFaders = 0 Then cueFaders = 16
 
         dgvCues.DataSource = Nothing
-        testds = New DataSet
-        testds.ReadXml(filename)
+        scratchDS = New DataSet
+        scratchDS.ReadXml(filename)
         ' 517 slots hold the four fixed columns plus up to 512 channels; "-" marks an unused slot,
         ' which the schema loop skips.
         Dim chaRead(516) As String
@@ -135,14 +135,14 @@ Partial Friend Class frmCueList
         Next J
         ' iMax includes the four fixed columns, so orgFadersOrder gets one entry per channel
         ' column.
-        Dim iMax = testds.Tables(0).Columns.Count
+        Dim iMax = scratchDS.Tables(0).Columns.Count
 
         ' read col hdr XML and get faders from Cue file
 
         Dim orgFadersOrder(iMax - 5) As Short
         Dim I As Short
         For I = 0 To iMax - 1
-            chaRead(I) = testds.Tables(0).Columns(I).ColumnName
+            chaRead(I) = scratchDS.Tables(0).Columns(I).ColumnName
             If I > 3 Then
                 ' Drops the first character and converts to Short, e.g. "f12" gives 12.
                 orgFadersOrder(I - 4) = Mid$(chaRead(I), 2)
@@ -150,7 +150,7 @@ Partial Friend Class frmCueList
         Next I
         ' Ascending channel order, used below to set each channel column's display position.
         System.Array.Sort(orgFadersOrder)
-        testds.Dispose()
+        scratchDS.Dispose()
 
         While dsCueXML.Tables.Count > 0
             dsCueXML.Tables.RemoveAt(dsCueXML.Tables.Count - 1)
@@ -348,22 +348,21 @@ errLoadCueList:
     End Sub
     Public Sub mnuSaveCuelist_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSaveCuelist.Click
         Dim I As Integer
-        Dim seeDS As DataSet
+        Dim saveDS As DataSet
 
         frmMain.sfd1.InitialDirectory = sysDrive & sysDir
         frmMain.sfd1.FileName = "Cue_Default"
         frmMain.sfd1.Filter = "Cue|Cue*.xml"
         If frmMain.sfd1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            seeDS = New DataSet
             ' Works on a copy so adding the "f" prefix leaves the bound table and the grid headers
             ' untouched.
-            seeDS = dsCueXML.Copy
+            saveDS = dsCueXML.Copy
             For I = 4 To dgvCues.ColumnCount - 1
-                seeDS.Tables("CueList").Columns(I).ColumnName = "f" & seeDS.Tables("CueList").Columns(I).ColumnName
+                saveDS.Tables("CueList").Columns(I).ColumnName = "f" & saveDS.Tables("CueList").Columns(I).ColumnName
             Next I
             ' Only the CueList table is written, which is the shape loadCueList expects.
-            seeDS.Tables("CueList").WriteXml(frmMain.sfd1.FileName)
-            seeDS.Dispose()
+            saveDS.Tables("CueList").WriteXml(frmMain.sfd1.FileName)
+            saveDS.Dispose()
         End If
     End Sub
 

@@ -39,10 +39,10 @@ Friend Class frmDevice
 		On Error Resume Next
 		
 		' Closed first because MSComm only accepts a new CommPort while the port is closed.
-		frmMain.MSComm1.PortOpen = (False)
+		frmMain.MSComm1.PortOpen = False
 		If Not (frmMain.MSComm1.PortOpen) Then
 			frmMain.MSComm1.CommPort = PortNumber
-			frmMain.MSComm1.PortOpen = (True)
+			frmMain.MSComm1.PortOpen = True
 		End If
 		
 		Sleep(100)

@@ -22,7 +22,7 @@ Partial Friend Class frmRun
     End Sub
     Private Sub dgvFaderPatch_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFaderPatch.CellDoubleClick
         Dim i As Int16
-        Dim faderC As Int16
+        Dim iPatchIndex As Int16
         ' tPatch holds three slots per grid row (fader, channel, disable flag), so 1536 clears 512
         ' rows. It is rebuilt from scratch on every double-click.
         Array.Clear(tPatch, 0, 1536)
@@ -33,15 +33,15 @@ Partial Friend Class frmRun
             If IsDBNull(dgvFaderPatch("Fader", i).Value) Then Continue For
             ' The grid shows numbers from 1 but they are stored from 0. Max keeps 0 from going
             ' negative: fader 5 is stored as 4, fader 0 as 0.
-            tPatch(faderC) = Math.Max(dgvFaderPatch("Fader", i).Value - 1, 0)
+            tPatch(iPatchIndex) = Math.Max(dgvFaderPatch("Fader", i).Value - 1, 0)
             If IsDBNull(dgvFaderPatch("Chan", i).Value) Then
                 ' A blank channel is written back as 0 so the subtraction below has a number. A
                 ' blank and channel 1 both end up stored as 0.
                 dgvFaderPatch("Chan", i).Value = 0
             End If
-            tPatch(faderC + 1) = Math.Max(dgvFaderPatch("Chan", i).Value - 1, 0)
-            tPatch(faderC + 2) = CByte(CBool(dgvFaderPatch("Disable", i).Value))
-            faderC += 3
+            tPatch(iPatchIndex + 1) = Math.Max(dgvFaderPatch("Chan", i).Value - 1, 0)
+            tPatch(iPatchIndex + 2) = CByte(CBool(dgvFaderPatch("Disable", i).Value))
+            iPatchIndex += 3
         Next
     End Sub
     Private Sub btnCIdleCue_Click( _
