@@ -476,21 +476,21 @@ tErr:
     Private Sub dgvMedia_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMedia.CellDoubleClick
         ' if e.ColumnIndex = 8 then load the cue named in this column
         ' if e.ColumnIndex = 4 or 5 then take the media player position as Begin or End time
-        Dim Pcc As Int16 ' Cue row
+        Dim cueRow As Int16
         Dim ColBELVELIO As Int16 'column belvelio named Cue
         Dim iRow As Int16
         bInTrigger = False
         Select Case e.ColumnIndex
             Case 8
                 iRow = dgvMedia.CurrentRow.Index
-                Pcc = dgvMedia.Item(8, iRow).Value
+                cueRow = dgvMedia.Item(8, iRow).Value
 
-                Pcc = findCueRow(dgvMedia.Item(8, iRow).Value)
+                cueRow = findCueRow(dgvMedia.Item(8, iRow).Value)
                 ' findCueRow returns a negative value when the cue is not found.
-                If Pcc >= 0 Then
+                If cueRow >= 0 Then
                     For ColBELVELIO = 0 To mainFaders - 1
                         ' Cue list levels start at column 4, so fader 0 takes column 4.
-                        tbar(ColBELVELIO) = frmCueList.dgvCues.Item(ColBELVELIO + 4, Pcc).Value
+                        tbar(ColBELVELIO) = frmCueList.dgvCues.Item(ColBELVELIO + 4, cueRow).Value
                     Next
                     Array.Copy(tbar, dmxdata, 512)
 
