@@ -591,7 +591,7 @@ errLoadCueList:
         ' MAKE HEADERS
         dgvCues.DataSource = dsCueXML.Tables("Cuelist")
 
-        For I = 0 To Math.Max((newRows - 1), 0)
+        For I = 0 To Math.Max(newRows - 1, 0)
             dgvCues.Item(0, I).Value = I + 1
             dgvCues.Item(3, I).Value = " Row " & (I + 1)
         Next I

@@ -194,8 +194,7 @@ Err_:
         End Select
 
         ' A master fader at 0 gives gMaster 0 and a black chase.
-        gMaster = 0
-        If GMfader.Value > 0 Then gMaster = GMfader.Value / 255
+        gMaster = GMfader.Value / 255
 
         Select Case iChase
             Case 1

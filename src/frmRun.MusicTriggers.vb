@@ -483,8 +483,6 @@ tErr:
         Select Case e.ColumnIndex
             Case 8
                 iRow = dgvMedia.CurrentRow.Index
-                cueRow = dgvMedia.Item(8, iRow).Value
-
                 cueRow = findCueRow(dgvMedia.Item(8, iRow).Value)
                 ' findCueRow returns a negative value when the cue is not found.
                 If cueRow >= 0 Then
